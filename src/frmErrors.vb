@@ -1,0 +1,94 @@
+Public Class frmErrors
+    '// Resizing stuff
+    Dim mySizeOnOpen As Size
+    Dim myMovedOnOpen As Boolean
+    '//
+
+    Public Sub New()
+        MyBase.New()
+
+        InitializeComponent()
+    End Sub
+
+#Region " ResizeFormToFit "
+
+    Private Sub frmErrors_ResizeBegin(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ResizeBegin
+        Me.mySizeOnOpen = Me.Size
+        Me.myMovedOnOpen = False
+        ' Near centre means the left edge is within 50 pixels of the centred position and the top
+        ' is 23 above to 33 below it; for a 400-wide form on a 1280-wide area, that is left 390 to
+        ' 490.
+        If (Me.Left >= (My.Computer.Screen.WorkingArea.Width - Me.Width) * 0.5 - 50 And Me.Left <= (My.Computer.Screen.WorkingArea.Width - Me.Width) * 0.5 + 50) _
+        And (Me.Top >= (My.Computer.Screen.WorkingArea.Height - Me.Height) * 0.5 - 23 And Me.Top <= (My.Computer.Screen.WorkingArea.Height - Me.Height) * 0.5 + 33) Then
+            Me.myMovedOnOpen = True
+        End If
+    End Sub
+
+    Private Sub frmErrors_ResizeEnd(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ResizeEnd
+        ' Only a size change recentres, and only if the form began near centre; a plain move is
+        ' kept.
+        If (Me.mySizeOnOpen <> Me.Size) Then
+            If (Me.myMovedOnOpen) Then
+                Me.CenterToScreen()
+            End If
+        End If
+        CheckScreenBounds()
+    End Sub
+
+    Private Sub CheckScreenBounds()
+        Dim iNewRight As Integer = Me.Left + Me.Width
+        If iNewRight > My.Computer.Screen.WorkingArea.Width Then Me.Left = My.Computer.Screen.WorkingArea.Width - Me.Width
+        Dim iNewBottom As Integer = Me.Top + Me.Height
+        If iNewBottom > My.Computer.Screen.WorkingArea.Height Then Me.Top = My.Computer.Screen.WorkingArea.Height - Me.Height
+        ' Left and top go last, so a form larger than the working area keeps its top-left corner
+        ' visible.
+        If Me.Left < My.Computer.Screen.WorkingArea.Left Then Me.Left = My.Computer.Screen.WorkingArea.Left
+        If Me.Top < My.Computer.Screen.WorkingArea.Top Then Me.Top = My.Computer.Screen.WorkingArea.Top
+    End Sub
+
+#End Region
+
+#Region " My Form Load Functions "
+
+    Private Sub frmErrors_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        Me.CenterToParent()
+    End Sub
+
+    Private Sub frmErrors_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        ' Hiding keeps this instance and its text for the next Show.
+        e.Cancel = True
+        Me.Hide()
+    End Sub
+
+#End Region
+
+    Private Sub frmErrors_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged
+        If Me.Visible = True Then
+            Me.CenterToParent()
+        End If
+    End Sub
+
+    Private Sub TxtErrors_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxtErrors.TextChanged
+        Dim oMain As frmMain = My.Forms.frmMain
+        ' Error text enables the main window's error button; empty text disables it and resets the
+        ' link label.
+        If Me.TxtErrors.Text <> String.Empty Then
+            If oMain.GetViewErrorsSplitButton.Enabled = False Then oMain.GetViewErrorsSplitButton.Enabled = True
+        Else
+            If oMain.GetViewErrorsSplitButton.Enabled = True Then oMain.GetViewErrorsSplitButton.Enabled = False
+            If oMain.lblGoToHref.Cursor = Cursors.Hand Then oMain.lblGoToHref.Cursor = Cursors.Default
+            If oMain.lblGoToHref.ForeColor <> Color.Black Then oMain.lblGoToHref.ForeColor = Color.Black
+        End If
+        oMain = Nothing
+    End Sub
+
+    Private Sub frmErrors_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
+        Try
+            ' Selecting to the end scrolls to the last errors; any failure here is ignored.
+            Me.TxtErrors.SelectionLength = Me.TxtErrors.Text.Length - Me.TxtErrors.SelectionStart
+            Me.TxtErrors.ScrollToCaret()
+        Catch
+        End Try
+    End Sub
+
+End Class

@@ -1,0 +1,151 @@
+Imports System.IO
+
+Partial Public Class frmMain
+    Inherits System.Windows.Forms.Form
+
+#Region "ListView control"
+
+    Private Sub CopyFileName(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        ' This only acts on exactly one selected item. With none or several selected, the
+        ' clipboard is left unchanged.
+        If GetResultsList().SelectedItems.Count = 1 Then
+            Dim clipboard As Microsoft.VisualBasic.MyServices.ClipboardProxy = My.Computer.Clipboard
+            clipboard.SetText(GetResultsList().SelectedItems(0).Text)
+        End If
+    End Sub
+
+    Private Sub CopyFilePath(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        If GetResultsList().SelectedItems.Count = 1 Then
+            Dim clipboard As Microsoft.VisualBasic.MyServices.ClipboardProxy = My.Computer.Clipboard
+            ' The tag's FindText is copied, the same value that is opened as a file path below.
+            clipboard.SetText(CType(GetResultsList().SelectedItems(0).Tag, FileResult).FindText)
+        End If
+    End Sub
+
+    Private Sub ShowItemDetails(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        ' Needs at least one selected item. This line runs outside the Try, so an empty selection
+        ' is not caught by the handler below.
+        Dim itemTag As FileResult = CType(GetResultsList().SelectedItems(0).Tag, FileResult)
+        Dim frmItemDet As frmItemDetails
+
+        ' An empty ReplaceText means there are no details to show, so a message box appears
+        ' instead of the details window.
+        If itemTag.ReplaceText = String.Empty Then
+            MsgBox(My.Resources.noDetailsMessage, MsgBoxStyle.Information)
+        Else
+            Try
+                Me.Cursor = Cursors.WaitCursor
+                ' My.Forms gives the shared default instance, so every call reuses one window. Its
+                ' text is cleared first so earlier details are not kept.
+                frmItemDet = My.Forms.frmItemDetails
+                frmItemDet.Text = IO.Path.GetFileName(GetResultsList().SelectedItems(0).Text)
+                frmItemDet.TxtDetails.Text = String.Empty
+                ' Headers are added only when IsActive is False. Otherwise the details text
+                ' appears on its own.
+                If itemTag.IsActive = False Then
+                    If itemTag.Scope = ScanMode.singleLine Then
+                        If itemTag.Mode = SearchMode.Find Then
+                            frmItemDet.TxtDetails.Text += My.Resources.frmItemDetailsResultsWithoutText
+                        ElseIf itemTag.Mode = SearchMode.Replace Then
+                            frmItemDet.TxtDetails.Text += My.Resources.frmItemDetailsResultsWithoutText
+                        End If
+                    ElseIf itemTag.Scope = ScanMode.multipleLines Then
+                        'Headers
+                        frmItemDet.TxtDetails.Text += My.Resources.bytePosHeader2
+                        frmItemDet.TxtDetails.Text += My.Resources.bytePosHeader1
+                        frmItemDet.TxtDetails.Text += My.Resources.bytePosHeader3
+                        frmItemDet.TxtDetails.Text += My.Resources.bytePosHeader4
+                        If itemTag.Mode = SearchMode.Find Then
+                            frmItemDet.TxtDetails.Text += My.Resources.bytePosHeaderFind
+                        ElseIf itemTag.Mode = SearchMode.Replace Then
+                            frmItemDet.TxtDetails.Text += My.Resources.bytePosHeaderReplace
+                        End If
+                    End If
+                    frmItemDet.TxtDetails.Text += vbNewLine
+                End If
+                frmItemDet.TxtDetails.Text += itemTag.ReplaceText
+                ' A window that is already open is restored from minimized and brought forward.
+                ' Show(Me) makes the main form its owner.
+                If frmItemDet.Visible = True Then
+                    If frmItemDet.WindowState = FormWindowState.Minimized Then frmItemDet.WindowState = FormWindowState.Normal
+                    frmItemDet.Activate()
+                Else
+                    frmItemDet.Show(Me)
+                End If
+                frmItemDet = Nothing
+            Catch ex As Exception
+                MsgBox(My.Resources.failedToOpen & ex.Message, MsgBoxStyle.Critical)
+            Finally
+                ' This runs on both success and error, so the wait cursor never stays on.
+                Me.Cursor = Cursors.Default
+            End Try
+        End If
+    End Sub
+
+    Private Sub OpenSelectedFile(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Try
+            ' The path is passed on its own, so Windows opens the file with its associated
+            ' program. A missing file or missing association ends in the error message.
+            Process.Start(CType(GetResultsList().SelectedItems(0).Tag, FileResult).FindText)
+        Catch ex As Exception
+            MsgBox(My.Resources.failedToOpenDiskError & ex.Message, MsgBoxStyle.Critical)
+        End Try
+    End Sub
+
+    Private Sub LaunchEditor(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Try
+            ' Quotes keep a path with spaces as one argument to Notepad.
+            Process.Start("Notepad.exe", """" & CType(GetResultsList().SelectedItems(0).Tag, FileResult).FindText & """")
+        Catch ex As Exception
+            MsgBox(My.Resources.failedToScanFile & ex.Message)
+        End Try
+    End Sub
+
+    Private Sub LaunchViewer(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Try
+            Process.Start("Notepad.exe", """" & CType(GetResultsList().SelectedItems(0).Tag, FileResult).FindText & """")
+        Catch ex As Exception
+            MsgBox(My.Resources.failedToScanFile & ex.Message)
+        End Try
+    End Sub
+
+    Private Sub LaunchExplorer(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Try
+            Process.Start("Notepad.exe", """" & CType(GetResultsList().SelectedItems(0).Tag, FileResult).FindText & """")
+        Catch ex As Exception
+            MsgBox(My.Resources.failedToScanFile & ex.Message)
+        End Try
+    End Sub
+
+    Private Sub StartFind(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        ClearAllItems(Me, Nothing)
+    End Sub
+
+    Private Sub StartReplace(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        DeleteSelectedItems(Me, Nothing)
+    End Sub
+
+    Private Sub OnActionButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Dim bt As Button = CType(sender, Button), t As String = bt.Text
+        Select Case t
+            Case "bbFindPattern"
+                RunOperation(SearchMode.Find)
+            Case "bbReplacePattern"
+                RunOperation(SearchMode.Replace)
+            Case "bbClearPattern"
+                Dim msg As String = String.Empty
+                Select Case bt.Name
+                    Case "bbClearPattern"
+                        msg = My.Resources.clearSearchListMessage
+                    Case "bbClearResults"
+                        msg = My.Resources.clearResultsListMessage
+                End Select
+                ' DefaultButton2 makes No the default, so pressing Enter does not confirm the
+                ' clear. Only a Yes answer disables the button and sets _buttonsLocked.
+                If MsgBox(msg, MsgBoxStyle.Exclamation Or MsgBoxStyle.YesNo Or MsgBoxStyle.DefaultButton2) = MsgBoxResult.Yes Then bt.Enabled = False : _buttonsLocked = True
+        End Select
+    End Sub
+
+#End Region
+
+End Class

@@ -1,0 +1,505 @@
+Imports System.Text ' 1.2.0 Changes
+Imports System.Text.Encoding ' 1.2.0 Changes
+Imports System.Runtime.InteropServices
+Imports System.IO.Path
+
+Partial Public Class frmMain
+    Inherits System.Windows.Forms.Form
+
+    Private Sub RunOperation(ByVal operation As SearchMode)
+        With Me
+            ' Cleared at the start so a cancel from an earlier run does not stop this one.
+            _buttonsLocked = False
+            Dim message As String = String.Empty
+            Dim result As FileResult
+            Dim matchIndex, searchFrom, reportedOffset, lineCount, lineIndex, linePos, lineSearchFrom As Integer
+            Dim comparison As StringComparison
+            Dim compareMode As CompareMethod
+            Dim content, extension As String
+            Dim lines() As String
+            Dim contentLength As Integer
+            Dim item As ListViewItem
+            Dim found As Boolean
+            Dim fileEncoding As Encoding ' 1.2.0 Changes
+
+            If frmProcess.Visible Then frmProcess.Close()
+            If GetResultsList.Items.Count = 0 Then
+                MsgBox(c10, MsgBoxStyle.Exclamation)
+                Exit Sub
+            End If
+            If Settings.SelectionOnly Then
+                If GetResultsList.SelectedItems.Count = 0 Then
+                    MsgBox(c11, MsgBoxStyle.Exclamation)
+                    Exit Sub
+                End If
+            End If
+            If tbFind.Text = String.Empty Then
+                MsgBox(c9, MsgBoxStyle.Exclamation)
+                tbFind.Focus()
+            Else
+                Select Case operation
+                    Case SearchMode.Replace
+                        ' The comparison is exact and case-sensitive, so a replace that differs
+                        ' only in case is allowed.
+                        If tbFind.Text = GetFolderTextBox.Text Then
+                            MsgBox(c12, MsgBoxStyle.Exclamation)
+                            GetFolderTextBox.SelectAll()
+                            GetFolderTextBox.Focus()
+                            Exit Sub
+                        End If
+                        message = c15
+                        If Settings.SelectionOnly Then
+                            message = message & c16 & CStr(GetResultsList.SelectedItems.Count) & c17
+                        Else
+                            message = message & c16 & CStr(GetResultsList.Items.Count) & c18
+                        End If
+                        ' DefaultButton2 makes No the default answer for this file-changing step.
+                        If MsgBox(message, MsgBoxStyle.YesNo Or MsgBoxStyle.Question Or MsgBoxStyle.DefaultButton2 Or MsgBoxStyle.Critical, c20) = MsgBoxResult.No Then Exit Sub
+                    Case SearchMode.Find
+
+                        If Settings.SelectionOnly Then
+                            message = c21 & CStr(GetResultsList.SelectedItems.Count) & c17
+                        Else
+                            message = c21 & CStr(GetResultsList.Items.Count) & c18
+                        End If
+                        If MsgBox(message, MsgBoxStyle.YesNo Or MsgBoxStyle.Question, c23) = MsgBoxResult.No Then Exit Sub
+                End Select
+
+                ' The button of the running operation stays enabled with new text, and the other
+                ' one is disabled.
+                If operation = SearchMode.Find Then
+                    GetBrowseButton.Text = c24
+                    GetBrowseButton.Cursor = Cursors.Default
+                    BrowseButton.Enabled = False
+                Else
+                    BrowseButton.Text = c24
+                    BrowseButton.Cursor = Cursors.Default
+                    GetBrowseButton.Enabled = False
+                End If
+                Application.DoEvents()
+
+                _isBusy = True 'did a replace process
+                Call ResetResults() ' clear last find replace
+                'end of the code to clear and reset fields for the new run
+                .Cursor = Cursors.WaitCursor
+                Dim errorTextStart, foundCount, notFoundCount, errorCount, totalCount, matchCount, lengthDelta As Integer
+                ' The error text length before this run is kept, so the error dialog can open at
+                ' the first new error (298).
+                errorTextStart = frmErrors.TxtErrors.Text.Length
+                foundCount = 0
+                notFoundCount = 0
+                errorCount = 0
+                totalCount = GetResultsList.Items.Count
+                Settings.FindText = tbFind.Text 'holds a copy of the original searched string
+                Settings.ReplaceText = GetFolderTextBox.Text  'holds a copy of the replace string
+
+                GetSearchOptionsGroup.Enabled = False
+                bClear.Enabled = False
+                cbRegExMatch.Enabled = False
+                GetMainMenu.Enabled = False ' V1.2.0 changes
+
+                If Settings.SelectionOnly Then
+                    GetSearchProgress.Maximum = GetResultsList.SelectedItems.Count
+                Else
+                    GetSearchProgress.Maximum = GetResultsList.Items.Count
+                End If
+                GetResultsList.BeginUpdate()
+                matchCount = 0
+                content = String.Empty
+                lines = Nothing
+                result = Nothing
+                ' This can be negative when the replace text is shorter than the find text.
+                lengthDelta = GetFolderTextBox.Text.Length - tbFind.Text.Length
+                comparison = StringComparison.CurrentCultureIgnoreCase
+                compareMode = CompareMethod.Text
+                ' Both comparison settings are switched together, so the IndexOf searches and the
+                ' VB Replace call agree on case.
+                If OptionCheckBox.Checked Then comparison = StringComparison.CurrentCulture : compareMode = CompareMethod.Binary  'case sensitive
+                lbProgress.Text = c51
+                Application.DoEvents()
+                For Each item In GetResultsList.Items
+
+                    ' DoEvents lets the cancel click be handled between files. The controls that
+                    ' could start another run are disabled above.
+                    Application.DoEvents()
+
+                    If _buttonsLocked Then Exit For 'cancel was clicked - _buttonsLocked was set to true by the frmProcess Cancel
+                    If Settings.SelectionOnly AndAlso Not item.Selected Then
+                        If lbProgress.Text <> c51 Then lbProgress.Text = c51 : Application.DoEvents()
+                    Else
+                        Try
+                            lbProgress.Text = c29 & item.Text
+                            Application.DoEvents()
+                            result = CType(item.Tag, FileResult)
+                            result.Mode = operation
+                            If Settings.PostFilterList Then
+                                ' Only the text after the last "." is compared, lower-cased. Paths
+                                ' without a dot bypass both filters.
+                                If result.FindText.Contains(".") Then
+                                    extension = result.FindText.Substring(result.FindText.LastIndexOf(".") + 1).ToLower
+                                    If Settings.IgnoreFilter Then ' ignore whats in the list, so don't include items in the list
+                                        ' The ignore filter is checked against FilePaths, while
+                                        ' the allow filter is checked against SearchTerms.
+                                        If FilePaths.Contains(extension) Then GoTo NextFile
+                                    ElseIf Settings.AllowFilter Then 'allow only whats in the list, so if not on the list, skip it
+                                        If Not SearchTerms.Contains(extension) Then GoTo NextFile
+                                    End If
+                                End If
+                            End If
+                            If Settings.IgnoreLargeFiles Then
+                                ' Oversized files are thrown as errors rather than skipped
+                                ' silently, so they show up in the error list. The size is shown
+                                ' in bytes, KB (/1024) and MB (/1048576).
+                                If New IO.FileInfo(result.FindText).Length > Settings.LargeFileSize Then
+                                    Throw New Exception(c25 & Format(Settings.LargeFileSize, c26) & c27 & Format((Settings.LargeFileSize / 1024), c28) & c83 & Format(
+                                        (Settings.LargeFileSize / 1048576), c28) & c84)
+                                End If
+                            End If
+
+                            'Added a check for system assigned encoder - if this fails, either the file or the assigned code page is invalid for that file.
+                            fileEncoding = DetectEncoding(result.FindText)
+                            ' No usable encoding is treated as an error for this file.
+                            If fileEncoding Is Nothing Then Throw New Exception(c82)
+
+
+                            found = False
+                            ' Per-file output and count are reset because result and matchCount
+                            ' carry over between items.
+                            result.ReplaceText = String.Empty
+                            matchCount = 0
+                            content = My.Computer.FileSystem.ReadAllText(result.FindText, fileEncoding)
+                            contentLength = content.Length
+
+                            ' A single whole-content check decides found or not found. Files
+                            ' without a match skip to NextFile and are never rewritten.
+                            If content.IndexOf(tbFind.Text, 0, comparison) > -1 Then
+                                found = True
+                                item.ForeColor = Color.Green
+                                item.ImageIndex = 0
+                                foundCount += 1
+                            Else
+                                notFoundCount += 1
+                                item.SubItems(1).Text = c52
+                                GoTo NextFile
+                            End If
+
+                            ' If either string contains oh or oa, the whole content is scanned as
+                            ' one string and hex/decimal offsets are reported. Otherwise the
+                            ' content is split on c60 and line/column positions are reported.
+                            If (operation = SearchMode.Find AndAlso (tbFind.Text.Contains(oh) OrElse tbFind.Text.Contains(oa))) OrElse
+                                (operation = SearchMode.Replace AndAlso (tbFind.Text.Contains(oh) OrElse tbFind.Text.Contains(oa) OrElse
+                                GetFolderTextBox.Text.Contains(oh) OrElse GetFolderTextBox.Text.Contains(oa))) Then
+                                result.Scope = ScanMode.TEXT
+
+                                matchIndex = 0
+                                searchFrom = 0
+                                reportedOffset = 0
+                                Do
+                                    Application.DoEvents()
+                                    If _buttonsLocked Then Exit Do
+                                    If searchFrom <= contentLength Then
+                                        matchIndex = content.IndexOf(tbFind.Text, searchFrom, comparison)
+                                        If matchIndex = -1 Or matchIndex > contentLength - 1 Then Exit Do
+                                        '3-29-2006 code to improve efficiency by jumping past string we know already exists in the file/string
+                                        searchFrom = matchIndex + tbFind.Text.Length
+                                        matchCount += 1
+                                        Select Case operation
+                                            Case SearchMode.Find
+                                                reportedOffset = matchIndex
+                                            Case SearchMode.Replace
+                                                If matchCount = 1 Then
+                                                    reportedOffset = matchIndex
+                                                Else
+                                                    ' Offsets are reported as they will sit after
+                                                    ' replacement, since every earlier match shifts
+                                                    ' later text by lengthDelta. For example, replacing
+                                                    ' "ab" with "xyz" (delta 1) at matches 0 and 10
+                                                    ' reports 0 and 11. With delta 0 or negative the
+                                                    ' shift is zero or backward.
+                                                    reportedOffset = matchIndex + lengthDelta * (matchCount - 1)
+                                                End If
+                                        End Select
+                                        result.ReplaceText &= mdrd & Hex(reportedOffset).ToString & cc & Format(reportedOffset, c26) & c60
+                                    End If
+                                Loop Until matchIndex = -1
+                                If operation = SearchMode.Replace And found Then
+                                    If OptionCheckBox.Checked Then
+                                        ' compareMode is already Binary when OptionCheckBox is
+                                        ' checked, so both calls compare the same way.
+                                        content = Replace(content, tbFind.Text, GetFolderTextBox.Text, 1, -1, CompareMethod.Binary)
+                                    Else
+                                        content = Replace(content, tbFind.Text, GetFolderTextBox.Text, 1, -1, compareMode)
+                                    End If
+                                    ' The file is overwritten with the same encoding it was read
+                                    ' with.
+                                    My.Computer.FileSystem.WriteAllText(result.FindText, content, False, fileEncoding)
+                                End If
+                            Else
+                                result.Scope = ScanMode.None
+                                ' StringSplitOptions.None keeps empty lines, so line numbers match
+                                ' the file and Join at 236 puts back the same separators.
+                                lines = content.Split({c60}, StringSplitOptions.None)
+                                lineCount = lines.Length
+                                For lineIndex = 0 To lineCount - 1
+                                    linePos = -1
+                                    lineSearchFrom = 0
+                                    Do While lineSearchFrom < lines(lineIndex).Length
+                                        Application.DoEvents()
+                                        ' This leaves only the line loop; the file loop stops at
+                                        ' its next check of _buttonsLocked.
+                                        If _buttonsLocked Then Exit For
+                                        linePos = lines(lineIndex).IndexOf(tbFind.Text, lineSearchFrom, comparison)
+                                        If linePos = -1 Or linePos > lines(lineIndex).Length - 1 Then Exit Do
+                                        matchCount += 1
+                                        Select Case operation
+                                            Case SearchMode.Find
+
+                                                lineSearchFrom = linePos + tbFind.Text.Length         'code to jump ahead in our search results
+
+                                            Case SearchMode.Replace
+
+                                                ' The replacement is done in place on the line. The
+                                                ' search then resumes after the inserted text, so a
+                                                ' replacement that contains the find text is not
+                                                ' matched again.
+                                                lines(lineIndex) = lines(lineIndex).Remove(linePos, tbFind.Text.Length)
+                                                lines(lineIndex) = lines(lineIndex).Insert(linePos, GetFolderTextBox.Text)
+                                                lineSearchFrom = linePos + GetFolderTextBox.Text.Length
+                                        End Select
+
+                                        ' Line and column are 1-based. In Replace mode the column
+                                        ' is where the replacement now starts in the already
+                                        ' edited line.
+                                        result.ReplaceText &= mdrl & Format(lineIndex + 1, c26) & mde & Format(linePos + 1, c26) & c60
+                                    Loop
+                                Next
+                                If operation = SearchMode.Replace And found Then
+                                    content = Join(lines, c60)
+                                    My.Computer.FileSystem.WriteAllText(result.FindText, content, False, fileEncoding)
+
+                                End If
+
+                            End If
+                            item.SubItems(1).Text = CStr(matchCount)
+                            If Not IsNothing(lines) Then Array.Clear(lines, 0, lines.Length)
+                            lines = Nothing
+                        Catch ex As Exception
+                            item.ForeColor = Color.Red
+                            item.ImageIndex = 1
+                            errorCount += 1
+                            Dim errorMessage As String
+                            errorMessage = c75 & CType(item.Tag, FileResult).FindText & ec & ex.Message
+                            ' The inner Try keeps the error counted and logged even if result
+                            ' cannot be updated.
+                            Try
+                                result.ReplaceText = errorMessage
+                                result.IsActive = True
+                            Catch
+                            End Try
+                            With frmErrors.TxtErrors
+                                .Text = .Text & errorMessage & vbNewLine
+
+                            End With
+                        End Try
+' Reached by GoTo as well as after normal or failed processing, so the progress bar steps once per
+' processed file.
+NextFile:
+                        content = String.Empty
+                        GetSearchProgress.PerformStep()
+                        If Settings.SelectionOnly Then
+                            ' In selection mode, Maximum equals the selected count, so the loop
+                            ' stops once every selected item is done instead of walking the rest.
+                            If GetSearchProgress.Value = GetSearchProgress.Maximum Then Exit For
+                        End If
+                    End If
+
+                Next
+
+                ' Assigning the sorter sorts once by column 1. Clearing it keeps later item
+                ' changes from re-sorting the list.
+                GetResultsList.ListViewItemSorter = New ListViewItemComparer(1, SortOrder.Descending)
+                GetResultsList.ListViewItemSorter = Nothing
+                GetResultsList.EndUpdate()
+
+                If foundCount > 0 Then GetResultsList.EnsureVisible(0)
+
+                _isBusy = False 'we are done replace-ing so we are changing _isBusy back to false
+                GetSearchOptionsGroup.Enabled = True
+                cbRegExMatch.Enabled = True
+                ' The text boxes stay read-only while the summary dialogs are shown and are
+                ' released at 307.
+                tbFind.ReadOnly = True
+                GetFolderTextBox.ReadOnly = True
+                GetMainMenu.Enabled = True
+
+                GetBrowseButton.Text = c23
+                BrowseButton.Text = c22
+
+                ' _buttonsLocked still marks a cancelled run here.
+                If _buttonsLocked Then lbProgress.Text = c85 Else lbProgress.Text = c86
+                If operation = SearchMode.Find Then
+                    lbProgress.Text &= foundCount & c87
+                Else
+                    lbProgress.Text &= foundCount & c88
+                End If
+                If errorCount > 0 Then
+                    lbProgress.Text &= c89 & errorCount & c90
+                    lbProgress.ForeColor = Color.Red
+                    ' The Hand cursor is the flag StatusLabelClick checks before reopening the
+                    ' error dialog. ResetResults sets it back to Default.
+                    lbProgress.Cursor = Cursors.Hand
+                    MsgBox(lbProgress.Text, MsgBoxStyle.Exclamation, c91)
+                    frmErrors.TxtErrors.SelectionStart = errorTextStart
+                    frmErrors.ShowDialog(Me)
+                Else
+                    lbProgress.Text &= "."
+                    HelpToolTip.SetToolTip(lbProgress, String.Empty)
+                    MsgBox(lbProgress.Text, MsgBoxStyle.Information, operation.ToString & c93)
+                End If
+                bClear.Enabled = True
+                GetResultsList.AllowDrop = True
+                tbFind.ReadOnly = False
+                GetFolderTextBox.ReadOnly = False
+                GetBrowseButton.Enabled = True
+                BrowseButton.Enabled = True
+                GC.Collect()
+                .Cursor = Cursors.Default
+            End If
+        End With
+    End Sub
+
+    Private Sub ResetResults() 'resets the form for a next find or replace job
+        With Me
+            .Cursor = Cursors.WaitCursor
+            .GetSearchProgress.Value = 0
+            .lbProgress.Text = c94
+            .lbProgress.ForeColor = Color.Black
+            .lbProgress.Cursor = Cursors.Default
+            .lbProgress.Refresh()
+            Application.DoEvents()
+            Dim result As FileResult
+            For Each item As ListViewItem In .GetResultsList.Items
+                If item.ForeColor <> Color.Black Then item.ForeColor = Color.Black
+                If item.ImageIndex <> -1 Then item.ImageIndex = -1
+                If item.SubItems(1).Text <> String.Empty Then item.SubItems(1).Text = String.Empty
+                '.1.2.0.0 changes
+                result = CType(item.Tag, FileResult)
+                ' Every FileResult goes back to its defaults so no state from the previous run is
+                ' shown.
+                If result.IsActive Then result.IsActive = False
+                If result.ReplaceText <> String.Empty Then result.ReplaceText = String.Empty
+                If result.Mode <> SearchMode.Find Then result.Mode = SearchMode.Find
+                If result.Scope <> ScanMode.None Then result.Scope = ScanMode.None
+                '.1.2.0.0 changes
+            Next
+            .lbProgress.Text = String.Empty
+
+            GC.Collect()
+            .Cursor = Cursors.Default
+        End With
+    End Sub
+
+    ''' <summary>
+    ''' Detects the encoding of a file from its byte order mark.
+    ''' </summary>
+    ''' <returns>An encoding for the stream or System.Text.Encoding.Default if not BOM is found.</returns>
+    ''' <remarks></remarks>
+    Private Function DetectEncoding(ByVal filePath As String) As Encoding
+        Dim stream As IO.FileStream
+        stream = IO.File.OpenRead(filePath)
+        Dim bom As Byte()
+        bom = Nothing
+        Dim detected As Encoding = Encoding.Default
+        Dim buffer As Byte()
+
+        ' Up to four bytes are read. Files shorter than two bytes keep Encoding.Default.
+        If stream.Length >= 4 Then
+            buffer = New Byte(3) {}
+            buffer(0) = CByte(stream.ReadByte())
+            buffer(1) = CByte(stream.ReadByte())
+            buffer(2) = CByte(stream.ReadByte())
+            buffer(3) = CByte(stream.ReadByte())
+
+            bom = buffer
+
+        ElseIf stream.Length >= 3 Then
+
+            buffer = New Byte(2) {}
+            buffer(0) = CByte(stream.ReadByte())
+            buffer(1) = CByte(stream.ReadByte())
+            buffer(2) = CByte(stream.ReadByte())
+
+            bom = buffer
+
+        ElseIf stream.Length >= 2 Then
+
+            buffer = New Byte(1) {}
+            buffer(0) = CByte(stream.ReadByte())
+            buffer(1) = CByte(stream.ReadByte())
+
+            bom = buffer
+
+        End If
+
+
+        If IsNothing(bom) Then
+            ' return Encoding.Default
+        Else
+            Dim bomText As String
+            ' BitConverter gives hyphen-separated hex, for example bytes 0x41,0x42 become "41-42",
+            ' so the checks below compare text prefixes.
+            bomText = BitConverter.ToString(bom, 0, bom.Length())
+
+            ' The first matching prefix wins, so a mark has to be tested before any shorter mark
+            ' it starts with.
+            If bomText.StartsWith(oe) Then
+                detected = System.Text.Encoding.UTF8
+            ElseIf bomText.StartsWith(ue) Then
+                detected = System.Text.Encoding.UTF32
+            ElseIf bomText.StartsWith(ube) Then
+                detected = System.Text.Encoding.UTF32
+            ElseIf bomText.StartsWith(be) Then
+                detected = System.Text.Encoding.BigEndianUnicode
+            ElseIf bomText.StartsWith(le) Then
+                detected = System.Text.Encoding.Unicode
+            ElseIf bomText.StartsWith(mf) Then
+                ' Returning Nothing makes RunOperation record the file as an error (149).
+                detected = Nothing
+            ElseIf bomText.StartsWith(de) Then
+                detected = Nothing
+            ElseIf bomText.StartsWith(rf) Then
+                detected = Nothing
+            ElseIf bomText.StartsWith(yp) Then
+                detected = Nothing
+            ElseIf bomText.StartsWith(u) Then
+                detected = Nothing
+            End If
+        End If
+
+        stream.Close()
+        Return detected
+    End Function
+
+    Private Sub StatusLabelClick(ByVal sender As Object, ByVal e As EventArgs)
+        If lbProgress.Cursor = Cursors.Hand Then
+            With frmErrors
+                .ShowDialog(Me)
+            End With
+        End If
+    End Sub
+
+    Private Sub UpdateStatusTooltip(ByVal sender As Object, ByVal e As EventArgs)
+        Dim labelWidth As Integer
+        Dim groupWidth As Integer
+        With Me
+            labelWidth = .lbProgress.Width
+            groupWidth = .GetFolderGroup.Width
+            ' The tooltip carries the full text only when the label runs past the group's width.
+            If labelWidth > groupWidth - .lbProgress.Left Then
+                HelpToolTip.SetToolTip(.lbProgress, .lbProgress.Text)
+            Else
+                HelpToolTip.SetToolTip(.lbProgress, String.Empty)
+            End If
+        End With
+    End Sub
+End Class

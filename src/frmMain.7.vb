@@ -1,0 +1,107 @@
+Partial Public Class frmMain
+    Inherits System.Windows.Forms.Form
+
+    Public Sub UpdateFileCount()
+
+        ' Static keeps the cached count between calls; -1 can never equal a list count, so the
+        ' first call always refreshes.
+        Static _cachedItemCount As Integer = -1
+
+        ' The path label, its colour and the progress bar are reset only when the result count has
+        ' changed.
+        If Not _cachedItemCount = Me.GetResultsList().Items.Count Then
+            _cachedItemCount = Me.GetResultsList().Items.Count
+            Me.GetSearchOptionsGroup().Text = ResourceStrings.GetString(-1204395017) & Format(_cachedItemCount, ResourceStrings.GetString(-1204393199)) & ResourceStrings.GetString(-1204395067)
+            tsslFilePath.Text = String.Empty
+            tsslFilePath.ForeColor = Color.Black
+            Me.GetSearchProgress().Value = 0
+        End If
+
+    End Sub
+    Public Sub UpdateFileExtensionLabel()
+        ' Update Filter List Label
+        If modApp.Settings.IgnoreFilter Then
+            Dim nFileListCount As Integer = modApp.FilePaths.Count
+            Me.tsslFiles.Text = ResourceStrings.GetString(-1204395059) & Format(nFileListCount, ResourceStrings.GetString(-1204393199)) & ResourceStrings.GetString(-1204395043)
+            If nFileListCount = 1 Then
+                ' With exactly one file the label is made singular; TrimEnd removes every trailing
+                ' "s", not just one.
+                Me.tsslFiles.Text = Me.tsslFiles.Text.TrimEnd("s"c)
+            End If
+        ElseIf modApp.Settings.AllowFilter Then
+            Dim nSearchListCount As Integer = modApp.SearchTerms.Count
+            Me.tsslFiles.Text = ResourceStrings.GetString(-1204395980) & Format(nSearchListCount, ResourceStrings.GetString(-1204393199)) & ResourceStrings.GetString(-1204395043)
+            If nSearchListCount = 1 Then
+                Me.tsslFiles.Text = Me.tsslFiles.Text.TrimEnd("s"c)
+            End If
+        Else
+            Me.tsslFiles.Text = ResourceStrings.GetString(-1204396028)
+        End If
+    End Sub
+
+    ' Advanced Properties ToolStripButton Click 
+    Private Sub ShowOptionsDialog2(ByVal sender As Object, ByVal e As EventArgs)
+        Me.Cursor = Cursors.WaitCursor
+
+        ' The tab opened in the dialog depends on the label text set by UpdateFileExtensionLabel.
+        If Me.tsslFiles.Text.Contains(ResourceStrings.GetString(-1204396004)) Then
+            My.Forms.mfAdvancedShow.ToolStripControlButtons.SelectedIndex = 1
+        Else
+            My.Forms.mfAdvancedShow.ToolStripControlButtons.SelectedIndex = 2
+        End If
+
+        ' ShowDialog blocks until the dialog closes, so the cursor is restored only afterwards.
+        My.Forms.mfAdvancedShow.ShowDialog()
+
+        Me.Cursor = Cursors.Default
+    End Sub
+
+
+    ' Set MatchCase Click 
+    Private Sub MatchCaseChanged(ByVal sender As Object, ByVal e As EventArgs)
+        ' The setting is written only when it differs from the check box.
+        If (Not modApp.Settings.MatchCase = Me.OptionCheckBox().Checked) Then
+
+            modApp.Settings.MatchCase = Me.OptionCheckBox().Checked
+        End If
+    End Sub
+
+    Private Sub SelectionOnlyChanged(ByVal sender As Object, ByVal e As EventArgs)
+        If (Not modApp.Settings.SelectionOnly = Me.GetSelectionOnlyCheckBox().Checked) Then
+
+            modApp.Settings.SelectionOnly = Me.GetSelectionOnlyCheckBox().Checked
+        End If
+    End Sub
+
+    Private Sub PostFilterListChanged(ByVal sender As Object, ByVal e As EventArgs)
+        If (Not modApp.Settings.PostFilterList = Me.SecondCheckBox().Checked) Then
+
+            modApp.Settings.PostFilterList = Me.SecondCheckBox().Checked
+        End If
+    End Sub
+
+    Friend NotInheritable Class FileResult
+        Public Mode As SearchMode
+        Public Scope As ScanMode
+        Public IsActive As Boolean = False
+
+        ''' <summary>
+        ''' New results start inactive, with empty rather than Nothing texts.
+        ''' </summary>
+        Public Sub New(ByVal eMode As SearchMode, ByVal eScope As ScanMode)
+            Me.Mode = eMode
+            Me.Scope = eScope
+            Me.IsActive = False
+            Me.FindText = String.Empty
+            Me.ReplaceText = String.Empty
+        End Sub
+        Public FindText As String
+        Public ReplaceText As String
+    End Class
+
+    Public Enum SearchMode
+        Find = 0
+        Replace = 1
+    End Enum
+
+End Class

@@ -1,0 +1,337 @@
+Imports System.IO
+
+''' <summary>
+''' Progress dialog that scans paths and fills the main results list. Scan state is kept in shared
+''' fields because the scan functions and the shown default instance both read it.
+''' </summary>
+Public Class frmScanning
+
+    ' For scanning folders...
+    Friend Shared _isCancelling As Boolean = False
+    Friend Shared _selectedPaths() As String
+    Friend Shared _matchedFiles As List(Of String)
+    Friend Shared _rootPath As String = ""
+    Friend Shared _searchPattern As String = "*.*"
+    Friend Shared _searchOption As SearchOption = SearchOption.AllDirectories
+    Friend Shared _errorLog As String = String.Empty
+    Friend Shared _stopRequested As Boolean = False
+    Friend Shared _cancelPending As Boolean = False
+
+    Friend Sub StartScan(ByVal Fo As String, ByVal Se As String, ByVal Op As SearchOption)
+
+        Try
+            Dim Wa As My.MyProject.MyForms = My.Forms
+
+            Wa.frmMain.Cursor = Cursors.WaitCursor
+            _stopRequested = False
+
+
+            _rootPath = Fo
+            _searchPattern = Se
+            _searchOption = Op
+            ' This worker only sleeps, then its completed handler shows the dialog modally, so
+            ' this call returns first. Its Shown event starts the real scan, so the shared fields
+            ' must be set before this line.
+            Me.bwShowDialog.RunWorkerAsync()
+
+
+        Catch ex As Exception
+            MsgBox("Scanning folders: " & ex.Message, MsgBoxStyle.Critical)
+
+            Exit Sub
+        End Try
+
+    End Sub
+
+    Friend Sub StartScanOfPaths(ByVal Fo() As String)
+
+        Try
+            Dim Wa As My.MyProject.MyForms = My.Forms
+
+            Wa.frmMain.Cursor = Cursors.WaitCursor
+            _stopRequested = False
+
+            _selectedPaths = Fo
+            Me.bwShowDialog.RunWorkerAsync()
+
+
+        Catch ex As Exception
+            MsgBox("Scanning folders: " & ex.Message, MsgBoxStyle.Critical)
+
+            Exit Sub
+        End Try
+
+    End Sub
+
+    Private Shared Function AspFolP(ByRef Fo As String, ByVal Se As String, ByVal Op As SearchOption) As Integer
+
+        Try
+            Application.DoEvents()
+
+            If _stopRequested Then Return AspFolP
+
+            If Op = SearchOption.AllDirectories Then
+                Dim Sd() As String
+                Sd = System.IO.Directory.GetDirectories(Fo, "*.*", SearchOption.TopDirectoryOnly)
+                For Each dfl As String In Sd
+                    AspFolP += AspFolP(dfl, Se, Op)
+                Next
+
+            End If
+
+            ' Top level only, because subfolders were already handled by the recursion above.
+            AspFolP = AspFolP(System.IO.Directory.GetFiles(Fo, Se, SearchOption.TopDirectoryOnly))
+
+
+        Catch ex As Exception
+            ' The error is logged and the partial count is returned, so an unreadable subfolder
+            ' does not stop its sibling folders from being scanned.
+            _errorLog = _errorLog & vbNewLine & "Error searching folder " & ex.Message & vbNewLine
+            Return AspFolP
+        End Try
+
+    End Function
+
+    Private Shared Function AspFolP(ByVal Fo() As String) As Integer
+
+        Try
+            Application.DoEvents()
+
+            If _stopRequested Then Exit Function
+
+            Dim Slud As Boolean = modApp.Settings.IgnoreFilter
+            Dim Sald As Boolean = modApp.Settings.AllowFilter
+            Dim Sf As Integer = 0
+
+
+            Dim Sl As Boolean
+
+            Dim Sa As Integer
+            Dim Sf2 As String
+
+
+            For Each Sf2 In Fo
+
+                Application.DoEvents()
+
+                If _stopRequested Then Exit Function
+
+                If Directory.Exists(Sf2) Then
+                    ' A folder in the list is expanded with every file in every subfolder,
+                    ' whatever the search pattern.
+                    AspFolP += AspFolP(Sf2, "*.*", SearchOption.AllDirectories) - 1
+                    GoTo Sn
+                End If
+
+                If Not _isCancelling Then
+
+                    If Slud Then
+
+                        Sl = False
+                        ' The path is lowercased before matching, so list entries only match if
+                        ' they are lowercase. Every skipped file is counted in Sf.
+                        For Sa = 0 To modApp.FilePaths.Count - 1
+
+                            ' Last folder in name?
+                            ' End With \ so we don't end up with FolderXXX when we're searching for a folder named just Folder.
+                            If Sf2.ToLower.EndsWith("\" & modApp.FilePaths.Item(Sa)) Then
+                                Sl = True
+
+                                Sf += 1
+                            End If
+
+                        Next
+
+                        If Sl Then
+                            GoTo Sn
+                        End If
+
+                    Else
+
+                        ' The allow list is only checked when the ignore filter is off. A file is
+                        ' kept only if it ends with one of the terms.
+                        If Sald Then
+                            Sl = True
+
+                            For Sa = 0 To modApp.SearchTerms.Count - 1
+
+                                ' Last folder in name?
+                                ' End With \ so we don't end up with FolderXXX when we're searching for a folder named just Folder.
+                                If Sf2.ToLower.EndsWith("\" & modApp.SearchTerms.Item(Sa)) Then
+                                    Sl = False
+                                End If
+
+                            Next
+
+                            If Sl Then
+                                Sf += 1
+                                GoTo Sn
+                            End If
+                        End If
+                    End If
+                End If
+
+                ' All ignore and allow conditions were false, so we can add the file.
+                _matchedFiles.Add(Sf2)
+                AspFolP += 1
+
+Sn:
+            Next
+
+            ' This line is not reached when a stop request leaves the loop early, so those skip
+            ' counts are lost.
+            modApp.MatchCount += Sf
+
+
+        Catch ex As Exception
+            _errorLog = _errorLog & vbNewLine & "Error adding folder to list: " & ex.Message & vbNewLine
+
+            Exit Function
+
+        End Try
+
+    End Function
+
+    Private Sub frmScanning_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+
+    End Sub
+
+    Private Sub frmScanning_Shown(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Shown
+
+        _stopRequested = False
+
+        Me.lnkCancel.Visible = True
+        Me.lblMsg.Text = "Scanning folders..."
+        _errorLog = String.Empty
+
+        _matchedFiles = New List(Of String)
+        Me.bwAddPaths.RunWorkerAsync()
+
+    End Sub
+
+    Private Sub lnkCancel_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkCancel.LinkClicked
+
+        ' When the scan worker is idle, the file list is being built on the UI thread, so the stop
+        ' request goes through the flag checked in that loop.
+        Dim Bu As Boolean = Me.bwAddPaths.IsBusy
+
+        If Not Bu Then
+            _cancelPending = True
+            Exit Sub
+
+        End If
+
+        _stopRequested = True
+
+    End Sub
+
+    Private Sub bwAddPaths_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles bwAddPaths.DoWork
+
+        ' A non-empty root path selects folder mode. It is reset in the completed handler so that
+        ' a later StartScanOfPaths call takes the path-list branch.
+        If _rootPath <> String.Empty Then
+            AspFolP(_rootPath, _searchPattern, _searchOption)
+        Else
+            AspFolP(_selectedPaths)
+        End If
+
+    End Sub
+
+    Private Sub bwAddPaths_RunWorkerCompleted(ByVal sender As System.Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bwAddPaths.RunWorkerCompleted
+
+        ' Remember the existing error text length so the caret lands on the first new error.
+        Dim Ta As Integer = My.Forms.frmErrors.TxtErrors.Text.Length
+        Dim iArg As frmMain.FileResult
+        Dim li As ListViewItem
+
+
+        Try
+            ' Cleared here so only clicks made while the list is being built stop it.
+            _cancelPending = False
+            Me.lblMsg.Text = "Creating file list..."
+            System.Windows.Forms.Application.DoEvents()
+
+            My.Forms.frmMain.GetResultsList().BeginUpdate()
+
+            For Each Af As String In _matchedFiles
+                Try
+                    ' Exit Sub still runs the Finally block, which closes the dialog and resets
+                    ' state.
+                    If _cancelPending Then Exit Sub
+
+                    ' The size limit is applied here, not during the scan. A missing file throws
+                    ' and is logged by the inner Catch.
+                    If modApp.Settings.IgnoreLargeFiles AndAlso New System.IO.FileInfo(Af).Length > modApp.Settings.LargeFileSize Then Continue For
+
+                    iArg = New frmMain.FileResult(frmMain.SearchMode.Find, frmMain.ScanMode.None)
+                    iArg.FindText = Af
+
+                    li = New ListViewItem(Path.GetFileName(Af))
+                    li.Tag = iArg
+                    li.SubItems.Add(String.Empty)
+                    li.SubItems.Add(Path.GetFullPath(Af))
+
+
+                    My.Forms.frmMain.GetResultsList().Items.Add(li)
+
+                    ' Lets Stop clicks be handled while this loop runs on the UI thread.
+                    System.Windows.Forms.Application.DoEvents()
+
+                Catch ex As Exception
+                    _errorLog = _errorLog & "Error adding file: " & Af & ", " & ex.Message & vbNewLine
+                End Try
+
+            Next
+
+        Catch ex As Exception
+            _errorLog = _errorLog & vbNewLine & ex.Message & vbNewLine
+            Exit Sub
+
+        Finally
+            _isCancelling = False
+            My.Forms.frmMain.GetResultsList().EndUpdate()
+            My.Forms.frmMain.UpdateFileCount()
+            _rootPath = String.Empty
+            _selectedPaths = Nothing
+            _matchedFiles.Clear()
+
+            If _errorLog <> String.Empty Then
+                Me.lblMsg.Text = "Folder scanning reported these errors.  See below for details."
+                With My.Forms.frmErrors
+                    With .TxtErrors
+                        .Text = .Text & _errorLog
+                    End With
+
+                    .TxtErrors.SelectionStart = Ta
+
+                    .ShowDialog(Me.Owner)
+                End With
+
+                _errorLog = String.Empty
+            End If
+
+            My.Forms.frmMain.Cursor = Cursors.Default
+
+            Me.Close()
+        End Try
+
+    End Sub
+
+    Private Shared Sub bwShowDialog_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles bwShowDialog.DoWork
+
+        System.Threading.Thread.Sleep(100)
+
+    End Sub
+
+    Private Shared Sub bwShowDialog_RunWorkerCompleted(ByVal sender As System.Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bwShowDialog.RunWorkerCompleted
+
+        If My.Forms.frmAddFolder.Visible Then
+            ' The owner is chosen so the dialog centres over the add-folder form when it is open.
+            My.Forms.frmScanning.ShowDialog(My.Forms.frmAddFolder)
+        Else
+            My.Forms.frmScanning.ShowDialog(My.Forms.frmMain)
+        End If
+
+    End Sub
+
+End Class
