@@ -1,4 +1,4 @@
-Friend Module StringTableLoader
+Friend Module ResourceStrings
     Private binReader As IO.BinaryReader
     Private abtValues() As Byte
     Private wOffset As Int16
@@ -9,4 +9,17 @@ Friend Module StringTableLoader
     ''' Capacity 426 only presizes the table; more entries still fit.
     ''' </summary>
     Private ReadOnly dtMSPaint As New Dictionary(Of Integer, String)(426)
+
+    ''' <summary>
+    ''' The text stored under the id, or String.Empty for an id that is not in the table.
+    ''' </summary>
+    Friend Function GetString(ByVal id As Integer) As String
+        Dim value As String = Nothing
+        If dtMSPaint.TryGetValue(id, value) Then Return value
+        Return String.Empty
+    End Function
+
+    Friend Function aw(ByVal id As Integer) As String
+        Return GetString(id)
+    End Function
 End Module

@@ -73,11 +73,11 @@ Public Class frmErrors
         ' Error text enables the main window's error button; empty text disables it and resets the
         ' link label.
         If Me.TxtErrors.Text <> String.Empty Then
-            If oMain.GetViewErrorsSplitButton.Enabled = False Then oMain.GetViewErrorsSplitButton.Enabled = True
+            If oMain.ViewErrorsSplitButton.Enabled = False Then oMain.ViewErrorsSplitButton.Enabled = True
         Else
-            If oMain.GetViewErrorsSplitButton.Enabled = True Then oMain.GetViewErrorsSplitButton.Enabled = False
-            If oMain.lblGoToHref.Cursor = Cursors.Hand Then oMain.lblGoToHref.Cursor = Cursors.Default
-            If oMain.lblGoToHref.ForeColor <> Color.Black Then oMain.lblGoToHref.ForeColor = Color.Black
+            If oMain.ViewErrorsSplitButton.Enabled = True Then oMain.ViewErrorsSplitButton.Enabled = False
+            If oMain.HelpLabel.Cursor = Cursors.Hand Then oMain.HelpLabel.Cursor = Cursors.Default
+            If oMain.HelpLabel.ForeColor <> Color.Black Then oMain.HelpLabel.ForeColor = Color.Black
         End If
         oMain = Nothing
     End Sub

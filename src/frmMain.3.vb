@@ -9,15 +9,11 @@ Partial Public Class frmMain
     ''' change these controls as well as this form.
     ''' </summary>
     Friend WithEvents _menuStrip As System.Windows.Forms.MenuStrip
-    Friend WithEvents _fileMenu As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents _exitMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents _viewMenu As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents _centerScreenMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents _aboutMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents _filesGroupBox As System.Windows.Forms.GroupBox
     Friend WithEvents _filesToolStrip As System.Windows.Forms.ToolStrip
     Friend WithEvents _filesListView As System.Windows.Forms.ListView
-    Friend WithEvents _nameColumnHeader As System.Windows.Forms.ColumnHeader
     Friend WithEvents _modeGroupBox As System.Windows.Forms.GroupBox
     Friend WithEvents _replaceLabel As System.Windows.Forms.Label
     Friend WithEvents _replaceTextBox As System.Windows.Forms.TextBox
@@ -26,7 +22,6 @@ Partial Public Class frmMain
     Friend WithEvents _processGroupBox As System.Windows.Forms.GroupBox
     Friend WithEvents _findButton As System.Windows.Forms.Button
     Friend WithEvents _progressBar As System.Windows.Forms.ProgressBar
-    Friend WithEvents _statusLabel As System.Windows.Forms.Label
     Friend WithEvents _filesContextMenu As System.Windows.Forms.ContextMenuStrip
     Friend WithEvents _openSeparator As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents _removeMenuItem As System.Windows.Forms.ToolStripMenuItem

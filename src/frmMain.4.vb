@@ -150,7 +150,7 @@ Partial Public Class frmMain
         IconList.Images.Add(Icons.ToolImage)
 
         'Set the picture image from the application icon.
-        frmAbout.picIcon.Image = Icons.AppIcon.ToBitmap
+        frmAbout.picBox.Image = Icons.AppIcon.ToBitmap
 
         'Load the settings.
         Try
@@ -174,13 +174,13 @@ Partial Public Class frmMain
         SearchTerms = XmlSettings.GetItemsNotIn(Settings.AllowFilterItems, Settings.AllowFilterItemsDisabled)
 
         'Restore the find and replace text.
-        txtFindText.Text = Settings.FindText
+        SearchTextBox.Text = Settings.FindText
         FolderTextBox.Text = Settings.ReplaceText
 
         'Add folder textboxes
-        frmAddFolder.txtLocation.Text = Settings.AddFolderLocation
-        frmAddFolder.txtFilePattern.Text = Settings.AddFolderFilePattern
-        frmAddFolder.cbSubfolders.Checked = Settings.AddFolderSubFolders
+        frmAddFolder.FolderTextBox.Text = Settings.AddFolderLocation
+        frmAddFolder.FilePatternTextBox.Text = Settings.AddFolderFilePattern
+        frmAddFolder.IncludeSubfoldersCheckBox.Checked = Settings.AddFolderSubFolders
         OptionCheckBox.Checked = Settings.MatchCase
         SelectionOnlyCheckBox.Checked = Settings.SelectionOnly
         SecondCheckBox.Checked = Settings.PostFilterList
@@ -233,7 +233,7 @@ Partial Public Class frmMain
 
         'Check for updates online.
         If Settings.CheckForUpdates Then
-            frmUpdate.CheckUpdates(False)
+            frmUpdater.CheckUpdates(False)
         End If
     End Sub
 End Class

@@ -8,24 +8,24 @@ Partial Public Class frmMain
     Private Sub CopyFileName(ByVal sender As System.Object, ByVal e As System.EventArgs)
         ' This only acts on exactly one selected item. With none or several selected, the
         ' clipboard is left unchanged.
-        If GetResultsList().SelectedItems.Count = 1 Then
+        If ResultsList.SelectedItems.Count = 1 Then
             Dim clipboard As Microsoft.VisualBasic.MyServices.ClipboardProxy = My.Computer.Clipboard
-            clipboard.SetText(GetResultsList().SelectedItems(0).Text)
+            clipboard.SetText(ResultsList.SelectedItems(0).Text)
         End If
     End Sub
 
     Private Sub CopyFilePath(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If GetResultsList().SelectedItems.Count = 1 Then
+        If ResultsList.SelectedItems.Count = 1 Then
             Dim clipboard As Microsoft.VisualBasic.MyServices.ClipboardProxy = My.Computer.Clipboard
             ' The tag's FindText is copied, the same value that is opened as a file path below.
-            clipboard.SetText(CType(GetResultsList().SelectedItems(0).Tag, FileResult).FindText)
+            clipboard.SetText(CType(ResultsList.SelectedItems(0).Tag, FileResult).FindText)
         End If
     End Sub
 
     Private Sub ShowItemDetails(ByVal sender As System.Object, ByVal e As System.EventArgs)
         ' Needs at least one selected item. This line runs outside the Try, so an empty selection
         ' is not caught by the handler below.
-        Dim itemTag As FileResult = CType(GetResultsList().SelectedItems(0).Tag, FileResult)
+        Dim itemTag As FileResult = CType(ResultsList.SelectedItems(0).Tag, FileResult)
         Dim frmItemDet As frmItemDetails
 
         ' An empty ReplaceText means there are no details to show, so a message box appears
@@ -38,7 +38,7 @@ Partial Public Class frmMain
                 ' My.Forms gives the shared default instance, so every call reuses one window. Its
                 ' text is cleared first so earlier details are not kept.
                 frmItemDet = My.Forms.frmItemDetails
-                frmItemDet.Text = IO.Path.GetFileName(GetResultsList().SelectedItems(0).Text)
+                frmItemDet.Text = IO.Path.GetFileName(ResultsList.SelectedItems(0).Text)
                 frmItemDet.TxtDetails.Text = String.Empty
                 ' Headers are added only when IsActive is False. Otherwise the details text
                 ' appears on its own.
@@ -86,7 +86,7 @@ Partial Public Class frmMain
         Try
             ' The path is passed on its own, so Windows opens the file with its associated
             ' program. A missing file or missing association ends in the error message.
-            Process.Start(CType(GetResultsList().SelectedItems(0).Tag, FileResult).FindText)
+            Process.Start(CType(ResultsList.SelectedItems(0).Tag, FileResult).FindText)
         Catch ex As Exception
             MsgBox(My.Resources.failedToOpenDiskError & ex.Message, MsgBoxStyle.Critical)
         End Try
@@ -95,7 +95,7 @@ Partial Public Class frmMain
     Private Sub LaunchEditor(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Try
             ' Quotes keep a path with spaces as one argument to Notepad.
-            Process.Start("Notepad.exe", """" & CType(GetResultsList().SelectedItems(0).Tag, FileResult).FindText & """")
+            Process.Start("Notepad.exe", """" & CType(ResultsList.SelectedItems(0).Tag, FileResult).FindText & """")
         Catch ex As Exception
             MsgBox(My.Resources.failedToScanFile & ex.Message)
         End Try
@@ -103,7 +103,7 @@ Partial Public Class frmMain
 
     Private Sub LaunchViewer(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Try
-            Process.Start("Notepad.exe", """" & CType(GetResultsList().SelectedItems(0).Tag, FileResult).FindText & """")
+            Process.Start("Notepad.exe", """" & CType(ResultsList.SelectedItems(0).Tag, FileResult).FindText & """")
         Catch ex As Exception
             MsgBox(My.Resources.failedToScanFile & ex.Message)
         End Try
@@ -111,7 +111,7 @@ Partial Public Class frmMain
 
     Private Sub LaunchExplorer(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Try
-            Process.Start("Notepad.exe", """" & CType(GetResultsList().SelectedItems(0).Tag, FileResult).FindText & """")
+            Process.Start("Notepad.exe", """" & CType(ResultsList.SelectedItems(0).Tag, FileResult).FindText & """")
         Catch ex As Exception
             MsgBox(My.Resources.failedToScanFile & ex.Message)
         End Try

@@ -6,6 +6,72 @@ Imports System.IO.Path
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
 
+#Region "RunOperation texts"
+    ' Messages before a run.
+    Private Const c9 As String = "Type the text to find first."
+    Private Const c10 As String = "The list holds no files. Add files or a folder first."
+    Private Const c11 As String = "Only selected files are processed, but no file is selected."
+    Private Const c12 As String = "The find text and the replace text are the same."
+    ' The replace question is c15 & c16 & count & c17 or c18; the find question c21 & count & c17 or c18.
+    Private Const c15 As String = "Replacing changes the files and cannot be undone."
+    Private Const c16 As String = vbNewLine & "Replace the text in "
+    Private Const c17 As String = " selected file(s)?"
+    Private Const c18 As String = " file(s) of the list?"
+    Private Const c20 As String = "Replace"
+    Private Const c21 As String = "Find the text in "
+    ' Button captions; c23 is also the find question's title.
+    Private Const c22 As String = "Replace"
+    Private Const c23 As String = "Find Files"
+    Private Const c24 As String = "Stop"
+    ' Large-file error: c25 & bytes & c27 & KB & c83 & MB & c84.
+    Private Const c25 As String = "The file is larger than the limit of "
+    Private Const c26 As String = "#,##0"
+    Private Const c27 As String = " bytes ("
+    Private Const c28 As String = "#,##0.00"
+    Private Const c83 As String = " KB, "
+    Private Const c84 As String = " MB)."
+    ' Status texts during a run.
+    Private Const c29 As String = "Processing "
+    Private Const c51 As String = "Skipping the files that are not selected..."
+    Private Const c52 As String = "0"
+    Private Const c94 As String = "Resetting the results..."
+    ' Splits the file content into lines and ends each reported position.
+    Private Const c60 As String = vbLf
+    ' Error lines: c75 & path & ec & message.
+    Private Const c75 As String = "Error in "
+    Private Const ec As String = ": "
+    Private Const c82 As String = "The byte-order mark names an encoding that is not supported."
+    ' Summary: c85 or c86 & count & c87 or c88, then c89 & errors & c90.
+    Private Const c85 As String = "Stopped: "
+    Private Const c86 As String = "Done: "
+    Private Const c87 As String = " file(s) found"
+    Private Const c88 As String = " file(s) replaced"
+    Private Const c89 As String = ", "
+    Private Const c90 As String = " error(s)"
+    Private Const c91 As String = "Errors"
+    Private Const c93 As String = " finished"
+    ' A carriage return or line feed in the texts switches to the whole-content offset scan.
+    Private Const oh As String = vbCr
+    Private Const oa As String = vbLf
+    ' Result lines: mdrd & hex & cc & decimal for an offset, mdrl & line & mde & column for a line.
+    Private Const mdrd As String = "Offset 0x"
+    Private Const cc As String = " = "
+    Private Const mdrl As String = "Line "
+    Private Const mde As String = ", column "
+    ' Byte-order marks as BitConverter text.
+    Private Const oe As String = "EF-BB-BF"
+    Private Const ue As String = "FF-FE-00-00"
+    Private Const ube As String = "00-00-FE-FF"
+    Private Const be As String = "FE-FF"
+    Private Const le As String = "FF-FE"
+    ' Refused marks: UTF-7, UTF-1, UTF-EBCDIC, SCSU and BOCU-1.
+    Private Const mf As String = "2B-2F-76"
+    Private Const de As String = "F7-64-4C"
+    Private Const rf As String = "DD-73-66-73"
+    Private Const yp As String = "0E-FE-FF"
+    Private Const u As String = "FB-EE-28"
+#End Region
+
     Private Sub RunOperation(ByVal operation As SearchMode)
         With Me
             ' Cleared at the start so a cancel from an earlier run does not stop this one.
@@ -22,45 +88,45 @@ Partial Public Class frmMain
             Dim found As Boolean
             Dim fileEncoding As Encoding ' 1.2.0 Changes
 
-            If frmProcess.Visible Then frmProcess.Close()
-            If GetResultsList.Items.Count = 0 Then
+            If frmItemDetails.Visible Then frmItemDetails.Close()
+            If ResultsList.Items.Count = 0 Then
                 MsgBox(c10, MsgBoxStyle.Exclamation)
                 Exit Sub
             End If
             If Settings.SelectionOnly Then
-                If GetResultsList.SelectedItems.Count = 0 Then
+                If ResultsList.SelectedItems.Count = 0 Then
                     MsgBox(c11, MsgBoxStyle.Exclamation)
                     Exit Sub
                 End If
             End If
-            If tbFind.Text = String.Empty Then
+            If SearchTextBox.Text = String.Empty Then
                 MsgBox(c9, MsgBoxStyle.Exclamation)
-                tbFind.Focus()
+                SearchTextBox.Focus()
             Else
                 Select Case operation
                     Case SearchMode.Replace
                         ' The comparison is exact and case-sensitive, so a replace that differs
                         ' only in case is allowed.
-                        If tbFind.Text = GetFolderTextBox.Text Then
+                        If SearchTextBox.Text = FolderTextBox.Text Then
                             MsgBox(c12, MsgBoxStyle.Exclamation)
-                            GetFolderTextBox.SelectAll()
-                            GetFolderTextBox.Focus()
+                            FolderTextBox.SelectAll()
+                            FolderTextBox.Focus()
                             Exit Sub
                         End If
                         message = c15
                         If Settings.SelectionOnly Then
-                            message = message & c16 & CStr(GetResultsList.SelectedItems.Count) & c17
+                            message = message & c16 & CStr(ResultsList.SelectedItems.Count) & c17
                         Else
-                            message = message & c16 & CStr(GetResultsList.Items.Count) & c18
+                            message = message & c16 & CStr(ResultsList.Items.Count) & c18
                         End If
                         ' DefaultButton2 makes No the default answer for this file-changing step.
                         If MsgBox(message, MsgBoxStyle.YesNo Or MsgBoxStyle.Question Or MsgBoxStyle.DefaultButton2 Or MsgBoxStyle.Critical, c20) = MsgBoxResult.No Then Exit Sub
                     Case SearchMode.Find
 
                         If Settings.SelectionOnly Then
-                            message = c21 & CStr(GetResultsList.SelectedItems.Count) & c17
+                            message = c21 & CStr(ResultsList.SelectedItems.Count) & c17
                         Else
-                            message = c21 & CStr(GetResultsList.Items.Count) & c18
+                            message = c21 & CStr(ResultsList.Items.Count) & c18
                         End If
                         If MsgBox(message, MsgBoxStyle.YesNo Or MsgBoxStyle.Question, c23) = MsgBoxResult.No Then Exit Sub
                 End Select
@@ -68,13 +134,13 @@ Partial Public Class frmMain
                 ' The button of the running operation stays enabled with new text, and the other
                 ' one is disabled.
                 If operation = SearchMode.Find Then
-                    GetBrowseButton.Text = c24
-                    GetBrowseButton.Cursor = Cursors.Default
-                    BrowseButton.Enabled = False
-                Else
                     BrowseButton.Text = c24
                     BrowseButton.Cursor = Cursors.Default
-                    GetBrowseButton.Enabled = False
+                    ReplaceButton.Enabled = False
+                Else
+                    ReplaceButton.Text = c24
+                    ReplaceButton.Cursor = Cursors.Default
+                    BrowseButton.Enabled = False
                 End If
                 Application.DoEvents()
 
@@ -89,46 +155,46 @@ Partial Public Class frmMain
                 foundCount = 0
                 notFoundCount = 0
                 errorCount = 0
-                totalCount = GetResultsList.Items.Count
-                Settings.FindText = tbFind.Text 'holds a copy of the original searched string
-                Settings.ReplaceText = GetFolderTextBox.Text  'holds a copy of the replace string
+                totalCount = ResultsList.Items.Count
+                Settings.FindText = SearchTextBox.Text 'holds a copy of the original searched string
+                Settings.ReplaceText = FolderTextBox.Text  'holds a copy of the replace string
 
-                GetSearchOptionsGroup.Enabled = False
-                bClear.Enabled = False
-                cbRegExMatch.Enabled = False
-                GetMainMenu.Enabled = False ' V1.2.0 changes
+                SearchOptionsGroup.Enabled = False
+                ReplaceGroup.Enabled = False
+                OptionCheckBox.Enabled = False
+                MainMenu.Enabled = False ' V1.2.0 changes
 
                 If Settings.SelectionOnly Then
-                    GetSearchProgress.Maximum = GetResultsList.SelectedItems.Count
+                    SearchProgress.Maximum = ResultsList.SelectedItems.Count
                 Else
-                    GetSearchProgress.Maximum = GetResultsList.Items.Count
+                    SearchProgress.Maximum = ResultsList.Items.Count
                 End If
-                GetResultsList.BeginUpdate()
+                ResultsList.BeginUpdate()
                 matchCount = 0
                 content = String.Empty
                 lines = Nothing
                 result = Nothing
                 ' This can be negative when the replace text is shorter than the find text.
-                lengthDelta = GetFolderTextBox.Text.Length - tbFind.Text.Length
+                lengthDelta = FolderTextBox.Text.Length - SearchTextBox.Text.Length
                 comparison = StringComparison.CurrentCultureIgnoreCase
                 compareMode = CompareMethod.Text
                 ' Both comparison settings are switched together, so the IndexOf searches and the
                 ' VB Replace call agree on case.
                 If OptionCheckBox.Checked Then comparison = StringComparison.CurrentCulture : compareMode = CompareMethod.Binary  'case sensitive
-                lbProgress.Text = c51
+                HelpLabel.Text = c51
                 Application.DoEvents()
-                For Each item In GetResultsList.Items
+                For Each item In ResultsList.Items
 
                     ' DoEvents lets the cancel click be handled between files. The controls that
                     ' could start another run are disabled above.
                     Application.DoEvents()
 
-                    If _buttonsLocked Then Exit For 'cancel was clicked - _buttonsLocked was set to true by the frmProcess Cancel
+                    If _buttonsLocked Then Exit For 'cancel was clicked - _buttonsLocked was set to true by the Stop click in OnActionButtonClick
                     If Settings.SelectionOnly AndAlso Not item.Selected Then
-                        If lbProgress.Text <> c51 Then lbProgress.Text = c51 : Application.DoEvents()
+                        If HelpLabel.Text <> c51 Then HelpLabel.Text = c51 : Application.DoEvents()
                     Else
                         Try
-                            lbProgress.Text = c29 & item.Text
+                            HelpLabel.Text = c29 & item.Text
                             Application.DoEvents()
                             result = CType(item.Tag, FileResult)
                             result.Mode = operation
@@ -172,7 +238,7 @@ Partial Public Class frmMain
 
                             ' A single whole-content check decides found or not found. Files
                             ' without a match skip to NextFile and are never rewritten.
-                            If content.IndexOf(tbFind.Text, 0, comparison) > -1 Then
+                            If content.IndexOf(SearchTextBox.Text, 0, comparison) > -1 Then
                                 found = True
                                 item.ForeColor = Color.Green
                                 item.ImageIndex = 0
@@ -186,10 +252,10 @@ Partial Public Class frmMain
                             ' If either string contains oh or oa, the whole content is scanned as
                             ' one string and hex/decimal offsets are reported. Otherwise the
                             ' content is split on c60 and line/column positions are reported.
-                            If (operation = SearchMode.Find AndAlso (tbFind.Text.Contains(oh) OrElse tbFind.Text.Contains(oa))) OrElse
-                                (operation = SearchMode.Replace AndAlso (tbFind.Text.Contains(oh) OrElse tbFind.Text.Contains(oa) OrElse
-                                GetFolderTextBox.Text.Contains(oh) OrElse GetFolderTextBox.Text.Contains(oa))) Then
-                                result.Scope = ScanMode.TEXT
+                            If (operation = SearchMode.Find AndAlso (SearchTextBox.Text.Contains(oh) OrElse SearchTextBox.Text.Contains(oa))) OrElse
+                                (operation = SearchMode.Replace AndAlso (SearchTextBox.Text.Contains(oh) OrElse SearchTextBox.Text.Contains(oa) OrElse
+                                FolderTextBox.Text.Contains(oh) OrElse FolderTextBox.Text.Contains(oa))) Then
+                                result.Scope = ScanMode.multipleLines
 
                                 matchIndex = 0
                                 searchFrom = 0
@@ -198,10 +264,10 @@ Partial Public Class frmMain
                                     Application.DoEvents()
                                     If _buttonsLocked Then Exit Do
                                     If searchFrom <= contentLength Then
-                                        matchIndex = content.IndexOf(tbFind.Text, searchFrom, comparison)
+                                        matchIndex = content.IndexOf(SearchTextBox.Text, searchFrom, comparison)
                                         If matchIndex = -1 Or matchIndex > contentLength - 1 Then Exit Do
                                         '3-29-2006 code to improve efficiency by jumping past string we know already exists in the file/string
-                                        searchFrom = matchIndex + tbFind.Text.Length
+                                        searchFrom = matchIndex + SearchTextBox.Text.Length
                                         matchCount += 1
                                         Select Case operation
                                             Case SearchMode.Find
@@ -226,16 +292,16 @@ Partial Public Class frmMain
                                     If OptionCheckBox.Checked Then
                                         ' compareMode is already Binary when OptionCheckBox is
                                         ' checked, so both calls compare the same way.
-                                        content = Replace(content, tbFind.Text, GetFolderTextBox.Text, 1, -1, CompareMethod.Binary)
+                                        content = Replace(content, SearchTextBox.Text, FolderTextBox.Text, 1, -1, CompareMethod.Binary)
                                     Else
-                                        content = Replace(content, tbFind.Text, GetFolderTextBox.Text, 1, -1, compareMode)
+                                        content = Replace(content, SearchTextBox.Text, FolderTextBox.Text, 1, -1, compareMode)
                                     End If
                                     ' The file is overwritten with the same encoding it was read
                                     ' with.
                                     My.Computer.FileSystem.WriteAllText(result.FindText, content, False, fileEncoding)
                                 End If
                             Else
-                                result.Scope = ScanMode.None
+                                result.Scope = ScanMode.singleLine
                                 ' StringSplitOptions.None keeps empty lines, so line numbers match
                                 ' the file and Join at 236 puts back the same separators.
                                 lines = content.Split({c60}, StringSplitOptions.None)
@@ -248,13 +314,13 @@ Partial Public Class frmMain
                                         ' This leaves only the line loop; the file loop stops at
                                         ' its next check of _buttonsLocked.
                                         If _buttonsLocked Then Exit For
-                                        linePos = lines(lineIndex).IndexOf(tbFind.Text, lineSearchFrom, comparison)
+                                        linePos = lines(lineIndex).IndexOf(SearchTextBox.Text, lineSearchFrom, comparison)
                                         If linePos = -1 Or linePos > lines(lineIndex).Length - 1 Then Exit Do
                                         matchCount += 1
                                         Select Case operation
                                             Case SearchMode.Find
 
-                                                lineSearchFrom = linePos + tbFind.Text.Length         'code to jump ahead in our search results
+                                                lineSearchFrom = linePos + SearchTextBox.Text.Length         'code to jump ahead in our search results
 
                                             Case SearchMode.Replace
 
@@ -262,9 +328,9 @@ Partial Public Class frmMain
                                                 ' search then resumes after the inserted text, so a
                                                 ' replacement that contains the find text is not
                                                 ' matched again.
-                                                lines(lineIndex) = lines(lineIndex).Remove(linePos, tbFind.Text.Length)
-                                                lines(lineIndex) = lines(lineIndex).Insert(linePos, GetFolderTextBox.Text)
-                                                lineSearchFrom = linePos + GetFolderTextBox.Text.Length
+                                                lines(lineIndex) = lines(lineIndex).Remove(linePos, SearchTextBox.Text.Length)
+                                                lines(lineIndex) = lines(lineIndex).Insert(linePos, FolderTextBox.Text)
+                                                lineSearchFrom = linePos + FolderTextBox.Text.Length
                                         End Select
 
                                         ' Line and column are 1-based. In Replace mode the column
@@ -305,11 +371,11 @@ Partial Public Class frmMain
 ' processed file.
 NextFile:
                         content = String.Empty
-                        GetSearchProgress.PerformStep()
+                        SearchProgress.PerformStep()
                         If Settings.SelectionOnly Then
                             ' In selection mode, Maximum equals the selected count, so the loop
                             ' stops once every selected item is done instead of walking the rest.
-                            If GetSearchProgress.Value = GetSearchProgress.Maximum Then Exit For
+                            If SearchProgress.Value = SearchProgress.Maximum Then Exit For
                         End If
                     End If
 
@@ -317,51 +383,51 @@ NextFile:
 
                 ' Assigning the sorter sorts once by column 1. Clearing it keeps later item
                 ' changes from re-sorting the list.
-                GetResultsList.ListViewItemSorter = New ListViewItemComparer(1, SortOrder.Descending)
-                GetResultsList.ListViewItemSorter = Nothing
-                GetResultsList.EndUpdate()
+                ResultsList.ListViewItemSorter = New ListViewItemComparer(1, SortOrder.Descending)
+                ResultsList.ListViewItemSorter = Nothing
+                ResultsList.EndUpdate()
 
-                If foundCount > 0 Then GetResultsList.EnsureVisible(0)
+                If foundCount > 0 Then ResultsList.EnsureVisible(0)
 
                 _isBusy = False 'we are done replace-ing so we are changing _isBusy back to false
-                GetSearchOptionsGroup.Enabled = True
-                cbRegExMatch.Enabled = True
+                SearchOptionsGroup.Enabled = True
+                OptionCheckBox.Enabled = True
                 ' The text boxes stay read-only while the summary dialogs are shown and are
                 ' released at 307.
-                tbFind.ReadOnly = True
-                GetFolderTextBox.ReadOnly = True
-                GetMainMenu.Enabled = True
+                SearchTextBox.ReadOnly = True
+                FolderTextBox.ReadOnly = True
+                MainMenu.Enabled = True
 
-                GetBrowseButton.Text = c23
-                BrowseButton.Text = c22
+                BrowseButton.Text = c23
+                ReplaceButton.Text = c22
 
                 ' _buttonsLocked still marks a cancelled run here.
-                If _buttonsLocked Then lbProgress.Text = c85 Else lbProgress.Text = c86
+                If _buttonsLocked Then HelpLabel.Text = c85 Else HelpLabel.Text = c86
                 If operation = SearchMode.Find Then
-                    lbProgress.Text &= foundCount & c87
+                    HelpLabel.Text &= foundCount & c87
                 Else
-                    lbProgress.Text &= foundCount & c88
+                    HelpLabel.Text &= foundCount & c88
                 End If
                 If errorCount > 0 Then
-                    lbProgress.Text &= c89 & errorCount & c90
-                    lbProgress.ForeColor = Color.Red
+                    HelpLabel.Text &= c89 & errorCount & c90
+                    HelpLabel.ForeColor = Color.Red
                     ' The Hand cursor is the flag StatusLabelClick checks before reopening the
                     ' error dialog. ResetResults sets it back to Default.
-                    lbProgress.Cursor = Cursors.Hand
-                    MsgBox(lbProgress.Text, MsgBoxStyle.Exclamation, c91)
+                    HelpLabel.Cursor = Cursors.Hand
+                    MsgBox(HelpLabel.Text, MsgBoxStyle.Exclamation, c91)
                     frmErrors.TxtErrors.SelectionStart = errorTextStart
                     frmErrors.ShowDialog(Me)
                 Else
-                    lbProgress.Text &= "."
-                    HelpToolTip.SetToolTip(lbProgress, String.Empty)
-                    MsgBox(lbProgress.Text, MsgBoxStyle.Information, operation.ToString & c93)
+                    HelpLabel.Text &= "."
+                    HelpToolTip.SetToolTip(HelpLabel, String.Empty)
+                    MsgBox(HelpLabel.Text, MsgBoxStyle.Information, operation.ToString & c93)
                 End If
-                bClear.Enabled = True
-                GetResultsList.AllowDrop = True
-                tbFind.ReadOnly = False
-                GetFolderTextBox.ReadOnly = False
-                GetBrowseButton.Enabled = True
+                ReplaceGroup.Enabled = True
+                ResultsList.AllowDrop = True
+                SearchTextBox.ReadOnly = False
+                FolderTextBox.ReadOnly = False
                 BrowseButton.Enabled = True
+                ReplaceButton.Enabled = True
                 GC.Collect()
                 .Cursor = Cursors.Default
             End If
@@ -371,14 +437,14 @@ NextFile:
     Private Sub ResetResults() 'resets the form for a next find or replace job
         With Me
             .Cursor = Cursors.WaitCursor
-            .GetSearchProgress.Value = 0
-            .lbProgress.Text = c94
-            .lbProgress.ForeColor = Color.Black
-            .lbProgress.Cursor = Cursors.Default
-            .lbProgress.Refresh()
+            .SearchProgress.Value = 0
+            .HelpLabel.Text = c94
+            .HelpLabel.ForeColor = Color.Black
+            .HelpLabel.Cursor = Cursors.Default
+            .HelpLabel.Refresh()
             Application.DoEvents()
             Dim result As FileResult
-            For Each item As ListViewItem In .GetResultsList.Items
+            For Each item As ListViewItem In .ResultsList.Items
                 If item.ForeColor <> Color.Black Then item.ForeColor = Color.Black
                 If item.ImageIndex <> -1 Then item.ImageIndex = -1
                 If item.SubItems(1).Text <> String.Empty Then item.SubItems(1).Text = String.Empty
@@ -392,7 +458,7 @@ NextFile:
                 If result.Scope <> ScanMode.None Then result.Scope = ScanMode.None
                 '.1.2.0.0 changes
             Next
-            .lbProgress.Text = String.Empty
+            .HelpLabel.Text = String.Empty
 
             GC.Collect()
             .Cursor = Cursors.Default
@@ -481,7 +547,7 @@ NextFile:
     End Function
 
     Private Sub StatusLabelClick(ByVal sender As Object, ByVal e As EventArgs)
-        If lbProgress.Cursor = Cursors.Hand Then
+        If HelpLabel.Cursor = Cursors.Hand Then
             With frmErrors
                 .ShowDialog(Me)
             End With
@@ -492,13 +558,13 @@ NextFile:
         Dim labelWidth As Integer
         Dim groupWidth As Integer
         With Me
-            labelWidth = .lbProgress.Width
-            groupWidth = .GetFolderGroup.Width
+            labelWidth = .HelpLabel.Width
+            groupWidth = .FolderGroup.Width
             ' The tooltip carries the full text only when the label runs past the group's width.
-            If labelWidth > groupWidth - .lbProgress.Left Then
-                HelpToolTip.SetToolTip(.lbProgress, .lbProgress.Text)
+            If labelWidth > groupWidth - .HelpLabel.Left Then
+                HelpToolTip.SetToolTip(.HelpLabel, .HelpLabel.Text)
             Else
-                HelpToolTip.SetToolTip(.lbProgress, String.Empty)
+                HelpToolTip.SetToolTip(.HelpLabel, String.Empty)
             End If
         End With
     End Sub

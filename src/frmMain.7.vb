@@ -9,12 +9,12 @@ Partial Public Class frmMain
 
         ' The path label, its colour and the progress bar are reset only when the result count has
         ' changed.
-        If Not _cachedItemCount = Me.GetResultsList().Items.Count Then
-            _cachedItemCount = Me.GetResultsList().Items.Count
-            Me.GetSearchOptionsGroup().Text = ResourceStrings.GetString(-1204395017) & Format(_cachedItemCount, ResourceStrings.GetString(-1204393199)) & ResourceStrings.GetString(-1204395067)
-            tsslFilePath.Text = String.Empty
-            tsslFilePath.ForeColor = Color.Black
-            Me.GetSearchProgress().Value = 0
+        If Not _cachedItemCount = Me.ResultsList.Items.Count Then
+            _cachedItemCount = Me.ResultsList.Items.Count
+            Me.SearchOptionsGroup.Text = ResourceStrings.GetString(-1204395017) & Format(_cachedItemCount, ResourceStrings.GetString(-1204393199)) & ResourceStrings.GetString(-1204395067)
+            HelpLabel.Text = String.Empty
+            HelpLabel.ForeColor = Color.Black
+            Me.SearchProgress.Value = 0
         End If
 
     End Sub
@@ -22,20 +22,20 @@ Partial Public Class frmMain
         ' Update Filter List Label
         If modApp.Settings.IgnoreFilter Then
             Dim nFileListCount As Integer = modApp.FilePaths.Count
-            Me.tsslFiles.Text = ResourceStrings.GetString(-1204395059) & Format(nFileListCount, ResourceStrings.GetString(-1204393199)) & ResourceStrings.GetString(-1204395043)
+            Me.StatusLinkLabel.Text = ResourceStrings.GetString(-1204395059) & Format(nFileListCount, ResourceStrings.GetString(-1204393199)) & ResourceStrings.GetString(-1204395043)
             If nFileListCount = 1 Then
                 ' With exactly one file the label is made singular; TrimEnd removes every trailing
                 ' "s", not just one.
-                Me.tsslFiles.Text = Me.tsslFiles.Text.TrimEnd("s"c)
+                Me.StatusLinkLabel.Text = Me.StatusLinkLabel.Text.TrimEnd("s"c)
             End If
         ElseIf modApp.Settings.AllowFilter Then
             Dim nSearchListCount As Integer = modApp.SearchTerms.Count
-            Me.tsslFiles.Text = ResourceStrings.GetString(-1204395980) & Format(nSearchListCount, ResourceStrings.GetString(-1204393199)) & ResourceStrings.GetString(-1204395043)
+            Me.StatusLinkLabel.Text = ResourceStrings.GetString(-1204395980) & Format(nSearchListCount, ResourceStrings.GetString(-1204393199)) & ResourceStrings.GetString(-1204395043)
             If nSearchListCount = 1 Then
-                Me.tsslFiles.Text = Me.tsslFiles.Text.TrimEnd("s"c)
+                Me.StatusLinkLabel.Text = Me.StatusLinkLabel.Text.TrimEnd("s"c)
             End If
         Else
-            Me.tsslFiles.Text = ResourceStrings.GetString(-1204396028)
+            Me.StatusLinkLabel.Text = ResourceStrings.GetString(-1204396028)
         End If
     End Sub
 
@@ -44,14 +44,14 @@ Partial Public Class frmMain
         Me.Cursor = Cursors.WaitCursor
 
         ' The tab opened in the dialog depends on the label text set by UpdateFileExtensionLabel.
-        If Me.tsslFiles.Text.Contains(ResourceStrings.GetString(-1204396004)) Then
-            My.Forms.mfAdvancedShow.ToolStripControlButtons.SelectedIndex = 1
+        If Me.StatusLinkLabel.Text.Contains(ResourceStrings.GetString(-1204396004)) Then
+            My.Forms.frmOptions.TabControl1.SelectedIndex = 1
         Else
-            My.Forms.mfAdvancedShow.ToolStripControlButtons.SelectedIndex = 2
+            My.Forms.frmOptions.TabControl1.SelectedIndex = 2
         End If
 
         ' ShowDialog blocks until the dialog closes, so the cursor is restored only afterwards.
-        My.Forms.mfAdvancedShow.ShowDialog()
+        My.Forms.frmOptions.ShowDialog()
 
         Me.Cursor = Cursors.Default
     End Sub
@@ -60,23 +60,23 @@ Partial Public Class frmMain
     ' Set MatchCase Click 
     Private Sub MatchCaseChanged(ByVal sender As Object, ByVal e As EventArgs)
         ' The setting is written only when it differs from the check box.
-        If (Not modApp.Settings.MatchCase = Me.OptionCheckBox().Checked) Then
+        If (Not modApp.Settings.MatchCase = Me.OptionCheckBox.Checked) Then
 
-            modApp.Settings.MatchCase = Me.OptionCheckBox().Checked
+            modApp.Settings.MatchCase = Me.OptionCheckBox.Checked
         End If
     End Sub
 
     Private Sub SelectionOnlyChanged(ByVal sender As Object, ByVal e As EventArgs)
-        If (Not modApp.Settings.SelectionOnly = Me.GetSelectionOnlyCheckBox().Checked) Then
+        If (Not modApp.Settings.SelectionOnly = Me.SelectionOnlyCheckBox.Checked) Then
 
-            modApp.Settings.SelectionOnly = Me.GetSelectionOnlyCheckBox().Checked
+            modApp.Settings.SelectionOnly = Me.SelectionOnlyCheckBox.Checked
         End If
     End Sub
 
     Private Sub PostFilterListChanged(ByVal sender As Object, ByVal e As EventArgs)
-        If (Not modApp.Settings.PostFilterList = Me.SecondCheckBox().Checked) Then
+        If (Not modApp.Settings.PostFilterList = Me.SecondCheckBox.Checked) Then
 
-            modApp.Settings.PostFilterList = Me.SecondCheckBox().Checked
+            modApp.Settings.PostFilterList = Me.SecondCheckBox.Checked
         End If
     End Sub
 
@@ -102,6 +102,12 @@ Partial Public Class frmMain
     Public Enum SearchMode
         Find = 0
         Replace = 1
+    End Enum
+
+    Public Enum ScanMode
+        None = 0
+        singleLine = 1
+        multipleLines = 2
     End Enum
 
 End Class

@@ -9,7 +9,7 @@ Partial Class frmMain
     Friend WithEvents FifthMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents FirstSeparator As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents OptionCheckBox As System.Windows.Forms.CheckBox
-    Friend WithEvents StatusLabel As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents StatusLabel As System.Windows.Forms.Label
     Friend WithEvents NameColumnHeader As System.Windows.Forms.ColumnHeader
     Friend WithEvents SixthMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents SeventhMenuItem As System.Windows.Forms.ToolStripMenuItem

@@ -107,4 +107,21 @@ Partial Public Class frmMain
         MyBase.Dispose(disposing)
     End Sub
 
+    Private Sub ClearAllItems(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        ResultsList.Items.Clear()
+        UpdateFileCount()
+    End Sub
+
+    Private Sub DeleteSelectedItems(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        ' From the last selected index down, so the indexes still to remove stay valid.
+        For index As Integer = ResultsList.SelectedIndices.Count - 1 To 0 Step -1
+            ResultsList.Items.RemoveAt(ResultsList.SelectedIndices(index))
+        Next
+        UpdateFileCount()
+    End Sub
+
+    Friend Sub AddFolderToSearch(ByVal folder As String, ByVal pattern As String, ByVal scanOption As SearchOption)
+        frmScanning.StartScan(folder, pattern, scanOption)
+    End Sub
+
 End Class

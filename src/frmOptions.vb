@@ -1,4 +1,11 @@
 Public Class frmOptions
+    ' Separator of the stored extension lists, and the texts removed from a typed extension.
+    Private Const ListExtension As String = StringTools.strPathDelimiter
+    Private Const ExtensionPrefix As String = "."
+    Private Const TextFilterHelp As String = "*"
+    Private Const TextFileExtension As String = "The file extension '"
+    Private Const TextFileExtensionExists As String = "' is already in the list."
+
     Private Sub frmOptions_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         ' Populate user interface
         Me.cmbStartupMode.SelectedIndex = Settings.StartPosition
@@ -179,7 +186,7 @@ Public Class frmOptions
                 SearchTerms = XmlSettings.GetItemsNotIn(.AllowFilterItems, .AllowFilterItemsDisabled)
             End With
 
-            frmMain.tipInfo.Active = Settings.InfoTooltips
+            frmMain.HelpToolTip.Active = Settings.InfoTooltips
 
             frmMain.UpdateFileExtensionLabel()
 
@@ -223,7 +230,7 @@ Public Class frmOptions
                     ' chkTooltips_CheckedChanged also does.
                     Me.tipInfo.Active = xmlOptions.InfoTooltips
 
-                    frmMain.tipInfo.Active = xmlOptions.InfoTooltips
+                    frmMain.HelpToolTip.Active = xmlOptions.InfoTooltips
 
                     Me.chkUpdates.Checked = xmlOptions.CheckForUpdates
                 ElseIf selectedTabHandle = Me.tabIgnoreList.Handle Then
@@ -263,7 +270,7 @@ Public Class frmOptions
     ''' </summary>
     Private Sub chkTooltips_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkTooltips.CheckedChanged
         Me.tipInfo.Active = Me.chkTooltips.Checked
-        frmMain.tipInfo.Active = Me.chkTooltips.Checked
+        frmMain.HelpToolTip.Active = Me.chkTooltips.Checked
     End Sub
 
     ''' <summary>
@@ -616,7 +623,7 @@ Public Class frmOptions
     End Sub
 
     Private Sub lblCheckUpdate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblCheckUpdate.Click
-        frmUpdate.CheckUpdates(True)
+        frmUpdater.CheckUpdates(True)
     End Sub
 
 #Region "Set default buttons on tab change"

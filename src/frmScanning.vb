@@ -251,7 +251,7 @@ Sn:
             Me.lblMsg.Text = "Creating file list..."
             System.Windows.Forms.Application.DoEvents()
 
-            My.Forms.frmMain.GetResultsList().BeginUpdate()
+            My.Forms.frmMain.ResultsList.BeginUpdate()
 
             For Each Af As String In _matchedFiles
                 Try
@@ -272,7 +272,7 @@ Sn:
                     li.SubItems.Add(Path.GetFullPath(Af))
 
 
-                    My.Forms.frmMain.GetResultsList().Items.Add(li)
+                    My.Forms.frmMain.ResultsList.Items.Add(li)
 
                     ' Lets Stop clicks be handled while this loop runs on the UI thread.
                     System.Windows.Forms.Application.DoEvents()
@@ -289,7 +289,7 @@ Sn:
 
         Finally
             _isCancelling = False
-            My.Forms.frmMain.GetResultsList().EndUpdate()
+            My.Forms.frmMain.ResultsList.EndUpdate()
             My.Forms.frmMain.UpdateFileCount()
             _rootPath = String.Empty
             _selectedPaths = Nothing

@@ -47,7 +47,7 @@ Public Class frmUpdater
     Public Sub CheckUpdates(Optional ByVal bUserAction As Boolean = False)
         UserAction = bUserAction
         If Not UpdateWorker.IsBusy Then
-            With My.Forms.frmMain.lblCheckUpdates
+            With My.Forms.frmOptions.lblCheckUpdate
                 .Enabled = False
                 .Text = ResourceStrings.aw(-1204396183)
             End With
@@ -285,7 +285,7 @@ Public Class frmUpdater
                 MsgBox(ResourceStrings.aw(-1204399553), MsgBoxStyle.Information)
             End If
         End If
-        With My.Forms.frmMain.lblCheckUpdates
+        With My.Forms.frmOptions.lblCheckUpdate
             .Text = ResourceStrings.aw(-1204395865)
             .Enabled = True
         End With

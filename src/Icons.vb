@@ -1,0 +1,70 @@
+Namespace Global
+
+    ''' <summary>
+    ''' Placeholder for the program's missing art: every image is a blank 16 x 16 bitmap made in code.
+    ''' </summary>
+    Friend Module Icons
+
+        Private Function Blank() As Bitmap
+            Return New Bitmap(16, 16)
+        End Function
+
+        Friend Function AppIcon() As Icon
+            Return Icon.FromHandle(Blank().GetHicon())
+        End Function
+
+        Friend Function ToolBitmap() As Image
+            Return Blank()
+        End Function
+
+        Friend Function ToolImage() As Image
+            Return Blank()
+        End Function
+
+        Friend Function b_findfolder() As Image
+            Return Blank()
+        End Function
+
+        Friend Function AddFileExtension() As Image
+            Return Blank()
+        End Function
+
+        Friend Function RemoveFileExtension() As Image
+            Return Blank()
+        End Function
+
+        Friend Function y() As Image
+            Return Blank()
+        End Function
+
+        Friend Function ac() As Image
+            Return Blank()
+        End Function
+
+        Friend Function oy() As Image
+            Return Blank()
+        End Function
+
+        Friend Function ab() As Image
+            Return Blank()
+        End Function
+
+        Friend Function af() As Image
+            Return Blank()
+        End Function
+
+        Friend Function aa() As Image
+            Return Blank()
+        End Function
+
+        Friend Function z() As Image
+            Return Blank()
+        End Function
+
+        Friend Function ad() As Image
+            Return Blank()
+        End Function
+
+    End Module
+
+End Namespace

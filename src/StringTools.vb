@@ -1,0 +1,6 @@
+Friend Module StringTools
+    ''' <summary>
+    ''' Separates the entries of a stored extension list, for example "exe:dll:mp3".
+    ''' </summary>
+    Friend Const strPathDelimiter As String = ":"
+End Module
