@@ -5,12 +5,16 @@ Namespace Global
     ''' </summary>
     Friend Module Icons
 
+        ' The icon is made from this bitmap's handle, so both are kept for the whole run.
+        Private ReadOnly _appBitmap As New Bitmap(16, 16)
+        Private ReadOnly _appIcon As Icon = Icon.FromHandle(_appBitmap.GetHicon())
+
         Private Function Blank() As Bitmap
             Return New Bitmap(16, 16)
         End Function
 
         Friend Function AppIcon() As Icon
-            Return Icon.FromHandle(Blank().GetHicon())
+            Return _appIcon
         End Function
 
         Friend Function ToolBitmap() As Image

@@ -48,10 +48,10 @@ Public Class XmlSettings
 	Private _InfoTooltips As Boolean = True
 	Private _CheckForUpdates As Boolean = True
 	Private _IgnoreFilter As Boolean = True
-	Private _IgnoreFilterItems As String = ".exe, .dll, .mp3"
+	Private _IgnoreFilterItems As String = "exe:dll:mp3"
 	Private _IgnoreFilterItemsDisabled As String = String.Empty
 	Private _AllowFilter As Boolean = False
-	Private _AllowFilterItems As String = ".cs, .vb, .xml"
+	Private _AllowFilterItems As String = "cs:vb:xml"
 	Private _AllowFilterItemsDisabled As String = String.Empty
 	Private _FindText As String = String.Empty
 	Private _ReplaceText As String = String.Empty

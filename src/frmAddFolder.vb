@@ -42,8 +42,8 @@ Public Class frmAddFolder
         Else
             If modApp.Settings.IgnoreFilter Then
                 For Each lIgnored As String In modApp.FilePaths
-                    If Me.FilePatternTextBox.Text.ToLower.EndsWith("" + lIgnored) Then
-                        MsgBox("", MsgBoxStyle.Exclamation, "Check Folder")
+                    If Me.FilePatternTextBox.Text.ToLower.EndsWith("." + lIgnored) Then
+                        MsgBox("The extension of the file pattern is in the list of ignored extensions - Try again", MsgBoxStyle.Exclamation, "Check Folder")
                         Me.FilePatternTextBox.SelectAll()
                         Me.FilePatternTextBox.Focus()
                         Exit Sub
@@ -51,13 +51,13 @@ Public Class frmAddFolder
                 Next
             Else
                 If modApp.Settings.AllowFilter Then
-                    If Me.FilePatternTextBox.Text.Contains("") AndAlso Not Me.FilePatternTextBox.Text.Substring(Me.FilePatternTextBox.Text.LastIndexOf("")).Contains("") Then
+                    If Me.FilePatternTextBox.Text.Contains(".") AndAlso Not Me.FilePatternTextBox.Text.Substring(Me.FilePatternTextBox.Text.LastIndexOf(".")).Contains("*") Then
                         Dim lFound As Boolean = False
                         For Each lTerm As String In modApp.SearchTerms
-                            If Me.FilePatternTextBox.Text.ToLower.EndsWith("" + lTerm) Then lFound = True
+                            If Me.FilePatternTextBox.Text.ToLower.EndsWith("." + lTerm) Then lFound = True
                         Next
                         If Not lFound Then
-                            MsgBox("", MsgBoxStyle.Exclamation, "Check Folder")
+                            MsgBox("The extension of the file pattern is not in the list of allowed extensions - Try again", MsgBoxStyle.Exclamation, "Check Folder")
                             Me.FilePatternTextBox.SelectAll()
                             Me.FilePatternTextBox.Focus()
                             Exit Sub

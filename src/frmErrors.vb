@@ -55,7 +55,9 @@ Public Class frmErrors
     End Sub
 
     Private Sub frmErrors_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        ' Hiding keeps this instance and its text for the next Show.
+        ' Hiding keeps this instance and its text for the next Show. A modal window is kept by
+        ' ShowDialog itself, and cancelling its close would leave its owner disabled under Mono.
+        If Me.Modal Then Exit Sub
         e.Cancel = True
         Me.Hide()
     End Sub

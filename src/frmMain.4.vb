@@ -114,9 +114,9 @@ Partial Public Class frmMain
                                 'Store the new filter list.
                                 Dim nNewFilterList As String = String.Empty
                                 For Each sFilterItem As String In nFilterList
-                                    ' Each entry gets a "; " suffix, so *.bak and *.tmp give
-                                    ' "*.bak; *.tmp; ".
-                                    nNewFilterList += sFilterItem & "; "
+                                    ' Each entry gets the list delimiter as suffix, so bak and tmp
+                                    ' give "bak:tmp:", and the Trim below drops the last one.
+                                    nNewFilterList += sFilterItem & StringTools.strPathDelimiter
                                 Next
                                 ' Clearing the disabled list makes every merged filter start out
                                 ' enabled.

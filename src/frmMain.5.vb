@@ -5,7 +5,7 @@ Partial Public Class frmMain
 
 #Region "ListView control"
 
-    Private Sub CopyFileName(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CopyFileName(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CopyFileNameMenuItem.Click
         ' This only acts on exactly one selected item. With none or several selected, the
         ' clipboard is left unchanged.
         If ResultsList.SelectedItems.Count = 1 Then
@@ -14,7 +14,7 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    Private Sub CopyFilePath(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CopyFilePath(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CopyFilePathMenuItem.Click
         If ResultsList.SelectedItems.Count = 1 Then
             Dim clipboard As Microsoft.VisualBasic.MyServices.ClipboardProxy = My.Computer.Clipboard
             ' The tag's FindText is copied, the same value that is opened as a file path below.
@@ -22,7 +22,13 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    Private Sub ShowItemDetails(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CopyFolderPath(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CopyPathMenuItem.Click
+        If ResultsList.SelectedItems.Count = 1 Then
+            My.Computer.Clipboard.SetText(Path.GetDirectoryName(CType(ResultsList.SelectedItems(0).Tag, FileResult).FindText))
+        End If
+    End Sub
+
+    Private Sub ShowItemDetails(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FourteenthMenuItem.Click
         ' Needs at least one selected item. This line runs outside the Try, so an empty selection
         ' is not caught by the handler below.
         Dim itemTag As FileResult = CType(ResultsList.SelectedItems(0).Tag, FileResult)
@@ -92,7 +98,7 @@ Partial Public Class frmMain
         End Try
     End Sub
 
-    Private Sub LaunchEditor(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub LaunchEditor(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ThirteenthMenuItem.Click, EighthMenuItem.Click
         Try
             ' Quotes keep a path with spaces as one argument to Notepad.
             Process.Start("Notepad.exe", """" & CType(ResultsList.SelectedItems(0).Tag, FileResult).FindText & """")
@@ -117,31 +123,66 @@ Partial Public Class frmMain
         End Try
     End Sub
 
-    Private Sub StartFind(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnResultsListDoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ResultsList.DoubleClick
+        Select Case Settings.DefaultClickAction
+            Case XmlSettings.FileListAction.ShowDetails
+                ShowItemDetails(sender, e)
+            Case XmlSettings.FileListAction.OpenFile
+                OpenSelectedFile(sender, e)
+            Case XmlSettings.FileListAction.OpenFileLocation
+                LaunchExplorer(sender, e)
+            Case XmlSettings.FileListAction.OpenWithNotepad
+                LaunchEditor(sender, e)
+            Case XmlSettings.FileListAction.OpenWithWordpad
+                LaunchViewer(sender, e)
+        End Select
+    End Sub
+
+    Private Sub OnResultsListDragEnter(ByVal sender As System.Object, ByVal e As DragEventArgs) Handles ResultsList.DragEnter
+        If e.Data.GetDataPresent(DataFormats.FileDrop) Then e.Effect = DragDropEffects.Copy
+    End Sub
+
+    Private Sub OnResultsListDragDrop(ByVal sender As System.Object, ByVal e As DragEventArgs) Handles ResultsList.DragDrop
+        frmScanning.StartScanOfPaths(CType(e.Data.GetData(DataFormats.FileDrop), String()))
+    End Sub
+
+    Private Sub SelectAllFiles(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SelectAllMenuItem.Click, NinthMenuItem.Click
+        For Each item As ListViewItem In ResultsList.Items
+            item.Selected = True
+        Next
+    End Sub
+
+    Private Sub InvertSelection(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SelectNoneMenuItem.Click, TenthMenuItem.Click
+        For Each item As ListViewItem In ResultsList.Items
+            item.Selected = Not item.Selected
+        Next
+    End Sub
+
+    Private Sub StartFind(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TwelfthMenuItem.Click
         ClearAllItems(Me, Nothing)
     End Sub
 
-    Private Sub StartReplace(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub StartReplace(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SelectInvertMenuItem.Click, EleventhMenuItem.Click
         DeleteSelectedItems(Me, Nothing)
     End Sub
 
-    Private Sub OnActionButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnActionButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BrowseButton.Click, ReplaceButton.Click
         Dim bt As Button = CType(sender, Button), t As String = bt.Text
         Select Case t
-            Case "bbFindPattern"
+            Case c23
                 RunOperation(SearchMode.Find)
-            Case "bbReplacePattern"
+            Case c22
                 RunOperation(SearchMode.Replace)
-            Case "bbClearPattern"
+            Case c24
                 Dim msg As String = String.Empty
                 Select Case bt.Name
-                    Case "bbClearPattern"
+                    Case "btnFind"
                         msg = My.Resources.clearSearchListMessage
-                    Case "bbClearResults"
+                    Case "btnReplace"
                         msg = My.Resources.clearResultsListMessage
                 End Select
                 ' DefaultButton2 makes No the default, so pressing Enter does not confirm the
-                ' clear. Only a Yes answer disables the button and sets _buttonsLocked.
+                ' stop. Only a Yes answer disables the button and sets _buttonsLocked.
                 If MsgBox(msg, MsgBoxStyle.Exclamation Or MsgBoxStyle.YesNo Or MsgBoxStyle.DefaultButton2) = MsgBoxResult.Yes Then bt.Enabled = False : _buttonsLocked = True
         End Select
     End Sub

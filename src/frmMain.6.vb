@@ -546,7 +546,7 @@ NextFile:
         Return detected
     End Function
 
-    Private Sub StatusLabelClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub StatusLabelClick(ByVal sender As Object, ByVal e As EventArgs) Handles HelpLabel.Click
         If HelpLabel.Cursor = Cursors.Hand Then
             With frmErrors
                 .ShowDialog(Me)
@@ -554,7 +554,15 @@ NextFile:
         End If
     End Sub
 
-    Private Sub UpdateStatusTooltip(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ShowErrors(ByVal sender As Object, ByVal e As EventArgs) Handles ViewErrorsSplitButton.ButtonClick
+        frmErrors.ShowDialog(Me)
+    End Sub
+
+    Private Sub ClearErrors(ByVal sender As Object, ByVal e As EventArgs) Handles ClearErrorsMenuItem.Click
+        frmErrors.TxtErrors.Text = String.Empty
+    End Sub
+
+    Private Sub UpdateStatusTooltip(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Resize
         Dim labelWidth As Integer
         Dim groupWidth As Integer
         With Me

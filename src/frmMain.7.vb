@@ -40,7 +40,7 @@ Partial Public Class frmMain
     End Sub
 
     ' Advanced Properties ToolStripButton Click 
-    Private Sub ShowOptionsDialog2(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ShowOptionsDialog2(ByVal sender As Object, ByVal e As EventArgs) Handles StatusLinkLabel.Click
         Me.Cursor = Cursors.WaitCursor
 
         ' The tab opened in the dialog depends on the label text set by UpdateFileExtensionLabel.
@@ -58,7 +58,7 @@ Partial Public Class frmMain
 
 
     ' Set MatchCase Click 
-    Private Sub MatchCaseChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub MatchCaseChanged(ByVal sender As Object, ByVal e As EventArgs) Handles OptionCheckBox.CheckedChanged
         ' The setting is written only when it differs from the check box.
         If (Not modApp.Settings.MatchCase = Me.OptionCheckBox.Checked) Then
 
@@ -66,14 +66,14 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    Private Sub SelectionOnlyChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub SelectionOnlyChanged(ByVal sender As Object, ByVal e As EventArgs) Handles SelectionOnlyCheckBox.CheckedChanged
         If (Not modApp.Settings.SelectionOnly = Me.SelectionOnlyCheckBox.Checked) Then
 
             modApp.Settings.SelectionOnly = Me.SelectionOnlyCheckBox.Checked
         End If
     End Sub
 
-    Private Sub PostFilterListChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub PostFilterListChanged(ByVal sender As Object, ByVal e As EventArgs) Handles SecondCheckBox.CheckedChanged
         If (Not modApp.Settings.PostFilterList = Me.SecondCheckBox.Checked) Then
 
             modApp.Settings.PostFilterList = Me.SecondCheckBox.Checked

@@ -120,6 +120,40 @@ Partial Public Class frmMain
         UpdateFileCount()
     End Sub
 
+    Private Sub ShowAddFiles(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SeventhMenuItem.Click, FirstMenuItem.Click, FifthMenuItem.Click
+        If OpenDialog.ShowDialog(Me) = DialogResult.OK Then frmScanning.StartScanOfPaths(OpenDialog.FileNames)
+    End Sub
+
+    Private Sub ShowAddFolder(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SixthMenuItem.Click, SecondMenuItem.Click
+        frmAddFolder.ShowDialog(Me)
+    End Sub
+
+    Private Sub ShowOptions(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FourthMenuItem.Click
+        frmOptions.TabControl1.SelectedIndex = 0
+        frmOptions.ShowDialog(Me)
+    End Sub
+
+    Private Sub ShowAbout(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AboutMenuItem.Click
+        frmAbout.ShowDialog(Me)
+    End Sub
+
+    Private Sub CenterOnScreen(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExitMenuItem.Click
+        Me.CenterToScreen()
+    End Sub
+
+    Private Sub ExitProgram(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ReplaceMenuItem.Click
+        Me.Close()
+    End Sub
+
+    ''' <summary>
+    ''' OnFormLoad restores the state, and the location when the start position is remembered.
+    ''' </summary>
+    Private Sub SaveSettingsOnClose(ByVal sender As System.Object, ByVal e As FormClosedEventArgs) Handles Me.FormClosed
+        Settings.WindowState = Me.WindowState
+        If Me.WindowState = FormWindowState.Normal Then Settings.WindowLocation = Me.Location
+        Settings.Save()
+    End Sub
+
     Friend Sub AddFolderToSearch(ByVal folder As String, ByVal pattern As String, ByVal scanOption As SearchOption)
         frmScanning.StartScan(folder, pattern, scanOption)
     End Sub

@@ -132,9 +132,8 @@ Public Class frmScanning
                         ' they are lowercase. Every skipped file is counted in Sf.
                         For Sa = 0 To modApp.FilePaths.Count - 1
 
-                            ' Last folder in name?
-                            ' End With \ so we don't end up with FolderXXX when we're searching for a folder named just Folder.
-                            If Sf2.ToLower.EndsWith("\" & modApp.FilePaths.Item(Sa)) Then
+                            ' The entry is an extension, so the path must end with "." and the entry.
+                            If Sf2.ToLower.EndsWith("." & modApp.FilePaths.Item(Sa)) Then
                                 Sl = True
 
                                 Sf += 1
@@ -155,9 +154,8 @@ Public Class frmScanning
 
                             For Sa = 0 To modApp.SearchTerms.Count - 1
 
-                                ' Last folder in name?
-                                ' End With \ so we don't end up with FolderXXX when we're searching for a folder named just Folder.
-                                If Sf2.ToLower.EndsWith("\" & modApp.SearchTerms.Item(Sa)) Then
+                                ' The entry is an extension, so the path must end with "." and the entry.
+                                If Sf2.ToLower.EndsWith("." & modApp.SearchTerms.Item(Sa)) Then
                                     Sl = False
                                 End If
 

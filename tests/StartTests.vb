@@ -4,6 +4,7 @@ Public Class StartTests
         Ui.StartMain(False)
 
         Assert.True(Ui.Get(Function() Ui.Main.Visible))
+        Assert.StartsWith("/tmp/file-find-replace-tests/config/", Ui.Get(Function() Global.File_Find_Replace.modApp.Settings.GetFilePath()))
         Assert.True(File.Exists(Ui.SettingsFile))
     End Sub
 End Class

@@ -9,12 +9,16 @@ Imports System.Threading
 ''' of the tests' own, and acts on the modal dialogs that the program opens.
 ''' </summary>
 Friend Module Ui
-    Friend ReadOnly SettingsFolder As String = Path.Combine(Path.GetTempPath(), "ffr-tests-" & Guid.NewGuid().ToString("N"))
-    Friend ReadOnly SettingsFile As String = Path.Combine(SettingsFolder, "File Finder and Replacer", "File Finder and Replacer.xml")
+    ''' <summary>The tests' own settings folder, which tests.runsettings names.</summary>
+    Friend ReadOnly SettingsFolder As String = Environment.GetEnvironmentVariable("XDG_CONFIG_HOME")
+    ''' <summary>ApplicationData/Company/Product.xml, where the test host names company and product.</summary>
+    Friend ReadOnly SettingsFile As String = Path.Combine(SettingsFolder, Application.CompanyName, Application.ProductName & ".xml")
     ''' <summary>The texts of the message boxes answered so far.</summary>
     Friend ReadOnly Messages As New List(Of String)
+    ''' <summary>Used on the UI thread alone.</summary>
     Private ReadOnly _dialogs As New Queue(Of KeyValuePair(Of Func(Of Form, Boolean), Action(Of Form)))
     Private _marshal As Control
+    Private _mainStarted As Boolean
 
     Friend ReadOnly Property Main As frmMain
         Get
@@ -28,34 +32,75 @@ Friend Module Ui
     ''' </summary>
     Friend Sub StartMain(ByVal keepSettings As Boolean, ByVal ParamArray args As String())
         Run(Sub()
-                If Global.File_Find_Replace.My.MyProject.Forms.frmMain IsNot Nothing AndAlso Main.Visible Then Main.Close()
+                _dialogs.Clear()
+                For Each f As Form In Application.OpenForms.Cast(Of Form)().Where(Function(open) open.Modal AndAlso open.Visible).ToArray()
+                    f.DialogResult = DialogResult.Cancel
+                Next
+                If _mainStarted Then Main.Close()
                 If Not keepSettings AndAlso File.Exists(SettingsFile) Then File.Delete(SettingsFile)
                 GetType(ApplicationServices.ConsoleApplicationBase).GetProperty("InternalCommandLine", BindingFlags.NonPublic Or BindingFlags.Instance) _
                     .SetValue(Global.File_Find_Replace.My.MyProject.Application, New ReadOnlyCollection(Of String)(args), Nothing)
                 Global.File_Find_Replace.modApp.Settings = Nothing
+                Messages.Clear()
                 Main.Show()
+                _mainStarted = True
             End Sub)
     End Sub
 
     ''' <summary>The next message box is closed with this answer, and its text kept in Messages.</summary>
     Friend Sub Answer(ByVal result As DialogResult)
         Dim textField As Func(Of Form, FieldInfo) = Function(f) f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
-        _dialogs.Enqueue(New KeyValuePair(Of Func(Of Form, Boolean), Action(Of Form))(
+        Run(Sub() _dialogs.Enqueue(New KeyValuePair(Of Func(Of Form, Boolean), Action(Of Form))(
             Function(f) textField(f) IsNot Nothing,
             Sub(f)
                 Messages.Add(CStr(textField(f).GetValue(f)))
                 f.DialogResult = result
-            End Sub))
+            End Sub)))
     End Sub
 
     ''' <summary>The next modal form of type T that is shown gets this action.</summary>
     Friend Sub Handle(Of T As Form)(ByVal action As Action(Of T))
-        _dialogs.Enqueue(New KeyValuePair(Of Func(Of Form, Boolean), Action(Of Form))(
-            Function(f) TypeOf f Is T, Sub(f) action(CType(f, T))))
+        Run(Sub() _dialogs.Enqueue(New KeyValuePair(Of Func(Of Form, Boolean), Action(Of Form))(
+            Function(f) TypeOf f Is T, Sub(f) action(CType(f, T)))))
+    End Sub
+
+    ''' <summary>A new folder holding the files given as name and content pairs.</summary>
+    Friend Function MakeFolder(ByVal ParamArray namesAndContents As String()) As String
+        Dim folder As String = Path.Combine(Path.GetTempPath(), "ffr-files-" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(folder)
+        For index As Integer = 0 To namesAndContents.Length - 1 Step 2
+            File.WriteAllText(Path.Combine(folder, namesAndContents(index)), namesAndContents(index + 1))
+        Next
+        Return folder
+    End Function
+
+    ''' <summary>Starts the main window with the folder on the command line and waits for its files.</summary>
+    Friend Sub StartMainWith(ByVal folder As String)
+        StartMain(False, folder)
+        Dim count As Integer = Directory.GetFiles(folder).Length
+        WaitFor(Function() Main.ResultsList.Items.Count = count AndAlso Not Global.File_Find_Replace.My.MyProject.Forms.frmScanning.Visible)
+    End Sub
+
+    Friend Function Row(ByVal fileName As String) As ListViewItem
+        Return [Get](Function() Main.ResultsList.Items.Cast(Of ListViewItem)().First(Function(item) item.Text = fileName))
+    End Function
+
+    ''' <summary>Raises a control's protected event method, such as OnClick, as the user's action does.</summary>
+    Friend Sub Raise(ByVal target As Control, ByVal eventMethod As String)
+        GetType(Control).GetMethod(eventMethod, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, New Object() {EventArgs.Empty})
+    End Sub
+
+    ''' <summary>Runs the action on the UI thread without waiting for it.</summary>
+    Friend Sub Post(ByVal action As Action)
+        _marshal.BeginInvoke(New MethodInvoker(Sub() action()))
     End Sub
 
     Friend Sub Run(ByVal action As Action)
         If _marshal Is Nothing Then StartThread()
+        If Not _marshal.InvokeRequired Then
+            action()
+            Return
+        End If
         Dim failure As Exception = Nothing
         Dim done As IAsyncResult = _marshal.BeginInvoke(New MethodInvoker(
             Sub()
@@ -85,23 +130,37 @@ Friend Module Ui
     End Sub
 
     Private Sub StartThread()
-        Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", SettingsFolder)
+        ' xvfb-run can start the tests a moment before its display takes connections.
+        Dim display As String = Environment.GetEnvironmentVariable("DISPLAY")
+        Dim socket As String = "/tmp/.X11-unix/X" & If(display, ":0").TrimStart(":"c).Split("."c)(0)
+        Dim limit As DateTime = DateTime.Now.AddSeconds(10)
+        Do Until File.Exists(socket) OrElse DateTime.Now > limit
+            Thread.Sleep(100)
+        Loop
         Dim ready As New ManualResetEvent(False)
+        Dim failure As Exception = Nothing
         Dim uiThread As New Thread(
             Sub()
-                _marshal = New Control()
-                _marshal.CreateControl()
-                Dim h As IntPtr = _marshal.Handle
-                Dim timer As New System.Windows.Forms.Timer() With {.Interval = 50}
-                AddHandler timer.Tick, AddressOf ActOnDialog
-                timer.Start()
-                ready.Set()
-                Application.Run()
+                Try
+                    Dim marshal As New Control()
+                    marshal.CreateControl()
+                    Dim h As IntPtr = marshal.Handle
+                    Dim timer As New System.Windows.Forms.Timer() With {.Interval = 50}
+                    AddHandler timer.Tick, AddressOf ActOnDialog
+                    timer.Start()
+                    _marshal = marshal
+                Catch ex As Exception
+                    failure = ex
+                Finally
+                    ready.Set()
+                End Try
+                If failure Is Nothing Then Application.Run()
             End Sub)
         uiThread.IsBackground = True
         uiThread.SetApartmentState(ApartmentState.STA)
         uiThread.Start()
-        ready.WaitOne()
+        If Not ready.WaitOne(TimeSpan.FromSeconds(60)) Then Throw New TimeoutException("The UI thread did not start.")
+        If failure IsNot Nothing Then Throw New InvalidOperationException(failure.ToString(), failure)
     End Sub
 
     Private Sub ActOnDialog(ByVal sender As Object, ByVal e As EventArgs)
