@@ -5,12 +5,13 @@ Namespace Global
     ''' </summary>
     Friend Module Icons
 
-        ' The icon is made from this bitmap's handle, so both are kept for the whole run.
-        Private ReadOnly _appBitmap As New Bitmap(16, 16)
-        Private ReadOnly _appIcon As Icon = Icon.FromHandle(_appBitmap.GetHicon())
+        ' One blank bitmap serves every image, and the icon is made from its handle, so both are kept
+        ' for the whole run.
+        Private ReadOnly _blank As New Bitmap(16, 16)
+        Private ReadOnly _appIcon As Icon = Icon.FromHandle(_blank.GetHicon())
 
         Private Function Blank() As Bitmap
-            Return New Bitmap(16, 16)
+            Return _blank
         End Function
 
         Friend Function AppIcon() As Icon
