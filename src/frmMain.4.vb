@@ -195,6 +195,8 @@ Partial Public Class frmMain
         If Settings.StartPosition = XmlSettings.WindowStartPosition.CenterScreen Then
             Me.CenterToScreen()
         Else
+            ' Manual keeps the designer's CenterScreen from moving the window when it is first shown.
+            Me.StartPosition = FormStartPosition.Manual
             Me.Location = Settings.WindowLocation
             KeepWithinWorkingArea()
         End If

@@ -17,6 +17,7 @@ Friend Module Ui
     Friend ReadOnly Messages As New List(Of String)
     ''' <summary>Used on the UI thread alone.</summary>
     Private ReadOnly _dialogs As New Queue(Of KeyValuePair(Of Func(Of Form, Boolean), Action(Of Form)))
+    Private ReadOnly _acting As New HashSet(Of Form)
     Private _marshal As Control
     Private _mainStarted As Boolean
 
@@ -86,8 +87,9 @@ Friend Module Ui
     End Function
 
     ''' <summary>Raises a control's protected event method, such as OnClick, as the user's action does.</summary>
-    Friend Sub Raise(ByVal target As Control, ByVal eventMethod As String)
-        GetType(Control).GetMethod(eventMethod, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, New Object() {EventArgs.Empty})
+    Friend Sub Raise(ByVal target As Control, ByVal eventMethod As String, Optional ByVal e As EventArgs = Nothing)
+        Dim args As EventArgs = If(e, EventArgs.Empty)
+        GetType(Control).GetMethod(eventMethod, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {args.GetType()}, Nothing).Invoke(target, New Object() {args})
     End Sub
 
     ''' <summary>Runs the action on the UI thread without waiting for it.</summary>
@@ -170,9 +172,18 @@ Friend Module Ui
             If f.Visible AndAlso f.Modal Then forms.Add(f)
         Next
         For Each f As Form In forms
-            If _dialogs.Peek().Key(f) Then
+            If Not _acting.Contains(f) AndAlso _dialogs.Peek().Key(f) Then
+                ' Acted on outside the timer's tick, which does not come again while a handler
+                ' of it runs, so that the dialogs the action opens are met in turn.
                 Dim act As Action(Of Form) = _dialogs.Dequeue().Value
-                act(f)
+                _acting.Add(f)
+                _marshal.BeginInvoke(New MethodInvoker(Sub()
+                                                           Try
+                                                               act(f)
+                                                           Finally
+                                                               _acting.Remove(f)
+                                                           End Try
+                                                       End Sub))
                 Return
             End If
         Next
