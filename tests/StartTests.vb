@@ -7,4 +7,17 @@ Public Class StartTests
         Assert.StartsWith("/tmp/file-find-replace-tests/config/", Ui.Get(Function() Global.File_Find_Replace.modApp.Settings.GetFilePath()))
         Assert.True(File.Exists(Ui.SettingsFile))
     End Sub
+
+    <Fact>
+    Public Sub AnOldFormatSettingsFileIsConvertedOnTheFirstStart()
+        Dim oldFile As String = Path.Combine(Path.GetDirectoryName(Ui.SettingsFile), "File Find Replace vb.Settings")
+        Directory.CreateDirectory(Path.GetDirectoryName(oldFile))
+        File.WriteAllLines(oldFile, {"2=old find", "3=old replace", "8=True", "9=TMP; exe"})
+
+        Ui.StartMain(False)
+
+        Assert.Equal({"old find", "old replace", "True"}, Ui.Get(Function() {Ui.Main.SearchTextBox.Text, Ui.Main.FolderTextBox.Text, Ui.Main.OptionCheckBox.Checked.ToString()}))
+        Assert.Equal("exe:dll:mp3:tmp", Ui.Get(Function() Global.File_Find_Replace.modApp.Settings.IgnoreFilterItems))
+        Assert.False(File.Exists(oldFile))
+    End Sub
 End Class
