@@ -131,14 +131,24 @@ Friend Module Ui
         Loop
     End Sub
 
+    <Runtime.InteropServices.DllImport("libX11.so.6")>
+    Private Function XOpenDisplay(ByVal name As IntPtr) As IntPtr
+    End Function
+
+    <Runtime.InteropServices.DllImport("libX11.so.6")>
+    Private Function XCloseDisplay(ByVal display As IntPtr) As Integer
+    End Function
+
     Private Sub StartThread()
-        ' xvfb-run can start the tests a moment before its display takes connections.
-        Dim display As String = Environment.GetEnvironmentVariable("DISPLAY")
-        Dim socket As String = "/tmp/.X11-unix/X" & If(display, ":0").TrimStart(":"c).Split("."c)(0)
-        Dim limit As DateTime = DateTime.Now.AddSeconds(10)
-        Do Until File.Exists(socket) OrElse DateTime.Now > limit
-            Thread.Sleep(100)
+        ' The display of xvfb-run does not always take connections at once, and WinForms tries only
+        ' once, so the first connection is tried here until it succeeds.
+        Dim limit As DateTime = DateTime.Now.AddSeconds(20)
+        Dim display As IntPtr = XOpenDisplay(IntPtr.Zero)
+        Do While display = IntPtr.Zero AndAlso DateTime.Now < limit
+            Thread.Sleep(200)
+            display = XOpenDisplay(IntPtr.Zero)
         Loop
+        If display <> IntPtr.Zero Then XCloseDisplay(display)
         Dim ready As New ManualResetEvent(False)
         Dim failure As Exception = Nothing
         Dim uiThread As New Thread(
