@@ -18,7 +18,7 @@ Public Class ListAndDialogTests
         Return folder
     End Function
 
-    Private Shared Sub AddFolder(ByVal folder As String, ByVal pattern As String, ByVal subfolders As Boolean)
+    Private Shared Sub AddFolder(ByVal folder As String, ByVal pattern As String, ByVal subfolders As Boolean, ByVal expectedCount As Integer)
         Ui.Handle(Of frmAddFolder)(Sub(f)
                                        f.FolderTextBox.Text = folder
                                        f.FilePatternTextBox.Text = pattern
@@ -27,7 +27,7 @@ Public Class ListAndDialogTests
                                        f.Close()
                                    End Sub)
         Ui.Run(Sub() Ui.Main.SixthMenuItem.PerformClick())
-        Ui.WaitFor(Function() Not Global.File_Find_Replace.My.MyProject.Forms.frmScanning.Visible AndAlso Ui.Main.Cursor Is Cursors.Default)
+        Ui.WaitFor(Function() Ui.Main.ResultsList.Items.Count = expectedCount AndAlso Ui.Main.Cursor Is Cursors.Default)
     End Sub
 
     <Fact>
@@ -45,12 +45,12 @@ Public Class ListAndDialogTests
         Dim folder As String = MixedFolder()
         Ui.StartMain(False)
 
-        AddFolder(folder, "*.txt", False)
+        AddFolder(folder, "*.txt", False, 1)
         Assert.Equal({"a.txt"}, Names())
         Assert.Equal({folder, "*.txt", "False"}, Ui.Get(Function() {Settings.AddFolderLocation, Settings.AddFolderFilePattern, Settings.AddFolderSubFolders.ToString()}))
 
         Ui.Run(Sub() Ui.Main.TwelfthMenuItem.PerformClick())
-        AddFolder(folder, "*.*", True)
+        AddFolder(folder, "*.*", True, 2)
         Assert.Equal({"a.txt", "c.txt"}, Names())
     End Sub
 
@@ -63,7 +63,7 @@ Public Class ListAndDialogTests
                    SearchTerms = XmlSettings.SplitToList(Settings.AllowFilterItems)
                End Sub)
 
-        AddFolder(Ui.MakeFolder("x.vb", "x", "y.txt", "y"), "*.*", False)
+        AddFolder(Ui.MakeFolder("x.vb", "x", "y.txt", "y"), "*.*", False, 1)
 
         Assert.Equal({"x.vb"}, Names())
     End Sub

@@ -18,6 +18,7 @@ Friend Module Ui
     ''' <summary>Used on the UI thread alone.</summary>
     Private ReadOnly _dialogs As New Queue(Of KeyValuePair(Of Func(Of Form, Boolean), Action(Of Form)))
     Private ReadOnly _acting As New HashSet(Of Form)
+    Private ReadOnly _seen As New HashSet(Of Form)
     Private _marshal As Control
     Private _mainStarted As Boolean
 
@@ -182,11 +183,14 @@ Friend Module Ui
             If f.Visible AndAlso f.Modal Then forms.Add(f)
         Next
         For Each f As Form In forms
-            If Not _acting.Contains(f) AndAlso _dialogs.Peek().Key(f) Then
+            ' A dialog is met from the tick after the one that first saw it, once it is settled.
+            If _seen.Add(f) OrElse _acting.Contains(f) Then Continue For
+            If _dialogs.Peek().Key(f) Then
                 ' Acted on outside the timer's tick, which does not come again while a handler
                 ' of it runs, so that the dialogs the action opens are met in turn.
                 Dim act As Action(Of Form) = _dialogs.Dequeue().Value
                 _acting.Add(f)
+                _seen.Remove(f)
                 _marshal.BeginInvoke(New MethodInvoker(Sub()
                                                            Try
                                                                act(f)
