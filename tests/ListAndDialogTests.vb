@@ -24,10 +24,11 @@ Public Class ListAndDialogTests
                                        f.FilePatternTextBox.Text = pattern
                                        f.IncludeSubfoldersCheckBox.Checked = subfolders
                                        f.AddButton.PerformClick()
-                                       f.Close()
                                    End Sub)
-        Ui.Run(Sub() Ui.Main.SixthMenuItem.PerformClick())
-        Ui.WaitFor(Function() Ui.Main.ResultsList.Items.Count = expectedCount AndAlso Ui.Main.Cursor Is Cursors.Default)
+        Ui.Post(Sub() Ui.Main.SixthMenuItem.PerformClick())
+        Ui.WaitForFiles(expectedCount)
+        Ui.Run(Sub() Global.File_Find_Replace.My.MyProject.Forms.frmAddFolder.CloseButton.PerformClick())
+        Ui.WaitFor(Function() Not Global.File_Find_Replace.My.MyProject.Forms.frmAddFolder.Visible)
     End Sub
 
     <Fact>
@@ -35,7 +36,7 @@ Public Class ListAndDialogTests
         Dim folder As String = MixedFolder()
         Dim lone As String = Path.Combine(Ui.MakeFolder("e.txt", "e"), "e.txt")
         Ui.StartMain(False, folder, lone, Path.Combine(folder, "missing.txt"))
-        Ui.WaitFor(Function() Ui.Main.ResultsList.Items.Count = 3)
+        Ui.WaitForFiles(3)
 
         Assert.Equal({"a.txt", "c.txt", "e.txt"}, Names())
     End Sub
@@ -114,7 +115,7 @@ Public Class ListAndDialogTests
                                controls.OfType(Of Button)().First(Function(button) button.Text.Replace("&", "") = "Open").PerformClick()
                            End Sub)
         Ui.Run(Sub() Ui.Main.FifthMenuItem.PerformClick())
-        Ui.WaitFor(Function() Ui.Main.ResultsList.Items.Count = 1)
+        Ui.WaitForFiles(1)
 
         Assert.Equal({"a.txt"}, Names())
     End Sub
@@ -130,7 +131,7 @@ Public Class ListAndDialogTests
                                                    Ui.Raise(Ui.Main.ResultsList, "OnDragDrop", drag)
                                                    Return drag.Effect
                                                End Function)
-        Ui.WaitFor(Function() Ui.Main.ResultsList.Items.Count = 2)
+        Ui.WaitForFiles(2)
 
         Assert.Equal(DragDropEffects.Copy, effect)
         Assert.Equal({"a.txt", "c.txt"}, Names())

@@ -79,8 +79,15 @@ Friend Module Ui
     ''' <summary>Starts the main window with the folder on the command line and waits for its files.</summary>
     Friend Sub StartMainWith(ByVal folder As String)
         StartMain(False, folder)
-        Dim count As Integer = Directory.GetFiles(folder).Length
-        WaitFor(Function() Main.ResultsList.Items.Count = count AndAlso Not Global.File_Find_Replace.My.MyProject.Forms.frmScanning.Visible)
+        WaitForFiles(Directory.GetFiles(folder).Length)
+    End Sub
+
+    ''' <summary>
+    ''' Waits until a scan has put this many files into the list and has ended: the scan gives the
+    ''' main window its cursor back just before its dialog closes.
+    ''' </summary>
+    Friend Sub WaitForFiles(ByVal count As Integer)
+        WaitFor(Function() Main.ResultsList.Items.Count = count AndAlso Main.Cursor Is Cursors.Default)
     End Sub
 
     Friend Function Row(ByVal fileName As String) As ListViewItem
