@@ -24,11 +24,10 @@ Public Class ListAndDialogTests
                                        f.FilePatternTextBox.Text = pattern
                                        f.IncludeSubfoldersCheckBox.Checked = subfolders
                                        f.AddButton.PerformClick()
+                                       f.CloseButton.PerformClick()
                                    End Sub)
-        Ui.Post(Sub() Ui.Main.SixthMenuItem.PerformClick())
+        Ui.Run(Sub() Ui.Main.SixthMenuItem.PerformClick())
         Ui.WaitForFiles(expectedCount)
-        Ui.Run(Sub() Global.File_Find_Replace.My.MyProject.Forms.frmAddFolder.CloseButton.PerformClick())
-        Ui.WaitFor(Function() Not Global.File_Find_Replace.My.MyProject.Forms.frmAddFolder.Visible)
     End Sub
 
     <Fact>
