@@ -460,12 +460,14 @@ Public Class XmlSettings
 		Dim ex As Exception
 
 		Try
-			xmlInput = New IO.StreamReader(Settings.GetFilePath())
+			Dim strFilePath As String = Settings.GetFilePath()
+			xmlInput = New IO.StreamReader(strFilePath)
 			xmlSerial = New XmlSerializer(Settings.GetType())
 			' XmlSerializer builds a new instance with the parameterless constructor. That is why
-			' Settings is ByRef. The caller's variable is replaced, and the new object's file path
-			' is the default one.
+			' Settings is ByRef. The caller's variable is replaced, and the new object gets the
+			' file path it was loaded from, so later saves go back to that file.
 			Settings = CType(xmlSerial.Deserialize(xmlInput), XmlSettings)
+			Settings.SetFilePath(strFilePath)
 			' Needed because ReadXml assigns through setters that mark every loaded property as
 			' changed.
 			Settings.SetChanged(False)

@@ -117,7 +117,8 @@ Partial Public Class frmMain
 
     Private Sub LaunchExplorer(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Try
-            Process.Start("Notepad.exe", """" & CType(ResultsList.SelectedItems(0).Tag, FileResult).FindText & """")
+            ' /select, opens the file's folder with the file selected in it.
+            Process.Start("explorer.exe", "/select,""" & CType(ResultsList.SelectedItems(0).Tag, FileResult).FindText & """")
         Catch ex As Exception
             MsgBox(My.Resources.failedToScanFile & ex.Message)
         End Try

@@ -190,8 +190,16 @@ Public Class ListAndDialogTests
                    Ui.Raise(Ui.Main.ResultsList, "OnDoubleClick")
                End Sub)
         Ui.WaitFor(Function() File.Exists(log))
-
         Assert.Equal(Path.Combine(folder, "a.txt"), File.ReadAllText(log).Trim())
+
+        Dim shown As String = Environment.GetEnvironmentVariable("EXPLORER_LOG")
+        If File.Exists(shown) Then File.Delete(shown)
+        Ui.Run(Sub()
+                   Settings.DefaultClickAction = XmlSettings.FileListAction.OpenFileLocation
+                   Ui.Raise(Ui.Main.ResultsList, "OnDoubleClick")
+               End Sub)
+        Ui.WaitFor(Function() File.Exists(shown))
+        Assert.Equal("/select," & Path.Combine(folder, "a.txt"), File.ReadAllText(shown).Trim())
     End Sub
 
     <Fact>

@@ -20,4 +20,18 @@ Public Class StartTests
         Assert.Equal("exe:dll:mp3:tmp", Ui.Get(Function() Global.File_Find_Replace.modApp.Settings.IgnoreFilterItems))
         Assert.False(File.Exists(oldFile))
     End Sub
+
+    <Fact>
+    Public Sub SettingsLoadedFromAFileOfTheirOwnAreSavedBackToIt()
+        Dim own As String = Path.Combine(Ui.MakeFolder(), "own.xml")
+        Dim ownSettings As New XmlSettings()
+        ownSettings.SetFilePath(own)
+        XmlSettings.Load(ownSettings)
+
+        ownSettings.FindText = "kept in its own file"
+        ownSettings.Save()
+
+        Assert.Equal(own, ownSettings.GetFilePath())
+        Assert.Contains("kept in its own file", File.ReadAllText(own))
+    End Sub
 End Class
