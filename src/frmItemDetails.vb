@@ -42,9 +42,9 @@ Public Class frmItemDetails
 
     Private Sub CheckScreenBounds()
         Dim iNewRight As Integer = Me.Left + Me.Width
-        If iNewRight > My.Computer.Screen.WorkingArea.Width Then Me.Left = My.Computer.Screen.WorkingArea.Width - Me.Width
+        If iNewRight > My.Computer.Screen.WorkingArea.Right Then Me.Left = My.Computer.Screen.WorkingArea.Right - Me.Width
         Dim iNewBottom As Integer = Me.Top + Me.Height
-        If iNewBottom > My.Computer.Screen.WorkingArea.Height Then Me.Top = My.Computer.Screen.WorkingArea.Height - Me.Height
+        If iNewBottom > My.Computer.Screen.WorkingArea.Bottom Then Me.Top = My.Computer.Screen.WorkingArea.Bottom - Me.Height
         If Me.Left < My.Computer.Screen.WorkingArea.Left Then Me.Left = My.Computer.Screen.WorkingArea.Left
         If Me.Top < My.Computer.Screen.WorkingArea.Top Then Me.Top = My.Computer.Screen.WorkingArea.Top
     End Sub

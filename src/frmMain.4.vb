@@ -26,7 +26,7 @@ Partial Public Class frmMain
             If _isCentered Then
                 ' A window flush against the left or right edge of the working area stays where it
                 ' is instead of being re-centred.
-                If Me.Left <> 0 And Me.Left <> Screen.PrimaryScreen.WorkingArea.Width - Me.Width Then
+                If Me.Left <> Screen.PrimaryScreen.WorkingArea.Left And Me.Left <> Screen.PrimaryScreen.WorkingArea.Right - Me.Width Then
                     Me.CenterToScreen()
                 End If
             End If
@@ -49,8 +49,8 @@ Partial Public Class frmMain
     ''' </summary>
     Private Sub KeepWithinWorkingArea()
         'Make sure that the window is not off screen.
-        If Me.Left + Me.Width > Screen.PrimaryScreen.WorkingArea.Width Then Me.Left = Screen.PrimaryScreen.WorkingArea.Width - Me.Width
-        If Me.Top + Me.Height > Screen.PrimaryScreen.WorkingArea.Height Then Me.Top = Screen.PrimaryScreen.WorkingArea.Height - Me.Height
+        If Me.Left + Me.Width > Screen.PrimaryScreen.WorkingArea.Right Then Me.Left = Screen.PrimaryScreen.WorkingArea.Right - Me.Width
+        If Me.Top + Me.Height > Screen.PrimaryScreen.WorkingArea.Bottom Then Me.Top = Screen.PrimaryScreen.WorkingArea.Bottom - Me.Height
         If Me.Left < Screen.PrimaryScreen.WorkingArea.Left Then Me.Left = Screen.PrimaryScreen.WorkingArea.Left
         If Me.Top < Screen.PrimaryScreen.WorkingArea.Top Then Me.Top = Screen.PrimaryScreen.WorkingArea.Top
     End Sub
