@@ -420,9 +420,10 @@ Public Class XmlSettings
 		Dim ex As Exception
 
 		Try
-			If Not IO.Directory.Exists(IO.Path.GetDirectoryName(_FilePath)) Then
-				' StreamWriter fails if the folder is missing, so it is created first.
-				IO.Directory.CreateDirectory(IO.Path.GetDirectoryName(_FilePath))
+			If Not IO.Directory.Exists(IO.Path.GetDirectoryName(IO.Path.GetFullPath(_FilePath))) Then
+				' StreamWriter fails if the folder is missing, so it is created first. The full path
+				' gives a bare file name its folder, the current one.
+				IO.Directory.CreateDirectory(IO.Path.GetDirectoryName(IO.Path.GetFullPath(_FilePath)))
 			End If
 			' False overwrites any existing file.
 			streamOut = New IO.StreamWriter(_FilePath, False)
@@ -550,10 +551,11 @@ Public Class XmlSettings
 			If IsNothing(propItem.GetValue(Me, Nothing)) Then Continue For
 
 			' Values are written as text by the type's converter. Enums are stored by name, so
-			' reordering enum members keeps saved files valid but renaming them does not.
+			' reordering enum members keeps saved files valid but renaming them does not. A line
+			' break is written as the marker ">>1<<" that ReadXml turns back into one.
 			writer.WriteElementString( _
 				propItem.Name, _
-				System.ComponentModel.TypeDescriptor.GetConverter(propItem.PropertyType).ConvertToString(propItem.GetValue(Me, Nothing)))
+				System.ComponentModel.TypeDescriptor.GetConverter(propItem.PropertyType).ConvertToString(propItem.GetValue(Me, Nothing)).Replace(vbCrLf, ">>1<<"))
 		Next
 	End Sub
 

@@ -540,7 +540,7 @@ Partial Public Class frmMain
         Me.SearchTextBox.Name = "txtExts"
         Me.SearchTextBox.ScrollBars = System.Windows.Forms.ScrollBars.Both
         Me.SearchTextBox.Size = New System.Drawing.Size(464, 66)
-        Me.SearchTextBox.TabIndex = 20
+        Me.SearchTextBox.TabIndex = 11
         ' The horizontal scroll bar from ScrollBars Both appears only while WordWrap is False, so
         ' long entries scroll instead of wrapping.
         Me.SearchTextBox.WordWrap = False

@@ -523,7 +523,7 @@ NextFile:
             ElseIf bomText.StartsWith(ue) Then
                 detected = System.Text.Encoding.UTF32
             ElseIf bomText.StartsWith(ube) Then
-                detected = System.Text.Encoding.UTF32
+                detected = New System.Text.UTF32Encoding(True, True)
             ElseIf bomText.StartsWith(be) Then
                 detected = System.Text.Encoding.BigEndianUnicode
             ElseIf bomText.StartsWith(le) Then

@@ -318,7 +318,7 @@ Public Class frmOptions
                 ' Remove(0, 1) drops exactly one character, so this matches ExtensionPrefix only
                 ' while that prefix is a single character.
                 If Me.txtAllowFileExtension.Text.StartsWith(ExtensionPrefix) Then
-                    Me.txtAllowFileExtension.Text = Me.txtAllowFileExtension.Text.Remove(0, 1)
+                    Me.txtAllowFileExtension.Text = Me.txtAllowFileExtension.Text.Remove(0, 1).Trim
                 End If
 
                 If CheckAllowList(Me.txtAllowFileExtension.Text) Then
@@ -465,7 +465,7 @@ Public Class frmOptions
                 ' Remove(0, 1) drops exactly one character, so this matches ExtensionPrefix only
                 ' while that prefix is a single character.
                 If Me.txtIgnoreFileExtension.Text.StartsWith(ExtensionPrefix) Then
-                    Me.txtIgnoreFileExtension.Text = Me.txtIgnoreFileExtension.Text.Remove(0, 1)
+                    Me.txtIgnoreFileExtension.Text = Me.txtIgnoreFileExtension.Text.Remove(0, 1).Trim
                 End If
 
                 If CheckIgnoreList(Me.txtIgnoreFileExtension.Text) Then

@@ -80,7 +80,7 @@ Public Class frmScanning
             End If
 
             ' Top level only, because subfolders were already handled by the recursion above.
-            AspFolP = AspFolP(System.IO.Directory.GetFiles(Fo, Se, SearchOption.TopDirectoryOnly))
+            AspFolP += AspFolP(System.IO.Directory.GetFiles(Fo, Se, SearchOption.TopDirectoryOnly))
 
 
         Catch ex As Exception
@@ -119,7 +119,7 @@ Public Class frmScanning
                 If Directory.Exists(Sf2) Then
                     ' A folder in the list is expanded with every file in every subfolder,
                     ' whatever the search pattern.
-                    AspFolP += AspFolP(Sf2, "*.*", SearchOption.AllDirectories) - 1
+                    AspFolP += AspFolP(Sf2, "*.*", SearchOption.AllDirectories)
                     GoTo Sn
                 End If
 
@@ -129,19 +129,18 @@ Public Class frmScanning
 
                         Sl = False
                         ' The path is lowercased before matching, so list entries only match if
-                        ' they are lowercase. Every skipped file is counted in Sf.
+                        ' they are lowercase. Every skipped file is counted once in Sf.
                         For Sa = 0 To modApp.FilePaths.Count - 1
 
                             ' The entry is an extension, so the path must end with "." and the entry.
                             If Sf2.ToLower.EndsWith("." & modApp.FilePaths.Item(Sa)) Then
                                 Sl = True
-
-                                Sf += 1
                             End If
 
                         Next
 
                         If Sl Then
+                            Sf += 1
                             GoTo Sn
                         End If
 

@@ -77,11 +77,11 @@ Public Class frmUpdater
     End Sub
 
     Private Sub KeepOnScreen()
-        If Me.Left + Me.Width > My.Computer.Screen.WorkingArea.Width Then
-            Me.Left = My.Computer.Screen.WorkingArea.Width - Me.Width
+        If Me.Left + Me.Width > My.Computer.Screen.WorkingArea.Right Then
+            Me.Left = My.Computer.Screen.WorkingArea.Right - Me.Width
         End If
-        If Me.Top + Me.Height > My.Computer.Screen.WorkingArea.Height Then
-            Me.Top = My.Computer.Screen.WorkingArea.Height - Me.Height
+        If Me.Top + Me.Height > My.Computer.Screen.WorkingArea.Bottom Then
+            Me.Top = My.Computer.Screen.WorkingArea.Bottom - Me.Height
         End If
         If Me.Left < My.Computer.Screen.WorkingArea.Left Then
             Me.Left = My.Computer.Screen.WorkingArea.Left
@@ -164,9 +164,10 @@ Public Class frmUpdater
                 response = request.GetResponse()
                 responseStream = response.GetResponseStream()
                 reader = New IO.StreamReader(responseStream)
-                RemoteTitle = reader.ReadLine().Trim()
-                DownloadUrl = reader.ReadLine().Trim()
-                NewVersion = reader.ReadLine().Trim()
+                ' A missing line reads as empty, so the streams below are still closed.
+                RemoteTitle = If(reader.ReadLine(), String.Empty).Trim()
+                DownloadUrl = If(reader.ReadLine(), String.Empty).Trim()
+                NewVersion = If(reader.ReadLine(), String.Empty).Trim()
                 ReleaseNotes = String.Empty
                 Try
                     lines = reader.ReadToEnd().Split(New String() {ResourceStrings.aw(-1204393409), ResourceStrings.aw(-1204392511), ResourceStrings.aw(-1204392503)}, StringSplitOptions.None)
@@ -231,7 +232,7 @@ Public Class frmUpdater
                 End Try
 
                 If My.Application.Info.Title <> RemoteTitle Then Continue For
-                If My.Application.Info.Version.ToString(4) = NewVersion Then
+                If New Version(NewVersion) <= My.Application.Info.Version Then
                     IsUpToDate = True
                     Exit For
                 End If
