@@ -9,7 +9,7 @@ Public Class frmAddFolder
     Private Sub frmAddFolder_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' My.Forms creates the default frmSearch instance if none exists yet, so this line always
         ' has a form to read from.
-        Me.StatusLabel.Text = My.Forms.frmMain.HelpLabel.Text
+        Me.StatusLabel.Text = My.Forms.frmMain.StatusLabel.Text
     End Sub
     Private Sub frmAddFolder_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
         ' Focus is set in Shown rather than Load because the form is not yet visible during Load.

@@ -78,8 +78,8 @@ Public Class frmErrors
             If oMain.ViewErrorsSplitButton.Enabled = False Then oMain.ViewErrorsSplitButton.Enabled = True
         Else
             If oMain.ViewErrorsSplitButton.Enabled = True Then oMain.ViewErrorsSplitButton.Enabled = False
-            If oMain.HelpLabel.Cursor = Cursors.Hand Then oMain.HelpLabel.Cursor = Cursors.Default
-            If oMain.HelpLabel.ForeColor <> Color.Black Then oMain.HelpLabel.ForeColor = Color.Black
+            If oMain.StatusLabel.Cursor = Cursors.Hand Then oMain.StatusLabel.Cursor = Cursors.Default
+            If oMain.StatusLabel.ForeColor <> Color.Black Then oMain.StatusLabel.ForeColor = Color.Black
         End If
         oMain = Nothing
     End Sub

@@ -1,29 +1,29 @@
 Partial Class frmMain
     Inherits System.Windows.Forms.Form
 
-    Friend WithEvents MainDropDownButton As System.Windows.Forms.ToolStripDropDownButton
-    Friend WithEvents FirstMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents SecondMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ThirdMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents FourthMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents FifthMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AddDropDownButton As System.Windows.Forms.ToolStripDropDownButton
+    Friend WithEvents ToolBarAddFilesMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolBarAddFolderMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolsMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents OptionsMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextAddFilesMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents FirstSeparator As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents OptionCheckBox As System.Windows.Forms.CheckBox
-    Friend WithEvents StatusLabel As System.Windows.Forms.Label
-    Friend WithEvents NameColumnHeader As System.Windows.Forms.ColumnHeader
-    Friend WithEvents SixthMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents SeventhMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MatchCaseCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents ReplaceLabel As System.Windows.Forms.Label
+    Friend WithEvents FolderColumn As System.Windows.Forms.ColumnHeader
+    Friend WithEvents FileAddFolderMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents FileAddFilesMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents SecondSeparator As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents EighthMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents NinthMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents TenthMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents EleventhMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents TwelfthMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextEditorMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextSelectAllMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextInvertSelectionMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextRemoveSelectedMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ClearListMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ThirdSeparator As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents OptionsDropDownButton As System.Windows.Forms.ToolStripDropDownButton
-    Friend WithEvents ThirteenthMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents FourteenthMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents SecondCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents ViewDropDownButton As System.Windows.Forms.ToolStripDropDownButton
+    Friend WithEvents ToolBarEditorMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DetailsMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PostFilterCheckBox As System.Windows.Forms.CheckBox
     Friend WithEvents HelpToolTip As System.Windows.Forms.ToolTip
-    Friend WithEvents BrowseButton As System.Windows.Forms.Button
+    Friend WithEvents FindButton As System.Windows.Forms.Button
 End Class

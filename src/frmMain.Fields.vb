@@ -9,18 +9,12 @@ Partial Public Class frmMain
     ''' change these controls as well as this form.
     ''' </summary>
     Friend WithEvents _menuStrip As System.Windows.Forms.MenuStrip
-    Friend WithEvents _viewMenu As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents _centerScreenMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents _filesGroupBox As System.Windows.Forms.GroupBox
     Friend WithEvents _filesToolStrip As System.Windows.Forms.ToolStrip
     Friend WithEvents _filesListView As System.Windows.Forms.ListView
     Friend WithEvents _modeGroupBox As System.Windows.Forms.GroupBox
-    Friend WithEvents _replaceLabel As System.Windows.Forms.Label
-    Friend WithEvents _replaceTextBox As System.Windows.Forms.TextBox
-    Friend WithEvents _findLabel As System.Windows.Forms.Label
     Friend WithEvents _findTextBox As System.Windows.Forms.TextBox
     Friend WithEvents _processGroupBox As System.Windows.Forms.GroupBox
-    Friend WithEvents _findButton As System.Windows.Forms.Button
     Friend WithEvents _progressBar As System.Windows.Forms.ProgressBar
     Friend WithEvents _filesContextMenu As System.Windows.Forms.ContextMenuStrip
     Friend WithEvents _openSeparator As System.Windows.Forms.ToolStripSeparator

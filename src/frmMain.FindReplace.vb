@@ -107,10 +107,10 @@ Partial Public Class frmMain
                     Case SearchMode.Replace
                         ' The comparison is exact and case-sensitive, so a replace that differs
                         ' only in case is allowed.
-                        If SearchTextBox.Text = FolderTextBox.Text Then
+                        If SearchTextBox.Text = ReplaceTextBox.Text Then
                             MsgBox(c12, MsgBoxStyle.Exclamation)
-                            FolderTextBox.SelectAll()
-                            FolderTextBox.Focus()
+                            ReplaceTextBox.SelectAll()
+                            ReplaceTextBox.Focus()
                             Exit Sub
                         End If
                         message = c15
@@ -134,13 +134,13 @@ Partial Public Class frmMain
                 ' The button of the running operation stays enabled with new text, and the other
                 ' one is disabled.
                 If operation = SearchMode.Find Then
-                    BrowseButton.Text = c24
-                    BrowseButton.Cursor = Cursors.Default
+                    FindButton.Text = c24
+                    FindButton.Cursor = Cursors.Default
                     ReplaceButton.Enabled = False
                 Else
                     ReplaceButton.Text = c24
                     ReplaceButton.Cursor = Cursors.Default
-                    BrowseButton.Enabled = False
+                    FindButton.Enabled = False
                 End If
                 Application.DoEvents()
 
@@ -157,11 +157,11 @@ Partial Public Class frmMain
                 errorCount = 0
                 totalCount = ResultsList.Items.Count
                 Settings.FindText = SearchTextBox.Text 'holds a copy of the original searched string
-                Settings.ReplaceText = FolderTextBox.Text  'holds a copy of the replace string
+                Settings.ReplaceText = ReplaceTextBox.Text  'holds a copy of the replace string
 
-                SearchOptionsGroup.Enabled = False
-                ReplaceGroup.Enabled = False
-                OptionCheckBox.Enabled = False
+                FilesGroup.Enabled = False
+                OptionsGroup.Enabled = False
+                MatchCaseCheckBox.Enabled = False
                 MainMenu.Enabled = False ' V1.2.0 changes
 
                 If Settings.SelectionOnly Then
@@ -175,13 +175,13 @@ Partial Public Class frmMain
                 lines = Nothing
                 result = Nothing
                 ' This can be negative when the replace text is shorter than the find text.
-                lengthDelta = FolderTextBox.Text.Length - SearchTextBox.Text.Length
+                lengthDelta = ReplaceTextBox.Text.Length - SearchTextBox.Text.Length
                 comparison = StringComparison.CurrentCultureIgnoreCase
                 compareMode = CompareMethod.Text
                 ' Both comparison settings are switched together, so the IndexOf searches and the
                 ' VB Replace call agree on case.
-                If OptionCheckBox.Checked Then comparison = StringComparison.CurrentCulture : compareMode = CompareMethod.Binary  'case sensitive
-                HelpLabel.Text = c51
+                If MatchCaseCheckBox.Checked Then comparison = StringComparison.CurrentCulture : compareMode = CompareMethod.Binary  'case sensitive
+                StatusLabel.Text = c51
                 Application.DoEvents()
                 For Each item In ResultsList.Items
 
@@ -191,10 +191,10 @@ Partial Public Class frmMain
 
                     If _buttonsLocked Then Exit For 'cancel was clicked - _buttonsLocked was set to true by the Stop click in OnActionButtonClick
                     If Settings.SelectionOnly AndAlso Not item.Selected Then
-                        If HelpLabel.Text <> c51 Then HelpLabel.Text = c51 : Application.DoEvents()
+                        If StatusLabel.Text <> c51 Then StatusLabel.Text = c51 : Application.DoEvents()
                     Else
                         Try
-                            HelpLabel.Text = c29 & item.Text
+                            StatusLabel.Text = c29 & item.Text
                             Application.DoEvents()
                             result = CType(item.Tag, FileResult)
                             result.Mode = operation
@@ -254,7 +254,7 @@ Partial Public Class frmMain
                             ' content is split on c60 and line/column positions are reported.
                             If (operation = SearchMode.Find AndAlso (SearchTextBox.Text.Contains(oh) OrElse SearchTextBox.Text.Contains(oa))) OrElse
                                 (operation = SearchMode.Replace AndAlso (SearchTextBox.Text.Contains(oh) OrElse SearchTextBox.Text.Contains(oa) OrElse
-                                FolderTextBox.Text.Contains(oh) OrElse FolderTextBox.Text.Contains(oa))) Then
+                                ReplaceTextBox.Text.Contains(oh) OrElse ReplaceTextBox.Text.Contains(oa))) Then
                                 result.Scope = ScanMode.multipleLines
 
                                 matchIndex = 0
@@ -289,12 +289,12 @@ Partial Public Class frmMain
                                     End If
                                 Loop Until matchIndex = -1
                                 If operation = SearchMode.Replace And found Then
-                                    If OptionCheckBox.Checked Then
-                                        ' compareMode is already Binary when OptionCheckBox is
+                                    If MatchCaseCheckBox.Checked Then
+                                        ' compareMode is already Binary when MatchCaseCheckBox is
                                         ' checked, so both calls compare the same way.
-                                        content = Replace(content, SearchTextBox.Text, FolderTextBox.Text, 1, -1, CompareMethod.Binary)
+                                        content = Replace(content, SearchTextBox.Text, ReplaceTextBox.Text, 1, -1, CompareMethod.Binary)
                                     Else
-                                        content = Replace(content, SearchTextBox.Text, FolderTextBox.Text, 1, -1, compareMode)
+                                        content = Replace(content, SearchTextBox.Text, ReplaceTextBox.Text, 1, -1, compareMode)
                                     End If
                                     ' The file is overwritten with the same encoding it was read
                                     ' with.
@@ -329,8 +329,8 @@ Partial Public Class frmMain
                                                 ' replacement that contains the find text is not
                                                 ' matched again.
                                                 lines(lineIndex) = lines(lineIndex).Remove(linePos, SearchTextBox.Text.Length)
-                                                lines(lineIndex) = lines(lineIndex).Insert(linePos, FolderTextBox.Text)
-                                                lineSearchFrom = linePos + FolderTextBox.Text.Length
+                                                lines(lineIndex) = lines(lineIndex).Insert(linePos, ReplaceTextBox.Text)
+                                                lineSearchFrom = linePos + ReplaceTextBox.Text.Length
                                         End Select
 
                                         ' Line and column are 1-based. In Replace mode the column
@@ -390,43 +390,43 @@ NextFile:
                 If foundCount > 0 Then ResultsList.EnsureVisible(0)
 
                 _isBusy = False 'we are done replace-ing so we are changing _isBusy back to false
-                SearchOptionsGroup.Enabled = True
-                OptionCheckBox.Enabled = True
+                FilesGroup.Enabled = True
+                MatchCaseCheckBox.Enabled = True
                 ' The text boxes stay read-only while the summary dialogs are shown and are
                 ' released at 307.
                 SearchTextBox.ReadOnly = True
-                FolderTextBox.ReadOnly = True
+                ReplaceTextBox.ReadOnly = True
                 MainMenu.Enabled = True
 
-                BrowseButton.Text = c23
+                FindButton.Text = c23
                 ReplaceButton.Text = c22
 
                 ' _buttonsLocked still marks a cancelled run here.
-                If _buttonsLocked Then HelpLabel.Text = c85 Else HelpLabel.Text = c86
+                If _buttonsLocked Then StatusLabel.Text = c85 Else StatusLabel.Text = c86
                 If operation = SearchMode.Find Then
-                    HelpLabel.Text &= foundCount & c87
+                    StatusLabel.Text &= foundCount & c87
                 Else
-                    HelpLabel.Text &= foundCount & c88
+                    StatusLabel.Text &= foundCount & c88
                 End If
                 If errorCount > 0 Then
-                    HelpLabel.Text &= c89 & errorCount & c90
-                    HelpLabel.ForeColor = Color.Red
+                    StatusLabel.Text &= c89 & errorCount & c90
+                    StatusLabel.ForeColor = Color.Red
                     ' The Hand cursor is the flag StatusLabelClick checks before reopening the
                     ' error dialog. ResetResults sets it back to Default.
-                    HelpLabel.Cursor = Cursors.Hand
-                    MsgBox(HelpLabel.Text, MsgBoxStyle.Exclamation, c91)
+                    StatusLabel.Cursor = Cursors.Hand
+                    MsgBox(StatusLabel.Text, MsgBoxStyle.Exclamation, c91)
                     frmErrors.TxtErrors.SelectionStart = errorTextStart
                     frmErrors.ShowDialog(Me)
                 Else
-                    HelpLabel.Text &= "."
-                    HelpToolTip.SetToolTip(HelpLabel, String.Empty)
-                    MsgBox(HelpLabel.Text, MsgBoxStyle.Information, operation.ToString & c93)
+                    StatusLabel.Text &= "."
+                    HelpToolTip.SetToolTip(StatusLabel, String.Empty)
+                    MsgBox(StatusLabel.Text, MsgBoxStyle.Information, operation.ToString & c93)
                 End If
-                ReplaceGroup.Enabled = True
+                OptionsGroup.Enabled = True
                 ResultsList.AllowDrop = True
                 SearchTextBox.ReadOnly = False
-                FolderTextBox.ReadOnly = False
-                BrowseButton.Enabled = True
+                ReplaceTextBox.ReadOnly = False
+                FindButton.Enabled = True
                 ReplaceButton.Enabled = True
                 GC.Collect()
                 .Cursor = Cursors.Default
@@ -438,10 +438,10 @@ NextFile:
         With Me
             .Cursor = Cursors.WaitCursor
             .SearchProgress.Value = 0
-            .HelpLabel.Text = c94
-            .HelpLabel.ForeColor = Color.Black
-            .HelpLabel.Cursor = Cursors.Default
-            .HelpLabel.Refresh()
+            .StatusLabel.Text = c94
+            .StatusLabel.ForeColor = Color.Black
+            .StatusLabel.Cursor = Cursors.Default
+            .StatusLabel.Refresh()
             Application.DoEvents()
             Dim result As FileResult
             For Each item As ListViewItem In .ResultsList.Items
@@ -458,7 +458,7 @@ NextFile:
                 If result.Scope <> ScanMode.None Then result.Scope = ScanMode.None
                 '.1.2.0.0 changes
             Next
-            .HelpLabel.Text = String.Empty
+            .StatusLabel.Text = String.Empty
 
             GC.Collect()
             .Cursor = Cursors.Default
@@ -546,8 +546,8 @@ NextFile:
         Return detected
     End Function
 
-    Private Sub StatusLabelClick(ByVal sender As Object, ByVal e As EventArgs) Handles HelpLabel.Click
-        If HelpLabel.Cursor = Cursors.Hand Then
+    Private Sub StatusLabelClick(ByVal sender As Object, ByVal e As EventArgs) Handles StatusLabel.Click
+        If StatusLabel.Cursor = Cursors.Hand Then
             With frmErrors
                 .ShowDialog(Me)
             End With
@@ -566,13 +566,13 @@ NextFile:
         Dim labelWidth As Integer
         Dim groupWidth As Integer
         With Me
-            labelWidth = .HelpLabel.Width
-            groupWidth = .FolderGroup.Width
+            labelWidth = .StatusLabel.Width
+            groupWidth = .ProcessGroup.Width
             ' The tooltip carries the full text only when the label runs past the group's width.
-            If labelWidth > groupWidth - .HelpLabel.Left Then
-                HelpToolTip.SetToolTip(.HelpLabel, .HelpLabel.Text)
+            If labelWidth > groupWidth - .StatusLabel.Left Then
+                HelpToolTip.SetToolTip(.StatusLabel, .StatusLabel.Text)
             Else
-                HelpToolTip.SetToolTip(.HelpLabel, String.Empty)
+                HelpToolTip.SetToolTip(.StatusLabel, String.Empty)
             End If
         End With
     End Sub

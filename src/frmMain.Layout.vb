@@ -12,66 +12,66 @@ Partial Public Class frmMain
         Me._components = New System.ComponentModel.Container
         Me.MainMenu = New System.Windows.Forms.MenuStrip
         Me.FileMenu = New System.Windows.Forms.ToolStripMenuItem
-        Me.SixthMenuItem = New System.Windows.Forms.ToolStripMenuItem
-        Me.SeventhMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.FileAddFolderMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.FileAddFilesMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.SecondSeparator = New System.Windows.Forms.ToolStripSeparator
-        Me.ReplaceMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.ExitMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.EditMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.SelectAllMenuItem = New System.Windows.Forms.ToolStripMenuItem
-        Me.SelectNoneMenuItem = New System.Windows.Forms.ToolStripMenuItem
-        Me.SelectInvertMenuItem = New System.Windows.Forms.ToolStripMenuItem
-        Me.OpenMenuItem = New System.Windows.Forms.ToolStripMenuItem
-        Me.ExitMenuItem = New System.Windows.Forms.ToolStripMenuItem
-        Me.ThirdMenuItem = New System.Windows.Forms.ToolStripMenuItem
-        Me.FourthMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.InvertSelectionMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.RemoveSelectedMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.ViewMenu = New System.Windows.Forms.ToolStripMenuItem
+        Me.CenterScreenMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.ToolsMenu = New System.Windows.Forms.ToolStripMenuItem
+        Me.OptionsMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.AboutMenuItem = New System.Windows.Forms.ToolStripMenuItem
-        Me.SearchOptionsGroup = New System.Windows.Forms.GroupBox
+        Me.FilesGroup = New System.Windows.Forms.GroupBox
         Me.ResultsList = New System.Windows.Forms.ListView
         Me.FileNameColumn = New System.Windows.Forms.ColumnHeader
-        Me.SizeColumn = New System.Windows.Forms.ColumnHeader
-        Me.NameColumnHeader = New System.Windows.Forms.ColumnHeader
+        Me.CountColumn = New System.Windows.Forms.ColumnHeader
+        Me.FolderColumn = New System.Windows.Forms.ColumnHeader
         ' Components given _components are added to that container. Controls are owned instead
         ' through the Controls collections they are added to.
         Me.ResultsContextMenu = New System.Windows.Forms.ContextMenuStrip(Me._components)
-        Me.FifthMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.ContextAddFilesMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.FirstSeparator = New System.Windows.Forms.ToolStripSeparator
-        Me.NinthMenuItem = New System.Windows.Forms.ToolStripMenuItem
-        Me.TenthMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.ContextSelectAllMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.ContextInvertSelectionMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.ContextSeparator = New System.Windows.Forms.ToolStripSeparator
-        Me.EleventhMenuItem = New System.Windows.Forms.ToolStripMenuItem
-        Me.TwelfthMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.ContextRemoveSelectedMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.ClearListMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.ThirdSeparator = New System.Windows.Forms.ToolStripSeparator
         Me.CopyFileNameMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.CopyFilePathMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.CopySeparator = New System.Windows.Forms.ToolStripSeparator
-        Me.EighthMenuItem = New System.Windows.Forms.ToolStripMenuItem
-        Me.CopyPathMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.ContextEditorMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.CopyFolderPathMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.IconList = New System.Windows.Forms.ImageList(Me._components)
-        Me.CountLabel = New System.Windows.Forms.Label
+        Me.SeparatorLabel = New System.Windows.Forms.Label
         Me.ToolBar = New System.Windows.Forms.ToolStrip
-        Me.MainDropDownButton = New System.Windows.Forms.ToolStripDropDownButton
-        Me.FirstMenuItem = New System.Windows.Forms.ToolStripMenuItem
-        Me.SecondMenuItem = New System.Windows.Forms.ToolStripMenuItem
-        Me.OptionsDropDownButton = New System.Windows.Forms.ToolStripDropDownButton
-        Me.FourteenthMenuItem = New System.Windows.Forms.ToolStripMenuItem
-        Me.ThirteenthMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.AddDropDownButton = New System.Windows.Forms.ToolStripDropDownButton
+        Me.ToolBarAddFilesMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.ToolBarAddFolderMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.ViewDropDownButton = New System.Windows.Forms.ToolStripDropDownButton
+        Me.DetailsMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.ToolBarEditorMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.MenuSeparator = New System.Windows.Forms.ToolStripSeparator
         Me.ViewErrorsSplitButton = New System.Windows.Forms.ToolStripSplitButton
         Me.ClearErrorsMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.MenuSeparator1 = New System.Windows.Forms.ToolStripSeparator
-        Me.StatusLinkLabel = New System.Windows.Forms.ToolStripLabel
-        Me.ReplaceGroup = New System.Windows.Forms.GroupBox
+        Me.FilterLinkLabel = New System.Windows.Forms.ToolStripLabel
+        Me.OptionsGroup = New System.Windows.Forms.GroupBox
         Me.SelectionOnlyCheckBox = New System.Windows.Forms.CheckBox
-        Me.SecondCheckBox = New System.Windows.Forms.CheckBox
-        Me.OptionCheckBox = New System.Windows.Forms.CheckBox
+        Me.PostFilterCheckBox = New System.Windows.Forms.CheckBox
+        Me.MatchCaseCheckBox = New System.Windows.Forms.CheckBox
         Me.SearchTextBox = New System.Windows.Forms.TextBox
-        Me.FolderTextBox = New System.Windows.Forms.TextBox
-        Me.StatusLabel = New System.Windows.Forms.Label
-        Me.FolderLabel = New System.Windows.Forms.Label
-        Me.FolderGroup = New System.Windows.Forms.GroupBox
+        Me.ReplaceTextBox = New System.Windows.Forms.TextBox
+        Me.ReplaceLabel = New System.Windows.Forms.Label
+        Me.FindLabel = New System.Windows.Forms.Label
+        Me.ProcessGroup = New System.Windows.Forms.GroupBox
         Me.ReplaceButton = New System.Windows.Forms.Button
-        Me.HelpLabel = New System.Windows.Forms.Label
-        Me.BrowseButton = New System.Windows.Forms.Button
+        Me.StatusLabel = New System.Windows.Forms.Label
+        Me.FindButton = New System.Windows.Forms.Button
         Me.SearchProgress = New System.Windows.Forms.ProgressBar
         Me.OpenDialog = New System.Windows.Forms.OpenFileDialog
         Me.FolderDialog = New System.Windows.Forms.FolderBrowserDialog
@@ -80,16 +80,16 @@ Partial Public Class frmMain
         ' set below. Each call is matched by a ResumeLayout at the end of the method, and a
         ' missing match leaves that container's layout frozen.
         Me.MainMenu.SuspendLayout()
-        Me.SearchOptionsGroup.SuspendLayout()
+        Me.FilesGroup.SuspendLayout()
         Me.ResultsContextMenu.SuspendLayout()
         Me.ToolBar.SuspendLayout()
-        Me.ReplaceGroup.SuspendLayout()
-        Me.FolderGroup.SuspendLayout()
+        Me.OptionsGroup.SuspendLayout()
+        Me.ProcessGroup.SuspendLayout()
         Me.SuspendLayout()
         '
         'MainMenu
         '
-        Me.MainMenu.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.FileMenu, Me.EditMenuItem, Me.OpenMenuItem, Me.ThirdMenuItem, Me.AboutMenuItem})
+        Me.MainMenu.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.FileMenu, Me.EditMenuItem, Me.ViewMenu, Me.ToolsMenu, Me.AboutMenuItem})
         Me.MainMenu.Location = New System.Drawing.Point(0, 0)
         ' The Name string, not the field name, is the key for lookups by name such as
         ' Controls.Find. Several Name values in this form differ from their fields.
@@ -100,39 +100,39 @@ Partial Public Class frmMain
         '
         'FileMenu
         '
-        Me.FileMenu.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.SixthMenuItem, Me.SeventhMenuItem, Me.SecondSeparator, Me.ReplaceMenuItem})
+        Me.FileMenu.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.FileAddFolderMenuItem, Me.FileAddFilesMenuItem, Me.SecondSeparator, Me.ExitMenuItem})
         Me.FileMenu.Name = "mnuFile"
         Me.FileMenu.Size = New System.Drawing.Size(37, 20)
         Me.FileMenu.Text = "&File"
         '
-        'SixthMenuItem
+        'FileAddFolderMenuItem
         '
-        Me.SixthMenuItem.Name = "mnuFNew"
-        Me.SixthMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.F), System.Windows.Forms.Keys)
-        Me.SixthMenuItem.Size = New System.Drawing.Size(183, 22)
-        Me.SixthMenuItem.Text = "New &Folder Replace"
+        Me.FileAddFolderMenuItem.Name = "mnuFNew"
+        Me.FileAddFolderMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.F), System.Windows.Forms.Keys)
+        Me.FileAddFolderMenuItem.Size = New System.Drawing.Size(183, 22)
+        Me.FileAddFolderMenuItem.Text = "New &Folder Replace"
         '
-        'SeventhMenuItem
+        'FileAddFilesMenuItem
         '
-        Me.SeventhMenuItem.Name = "mnuFNewProfile"
-        Me.SeventhMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.D), System.Windows.Forms.Keys)
-        Me.SeventhMenuItem.Size = New System.Drawing.Size(183, 22)
-        Me.SeventhMenuItem.Text = "New R&eplace Template"
+        Me.FileAddFilesMenuItem.Name = "mnuFNewProfile"
+        Me.FileAddFilesMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.D), System.Windows.Forms.Keys)
+        Me.FileAddFilesMenuItem.Size = New System.Drawing.Size(183, 22)
+        Me.FileAddFilesMenuItem.Text = "New R&eplace Template"
         '
         'SecondSeparator
         '
         Me.SecondSeparator.Name = "mnuFSeparator"
         Me.SecondSeparator.Size = New System.Drawing.Size(180, 6)
         '
-        'ReplaceMenuItem
+        'ExitMenuItem
         '
-        Me.ReplaceMenuItem.Name = "mnuFSave"
-        Me.ReplaceMenuItem.Size = New System.Drawing.Size(183, 22)
-        Me.ReplaceMenuItem.Text = "&Save Replace stuff into List"
+        Me.ExitMenuItem.Name = "mnuFSave"
+        Me.ExitMenuItem.Size = New System.Drawing.Size(183, 22)
+        Me.ExitMenuItem.Text = "&Save Replace stuff into List"
         '
         'EditMenuItem
         '
-        Me.EditMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.SelectAllMenuItem, Me.SelectNoneMenuItem, Me.SelectInvertMenuItem})
+        Me.EditMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.SelectAllMenuItem, Me.InvertSelectionMenuItem, Me.RemoveSelectedMenuItem})
         Me.EditMenuItem.Name = "mnuEdit"
         Me.EditMenuItem.Size = New System.Drawing.Size(39, 20)
         Me.EditMenuItem.Text = "&Edit"
@@ -146,46 +146,46 @@ Partial Public Class frmMain
         Me.SelectAllMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.SelectAllMenuItem.Text = "Select &All Files"
         '
-        'SelectNoneMenuItem
+        'InvertSelectionMenuItem
         '
-        Me.SelectNoneMenuItem.Name = "mnuEInvert"
-        Me.SelectNoneMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.N), System.Windows.Forms.Keys)
-        Me.SelectNoneMenuItem.Size = New System.Drawing.Size(180, 22)
-        Me.SelectNoneMenuItem.Text = "&Invert Selected Files"
+        Me.InvertSelectionMenuItem.Name = "mnuEInvert"
+        Me.InvertSelectionMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.N), System.Windows.Forms.Keys)
+        Me.InvertSelectionMenuItem.Size = New System.Drawing.Size(180, 22)
+        Me.InvertSelectionMenuItem.Text = "&Invert Selected Files"
         '
-        'SelectInvertMenuItem
+        'RemoveSelectedMenuItem
         '
-        Me.SelectInvertMenuItem.Enabled = False
-        Me.SelectInvertMenuItem.Name = "mnuEDelete"
-        Me.SelectInvertMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.I), System.Windows.Forms.Keys)
-        Me.SelectInvertMenuItem.Size = New System.Drawing.Size(180, 22)
-        Me.SelectInvertMenuItem.Text = "Delete &Items"
+        Me.RemoveSelectedMenuItem.Enabled = False
+        Me.RemoveSelectedMenuItem.Name = "mnuEDelete"
+        Me.RemoveSelectedMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.I), System.Windows.Forms.Keys)
+        Me.RemoveSelectedMenuItem.Size = New System.Drawing.Size(180, 22)
+        Me.RemoveSelectedMenuItem.Text = "Delete &Items"
         '
-        'OpenMenuItem
+        'ViewMenu
         '
-        Me.OpenMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ExitMenuItem})
-        Me.OpenMenuItem.Name = "mnuView"
-        Me.OpenMenuItem.Size = New System.Drawing.Size(44, 20)
-        Me.OpenMenuItem.Text = "&View"
+        Me.ViewMenu.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.CenterScreenMenuItem})
+        Me.ViewMenu.Name = "mnuView"
+        Me.ViewMenu.Size = New System.Drawing.Size(44, 20)
+        Me.ViewMenu.Text = "&View"
         '
-        'ExitMenuItem
+        'CenterScreenMenuItem
         '
-        Me.ExitMenuItem.Name = "mnuVExplorer"
-        Me.ExitMenuItem.Size = New System.Drawing.Size(147, 22)
-        Me.ExitMenuItem.Text = "Explorer &Toolbar"
+        Me.CenterScreenMenuItem.Name = "mnuVExplorer"
+        Me.CenterScreenMenuItem.Size = New System.Drawing.Size(147, 22)
+        Me.CenterScreenMenuItem.Text = "Explorer &Toolbar"
         '
-        'ThirdMenuItem
+        'ToolsMenu
         '
-        Me.ThirdMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.FourthMenuItem})
-        Me.ThirdMenuItem.Name = "mnuEAbout"
-        Me.ThirdMenuItem.Size = New System.Drawing.Size(48, 20)
-        Me.ThirdMenuItem.Text = "Abo&ut"
+        Me.ToolsMenu.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.OptionsMenuItem})
+        Me.ToolsMenu.Name = "mnuEAbout"
+        Me.ToolsMenu.Size = New System.Drawing.Size(48, 20)
+        Me.ToolsMenu.Text = "Abo&ut"
         '
-        'FourthMenuItem
+        'OptionsMenuItem
         '
-        Me.FourthMenuItem.Name = "mnuAbout"
-        Me.FourthMenuItem.Size = New System.Drawing.Size(125, 22)
-        Me.FourthMenuItem.Text = "About the Dev"
+        Me.OptionsMenuItem.Name = "mnuAbout"
+        Me.OptionsMenuItem.Size = New System.Drawing.Size(125, 22)
+        Me.OptionsMenuItem.Text = "About the Dev"
         '
         'AboutMenuItem
         '
@@ -193,44 +193,44 @@ Partial Public Class frmMain
         Me.AboutMenuItem.Size = New System.Drawing.Size(52, 20)
         Me.AboutMenuItem.Text = "&Help"
         '
-        'SearchOptionsGroup
+        'FilesGroup
         '
-        Me.SearchOptionsGroup.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
+        Me.FilesGroup.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
                     Or System.Windows.Forms.AnchorStyles.Left) _
                     Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.SearchOptionsGroup.Controls.Add(Me.ResultsList)
-        Me.SearchOptionsGroup.Controls.Add(Me.CountLabel)
-        Me.SearchOptionsGroup.Controls.Add(Me.ToolBar)
+        Me.FilesGroup.Controls.Add(Me.ResultsList)
+        Me.FilesGroup.Controls.Add(Me.SeparatorLabel)
+        Me.FilesGroup.Controls.Add(Me.ToolBar)
         ' 27 places the group just under the 24-pixel menu strip.
-        Me.SearchOptionsGroup.Location = New System.Drawing.Point(12, 27)
-        Me.SearchOptionsGroup.Name = "pnlFilesFolders"
-        Me.SearchOptionsGroup.Padding = New System.Windows.Forms.Padding(3, 3, 3, 4)
+        Me.FilesGroup.Location = New System.Drawing.Point(12, 27)
+        Me.FilesGroup.Name = "pnlFilesFolders"
+        Me.FilesGroup.Padding = New System.Windows.Forms.Padding(3, 3, 3, 4)
         ' Only this group is anchored to both top and bottom, so a change in form height goes to
         ' the file list. The two lower groups are anchored Bottom and move with the bottom edge.
-        Me.SearchOptionsGroup.Size = New System.Drawing.Size(481, 160)
-        Me.SearchOptionsGroup.TabIndex = 1
-        Me.SearchOptionsGroup.TabStop = False
-        Me.SearchOptionsGroup.Text = "Files/Folders"
+        Me.FilesGroup.Size = New System.Drawing.Size(481, 160)
+        Me.FilesGroup.TabIndex = 1
+        Me.FilesGroup.TabStop = False
+        Me.FilesGroup.Text = "Files/Folders"
         '
         'ResultsList
         '
         Me.ResultsList.AllowDrop = True
-        ' Column order fixes the subitem indexes. 0 is the file name, 1 the size and 2 the folder,
+        ' Column order fixes the subitem indexes. 0 is the file name, 1 the match count and 2 the folder,
         ' so code that fills items must add subitems in this same order.
-        Me.ResultsList.Columns.AddRange(New System.Windows.Forms.ColumnHeader() {Me.FileNameColumn, Me.SizeColumn, Me.NameColumnHeader})
+        Me.ResultsList.Columns.AddRange(New System.Windows.Forms.ColumnHeader() {Me.FileNameColumn, Me.CountColumn, Me.FolderColumn})
         ' Assigning the strip here makes a right-click on the list open it, with no click handler
         ' needed.
         Me.ResultsList.ContextMenuStrip = Me.ResultsContextMenu
         ' Docking runs from the last control in a container's Controls collection to the first.
         ' ToolBar was added last, so it takes the top strip (ToolStrip docks Top by default).
-        ' CountLabel docks Top under it. ResultsList was added first, so it fills whatever is
+        ' SeparatorLabel docks Top under it. ResultsList was added first, so it fills whatever is
         ' left. Reordering the Controls.Add calls changes which control gets which space.
         Me.ResultsList.Dock = System.Windows.Forms.DockStyle.Fill
         Me.ResultsList.FullRowSelect = True
         ' With HideSelection False, selected rows stay highlighted while focus is on a menu or
         ' button. This lets the user see which files the context-menu commands will act on.
         Me.ResultsList.HideSelection = False
-        ' 42 = CountLabel's top 41 + its height 1, so the list starts right under the one-pixel
+        ' 42 = SeparatorLabel's top 41 + its height 1, so the list starts right under the one-pixel
         ' rule.
         Me.ResultsList.Location = New System.Drawing.Point(3, 42)
         Me.ResultsList.Name = "ResultsList"
@@ -251,70 +251,70 @@ Partial Public Class frmMain
         Me.FileNameColumn.Text = "File Name"
         Me.FileNameColumn.Width = 200
         '
-        'SizeColumn
+        'CountColumn
         '
-        Me.SizeColumn.Text = "Size"
-        Me.SizeColumn.Width = 90
+        Me.CountColumn.Text = "Size"
+        Me.CountColumn.Width = 90
         '
-        'NameColumnHeader
+        'FolderColumn
         '
-        Me.NameColumnHeader.Text = "Folder"
-        Me.NameColumnHeader.Width = 150
+        Me.FolderColumn.Text = "Folder"
+        Me.FolderColumn.Width = 150
         '
         'ResultsContextMenu
         '
-        Me.ResultsContextMenu.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.FifthMenuItem, Me.FirstSeparator, Me.NinthMenuItem, Me.TenthMenuItem, Me.ContextSeparator, Me.EleventhMenuItem, Me.TwelfthMenuItem, Me.ThirdSeparator, Me.CopyFileNameMenuItem, Me.CopyFilePathMenuItem, Me.CopySeparator, Me.EighthMenuItem, Me.CopyPathMenuItem})
+        Me.ResultsContextMenu.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ContextAddFilesMenuItem, Me.FirstSeparator, Me.ContextSelectAllMenuItem, Me.ContextInvertSelectionMenuItem, Me.ContextSeparator, Me.ContextRemoveSelectedMenuItem, Me.ClearListMenuItem, Me.ThirdSeparator, Me.CopyFileNameMenuItem, Me.CopyFilePathMenuItem, Me.CopySeparator, Me.ContextEditorMenuItem, Me.CopyFolderPathMenuItem})
         Me.ResultsContextMenu.Name = "ResultsContextMenu"
         ' 226 = 9 items x 22 + 4 separators x 6 + 4. The strip autosizes, so adding or removing
         ' items changes this at run time.
         Me.ResultsContextMenu.Size = New System.Drawing.Size(182, 226)
         '
-        'FifthMenuItem
+        'ContextAddFilesMenuItem
         '
-        Me.FifthMenuItem.Image = Icons.y()
-        Me.FifthMenuItem.Name = "FifthMenuItem"
-        Me.FifthMenuItem.Size = New System.Drawing.Size(181, 22)
-        Me.FifthMenuItem.Text = "&Add Files..."
+        Me.ContextAddFilesMenuItem.Image = Icons.y()
+        Me.ContextAddFilesMenuItem.Name = "FifthMenuItem"
+        Me.ContextAddFilesMenuItem.Size = New System.Drawing.Size(181, 22)
+        Me.ContextAddFilesMenuItem.Text = "&Add Files..."
         '
         'FirstSeparator
         '
         Me.FirstSeparator.Name = "FirstSeparator"
         Me.FirstSeparator.Size = New System.Drawing.Size(178, 6)
         '
-        'NinthMenuItem
+        'ContextSelectAllMenuItem
         '
-        Me.NinthMenuItem.Image = Icons.ac()
-        Me.NinthMenuItem.Name = "NinthMenuItem"
-        Me.NinthMenuItem.Size = New System.Drawing.Size(181, 22)
-        Me.NinthMenuItem.Text = "Select &All"
-        Me.NinthMenuItem.ToolTipText = "Select all files in the list"
+        Me.ContextSelectAllMenuItem.Image = Icons.ac()
+        Me.ContextSelectAllMenuItem.Name = "NinthMenuItem"
+        Me.ContextSelectAllMenuItem.Size = New System.Drawing.Size(181, 22)
+        Me.ContextSelectAllMenuItem.Text = "Select &All"
+        Me.ContextSelectAllMenuItem.ToolTipText = "Select all files in the list"
         '
-        'TenthMenuItem
+        'ContextInvertSelectionMenuItem
         '
-        Me.TenthMenuItem.Image = Icons.oy()
-        Me.TenthMenuItem.Name = "TenthMenuItem"
-        Me.TenthMenuItem.Size = New System.Drawing.Size(181, 22)
-        Me.TenthMenuItem.Text = "&Invert Selection"
-        Me.TenthMenuItem.ToolTipText = "Invert the selection"
+        Me.ContextInvertSelectionMenuItem.Image = Icons.oy()
+        Me.ContextInvertSelectionMenuItem.Name = "TenthMenuItem"
+        Me.ContextInvertSelectionMenuItem.Size = New System.Drawing.Size(181, 22)
+        Me.ContextInvertSelectionMenuItem.Text = "&Invert Selection"
+        Me.ContextInvertSelectionMenuItem.ToolTipText = "Invert the selection"
         '
         'ContextSeparator
         '
         Me.ContextSeparator.Name = "ContextSeparator"
         Me.ContextSeparator.Size = New System.Drawing.Size(178, 6)
         '
-        'EleventhMenuItem
+        'ContextRemoveSelectedMenuItem
         '
-        Me.EleventhMenuItem.Image = Icons.ab()
-        Me.EleventhMenuItem.Name = "EleventhMenuItem"
-        Me.EleventhMenuItem.Size = New System.Drawing.Size(181, 22)
-        Me.EleventhMenuItem.Text = "&Remove Selected"
+        Me.ContextRemoveSelectedMenuItem.Image = Icons.ab()
+        Me.ContextRemoveSelectedMenuItem.Name = "EleventhMenuItem"
+        Me.ContextRemoveSelectedMenuItem.Size = New System.Drawing.Size(181, 22)
+        Me.ContextRemoveSelectedMenuItem.Text = "&Remove Selected"
         '
-        'TwelfthMenuItem
+        'ClearListMenuItem
         '
-        Me.TwelfthMenuItem.Image = Icons.af()
-        Me.TwelfthMenuItem.Name = "TwelfthMenuItem"
-        Me.TwelfthMenuItem.Size = New System.Drawing.Size(181, 22)
-        Me.TwelfthMenuItem.Text = "&Clear List"
+        Me.ClearListMenuItem.Image = Icons.af()
+        Me.ClearListMenuItem.Name = "TwelfthMenuItem"
+        Me.ClearListMenuItem.Size = New System.Drawing.Size(181, 22)
+        Me.ClearListMenuItem.Text = "&Clear List"
         '
         'ThirdSeparator
         '
@@ -340,20 +340,20 @@ Partial Public Class frmMain
         Me.CopySeparator.Name = "CopySeparator"
         Me.CopySeparator.Size = New System.Drawing.Size(178, 6)
         '
-        'EighthMenuItem
+        'ContextEditorMenuItem
         '
-        Me.EighthMenuItem.Image = Icons.aa()
-        Me.EighthMenuItem.Name = "EighthMenuItem"
-        Me.EighthMenuItem.Size = New System.Drawing.Size(181, 22)
-        Me.EighthMenuItem.Text = "Profile Editor"
-        Me.EighthMenuItem.ToolTipText = "Open the profile editor"
+        Me.ContextEditorMenuItem.Image = Icons.aa()
+        Me.ContextEditorMenuItem.Name = "EighthMenuItem"
+        Me.ContextEditorMenuItem.Size = New System.Drawing.Size(181, 22)
+        Me.ContextEditorMenuItem.Text = "Profile Editor"
+        Me.ContextEditorMenuItem.ToolTipText = "Open the profile editor"
         '
-        'CopyPathMenuItem
+        'CopyFolderPathMenuItem
         '
-        Me.CopyPathMenuItem.Image = Icons.aa()
-        Me.CopyPathMenuItem.Name = "CopyPathMenuItem"
-        Me.CopyPathMenuItem.Size = New System.Drawing.Size(181, 22)
-        Me.CopyPathMenuItem.Text = "Copy &Folder Path"
+        Me.CopyFolderPathMenuItem.Image = Icons.aa()
+        Me.CopyFolderPathMenuItem.Name = "CopyPathMenuItem"
+        Me.CopyFolderPathMenuItem.Size = New System.Drawing.Size(181, 22)
+        Me.CopyFolderPathMenuItem.Text = "Copy &Folder Path"
         '
         'IconList
         '
@@ -361,21 +361,21 @@ Partial Public Class frmMain
         Me.IconList.ImageSize = New System.Drawing.Size(16, 16)
         Me.IconList.TransparentColor = System.Drawing.Color.Transparent
         '
-        'CountLabel
+        'SeparatorLabel
         '
-        Me.CountLabel.Dock = System.Windows.Forms.DockStyle.Top
-        Me.CountLabel.Location = New System.Drawing.Point(3, 41)
-        Me.CountLabel.Name = "pnlSeperator"
+        Me.SeparatorLabel.Dock = System.Windows.Forms.DockStyle.Top
+        Me.SeparatorLabel.Location = New System.Drawing.Point(3, 41)
+        Me.SeparatorLabel.Name = "pnlSeperator"
         ' The height of 1 is the whole visible line. Any extra height here is taken from the list
         ' below it, because the list fills what remains.
-        Me.CountLabel.Size = New System.Drawing.Size(475, 1)
-        Me.CountLabel.TabIndex = 4
+        Me.SeparatorLabel.Size = New System.Drawing.Size(475, 1)
+        Me.SeparatorLabel.TabIndex = 4
         '
         'ToolBar
         '
         Me.ToolBar.BackColor = System.Drawing.Color.Transparent
         Me.ToolBar.GripStyle = System.Windows.Forms.ToolStripGripStyle.Hidden
-        Me.ToolBar.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.MainDropDownButton, Me.OptionsDropDownButton, Me.MenuSeparator, Me.ViewErrorsSplitButton, Me.MenuSeparator1, Me.StatusLinkLabel})
+        Me.ToolBar.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.AddDropDownButton, Me.ViewDropDownButton, Me.MenuSeparator, Me.ViewErrorsSplitButton, Me.MenuSeparator1, Me.FilterLinkLabel})
         Me.ToolBar.Location = New System.Drawing.Point(3, 16)
         Me.ToolBar.Name = "tlsTB"
         ' With this False, the ToolTipText set on the toolbar buttons below is not shown on hover.
@@ -384,51 +384,51 @@ Partial Public Class frmMain
         Me.ToolBar.TabIndex = 0
         Me.ToolBar.Text = "ToolStrip1"
         '
-        'MainDropDownButton
+        'AddDropDownButton
         '
-        Me.MainDropDownButton.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.FirstMenuItem, Me.SecondMenuItem})
-        Me.MainDropDownButton.Image = Icons.z()
+        Me.AddDropDownButton.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolBarAddFilesMenuItem, Me.ToolBarAddFolderMenuItem})
+        Me.AddDropDownButton.Image = Icons.z()
         ' Pixels of exactly this color in the button image are drawn transparent.
-        Me.MainDropDownButton.ImageTransparentColor = System.Drawing.Color.Magenta
-        Me.MainDropDownButton.Name = "mnuTNew"
-        Me.MainDropDownButton.Size = New System.Drawing.Size(58, 22)
-        Me.MainDropDownButton.Text = "New"
-        Me.MainDropDownButton.ToolTipText = "Add File(s)"
+        Me.AddDropDownButton.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.AddDropDownButton.Name = "mnuTNew"
+        Me.AddDropDownButton.Size = New System.Drawing.Size(58, 22)
+        Me.AddDropDownButton.Text = "New"
+        Me.AddDropDownButton.ToolTipText = "Add File(s)"
         '
-        'FirstMenuItem
+        'ToolBarAddFilesMenuItem
         '
-        Me.FirstMenuItem.Font = New System.Drawing.Font("Segoe UI", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.FirstMenuItem.Name = "mnuTNewProfile"
-        Me.FirstMenuItem.Size = New System.Drawing.Size(116, 22)
-        Me.FirstMenuItem.Text = "New profile"
+        Me.ToolBarAddFilesMenuItem.Font = New System.Drawing.Font("Segoe UI", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ToolBarAddFilesMenuItem.Name = "mnuTNewProfile"
+        Me.ToolBarAddFilesMenuItem.Size = New System.Drawing.Size(116, 22)
+        Me.ToolBarAddFilesMenuItem.Text = "New profile"
         '
-        'SecondMenuItem
+        'ToolBarAddFolderMenuItem
         '
-        Me.SecondMenuItem.Name = "mnuTNewReplaceTemplate"
-        Me.SecondMenuItem.Size = New System.Drawing.Size(116, 22)
-        Me.SecondMenuItem.Text = "New template"
+        Me.ToolBarAddFolderMenuItem.Name = "mnuTNewReplaceTemplate"
+        Me.ToolBarAddFolderMenuItem.Size = New System.Drawing.Size(116, 22)
+        Me.ToolBarAddFolderMenuItem.Text = "New template"
         '
-        'OptionsDropDownButton
+        'ViewDropDownButton
         '
-        Me.OptionsDropDownButton.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.FourteenthMenuItem, Me.ThirteenthMenuItem})
-        Me.OptionsDropDownButton.Image = Icons.aa()
-        Me.OptionsDropDownButton.ImageTransparentColor = System.Drawing.Color.Magenta
-        Me.OptionsDropDownButton.Name = "mnuTViewEditor"
-        Me.OptionsDropDownButton.Size = New System.Drawing.Size(79, 22)
-        Me.OptionsDropDownButton.Text = "View/Edit"
-        Me.OptionsDropDownButton.ToolTipText = "View or Edit Profiles"
+        Me.ViewDropDownButton.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.DetailsMenuItem, Me.ToolBarEditorMenuItem})
+        Me.ViewDropDownButton.Image = Icons.aa()
+        Me.ViewDropDownButton.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.ViewDropDownButton.Name = "mnuTViewEditor"
+        Me.ViewDropDownButton.Size = New System.Drawing.Size(79, 22)
+        Me.ViewDropDownButton.Text = "View/Edit"
+        Me.ViewDropDownButton.ToolTipText = "View or Edit Profiles"
         '
-        'FourteenthMenuItem
+        'DetailsMenuItem
         '
-        Me.FourteenthMenuItem.Name = "mnuTVExplorer"
-        Me.FourteenthMenuItem.Size = New System.Drawing.Size(122, 22)
-        Me.FourteenthMenuItem.Text = "Replace List"
+        Me.DetailsMenuItem.Name = "mnuTVExplorer"
+        Me.DetailsMenuItem.Size = New System.Drawing.Size(122, 22)
+        Me.DetailsMenuItem.Text = "Replace List"
         '
-        'ThirteenthMenuItem
+        'ToolBarEditorMenuItem
         '
-        Me.ThirteenthMenuItem.Name = "mnuTVEditor"
-        Me.ThirteenthMenuItem.Size = New System.Drawing.Size(122, 22)
-        Me.ThirteenthMenuItem.Text = "Profile Editor"
+        Me.ToolBarEditorMenuItem.Name = "mnuTVEditor"
+        Me.ToolBarEditorMenuItem.Size = New System.Drawing.Size(122, 22)
+        Me.ToolBarEditorMenuItem.Text = "Profile Editor"
         '
         'MenuSeparator
         '
@@ -458,36 +458,36 @@ Partial Public Class frmMain
         Me.MenuSeparator1.Name = "ToolStripSeparator1"
         Me.MenuSeparator1.Size = New System.Drawing.Size(6, 25)
         '
-        'StatusLinkLabel
+        'FilterLinkLabel
         '
-        Me.StatusLinkLabel.ForeColor = System.Drawing.Color.Blue
-        Me.StatusLinkLabel.IsLink = True
-        Me.StatusLinkLabel.LinkBehavior = System.Windows.Forms.LinkBehavior.HoverUnderline
-        Me.StatusLinkLabel.Name = "tlsSites"
-        Me.StatusLinkLabel.Size = New System.Drawing.Size(83, 22)
-        Me.StatusLinkLabel.Text = "Dev's Blog"
+        Me.FilterLinkLabel.ForeColor = System.Drawing.Color.Blue
+        Me.FilterLinkLabel.IsLink = True
+        Me.FilterLinkLabel.LinkBehavior = System.Windows.Forms.LinkBehavior.HoverUnderline
+        Me.FilterLinkLabel.Name = "tlsSites"
+        Me.FilterLinkLabel.Size = New System.Drawing.Size(83, 22)
+        Me.FilterLinkLabel.Text = "Dev's Blog"
         ' Setting the visited color equal to ForeColor keeps the link looking the same after it is
         ' clicked.
-        Me.StatusLinkLabel.VisitedLinkColor = System.Drawing.Color.Blue
+        Me.FilterLinkLabel.VisitedLinkColor = System.Drawing.Color.Blue
         '
-        'ReplaceGroup
+        'OptionsGroup
         '
-        Me.ReplaceGroup.Anchor = CType(((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left) _
+        Me.OptionsGroup.Anchor = CType(((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left) _
                     Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.ReplaceGroup.Controls.Add(Me.SelectionOnlyCheckBox)
-        Me.ReplaceGroup.Controls.Add(Me.SecondCheckBox)
-        Me.ReplaceGroup.Controls.Add(Me.OptionCheckBox)
-        Me.ReplaceGroup.Controls.Add(Me.SearchTextBox)
-        Me.ReplaceGroup.Controls.Add(Me.FolderTextBox)
-        Me.ReplaceGroup.Controls.Add(Me.StatusLabel)
-        Me.ReplaceGroup.Controls.Add(Me.FolderLabel)
+        Me.OptionsGroup.Controls.Add(Me.SelectionOnlyCheckBox)
+        Me.OptionsGroup.Controls.Add(Me.PostFilterCheckBox)
+        Me.OptionsGroup.Controls.Add(Me.MatchCaseCheckBox)
+        Me.OptionsGroup.Controls.Add(Me.SearchTextBox)
+        Me.OptionsGroup.Controls.Add(Me.ReplaceTextBox)
+        Me.OptionsGroup.Controls.Add(Me.ReplaceLabel)
+        Me.OptionsGroup.Controls.Add(Me.FindLabel)
         ' 193 = 27 + 160 + 6 gap below the Files/Folders group.
-        Me.ReplaceGroup.Location = New System.Drawing.Point(12, 193)
-        Me.ReplaceGroup.Name = "pnlOptions"
-        Me.ReplaceGroup.Size = New System.Drawing.Size(481, 222)
-        Me.ReplaceGroup.TabIndex = 2
-        Me.ReplaceGroup.TabStop = False
-        Me.ReplaceGroup.Text = "Options"
+        Me.OptionsGroup.Location = New System.Drawing.Point(12, 193)
+        Me.OptionsGroup.Name = "pnlOptions"
+        Me.OptionsGroup.Size = New System.Drawing.Size(481, 222)
+        Me.OptionsGroup.TabIndex = 2
+        Me.OptionsGroup.TabStop = False
+        Me.OptionsGroup.Text = "Options"
         '
         'SelectionOnlyCheckBox
         '
@@ -502,30 +502,30 @@ Partial Public Class frmMain
         Me.HelpToolTip.SetToolTip(Me.SelectionOnlyCheckBox, "This option considers the original letter cases when finding words.")
         Me.SelectionOnlyCheckBox.UseVisualStyleBackColor = True
         '
-        'SecondCheckBox
+        'PostFilterCheckBox
         '
-        Me.SecondCheckBox.AutoSize = True
-        Me.SecondCheckBox.Location = New System.Drawing.Point(198, 195)
-        Me.SecondCheckBox.Name = "chkNC"
-        Me.SecondCheckBox.Size = New System.Drawing.Size(89, 17)
-        Me.SecondCheckBox.TabIndex = 23
-        Me.SecondCheckBox.Text = "Match &ALL"
-        Me.HelpToolTip.SetToolTip(Me.SecondCheckBox, "Replace All instances of Strings included in Replace List")
-        Me.SecondCheckBox.UseVisualStyleBackColor = True
+        Me.PostFilterCheckBox.AutoSize = True
+        Me.PostFilterCheckBox.Location = New System.Drawing.Point(198, 195)
+        Me.PostFilterCheckBox.Name = "chkNC"
+        Me.PostFilterCheckBox.Size = New System.Drawing.Size(89, 17)
+        Me.PostFilterCheckBox.TabIndex = 23
+        Me.PostFilterCheckBox.Text = "Match &ALL"
+        Me.HelpToolTip.SetToolTip(Me.PostFilterCheckBox, "Replace All instances of Strings included in Replace List")
+        Me.PostFilterCheckBox.UseVisualStyleBackColor = True
         '
-        'OptionCheckBox
+        'MatchCaseCheckBox
         '
-        Me.OptionCheckBox.AutoSize = True
-        Me.OptionCheckBox.Location = New System.Drawing.Point(9, 195)
-        Me.OptionCheckBox.Name = "chkAR"
-        Me.OptionCheckBox.Size = New System.Drawing.Size(83, 17)
-        Me.OptionCheckBox.TabIndex = 22
-        Me.OptionCheckBox.Text = "Alphabetic &T"
+        Me.MatchCaseCheckBox.AutoSize = True
+        Me.MatchCaseCheckBox.Location = New System.Drawing.Point(9, 195)
+        Me.MatchCaseCheckBox.Name = "chkAR"
+        Me.MatchCaseCheckBox.Size = New System.Drawing.Size(83, 17)
+        Me.MatchCaseCheckBox.TabIndex = 22
+        Me.MatchCaseCheckBox.Text = "Alphabetic &T"
         ' The tip is joined from two literals with & _. It holds right-to-left and non-Latin
         ' characters, so this file must stay in an encoding that keeps them.
-        Me.HelpToolTip.SetToolTip(Me.OptionCheckBox, "Enable this when using foreign language words like  لك أنـــــا or test してすみません" & _
+        Me.HelpToolTip.SetToolTip(Me.MatchCaseCheckBox, "Enable this when using foreign language words like  لك أنـــــا or test してすみません" & _
         "I will parse it ")
-        Me.OptionCheckBox.UseVisualStyleBackColor = True
+        Me.MatchCaseCheckBox.UseVisualStyleBackColor = True
         '
         'SearchTextBox
         '
@@ -545,57 +545,57 @@ Partial Public Class frmMain
         ' long entries scroll instead of wrapping.
         Me.SearchTextBox.WordWrap = False
         '
-        'FolderTextBox
+        'ReplaceTextBox
         '
-        Me.FolderTextBox.AcceptsReturn = True
-        Me.FolderTextBox.AcceptsTab = True
-        Me.FolderTextBox.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+        Me.ReplaceTextBox.AcceptsReturn = True
+        Me.ReplaceTextBox.AcceptsTab = True
+        Me.ReplaceTextBox.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
                     Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.FolderTextBox.Location = New System.Drawing.Point(9, 121)
-        Me.FolderTextBox.Multiline = True
-        Me.FolderTextBox.Name = "txtExc"
-        Me.FolderTextBox.ScrollBars = System.Windows.Forms.ScrollBars.Both
-        Me.FolderTextBox.Size = New System.Drawing.Size(464, 66)
-        Me.FolderTextBox.TabIndex = 21
-        Me.FolderTextBox.WordWrap = False
+        Me.ReplaceTextBox.Location = New System.Drawing.Point(9, 121)
+        Me.ReplaceTextBox.Multiline = True
+        Me.ReplaceTextBox.Name = "txtExc"
+        Me.ReplaceTextBox.ScrollBars = System.Windows.Forms.ScrollBars.Both
+        Me.ReplaceTextBox.Size = New System.Drawing.Size(464, 66)
+        Me.ReplaceTextBox.TabIndex = 21
+        Me.ReplaceTextBox.WordWrap = False
         '
-        'StatusLabel
+        'ReplaceLabel
         '
-        Me.StatusLabel.AutoSize = True
-        Me.StatusLabel.Location = New System.Drawing.Point(6, 105)
-        Me.StatusLabel.Name = "lblEx"
-        Me.StatusLabel.Size = New System.Drawing.Size(72, 13)
-        Me.StatusLabel.TabIndex = 12
-        Me.StatusLabel.Text = "E&xcude Files:"
+        Me.ReplaceLabel.AutoSize = True
+        Me.ReplaceLabel.Location = New System.Drawing.Point(6, 105)
+        Me.ReplaceLabel.Name = "lblEx"
+        Me.ReplaceLabel.Size = New System.Drawing.Size(72, 13)
+        Me.ReplaceLabel.TabIndex = 12
+        Me.ReplaceLabel.Text = "E&xcude Files:"
         '
-        'FolderLabel
+        'FindLabel
         '
-        Me.FolderLabel.AutoSize = True
-        Me.FolderLabel.Location = New System.Drawing.Point(6, 18)
-        Me.FolderLabel.Name = "lblExt"
-        Me.FolderLabel.Size = New System.Drawing.Size(62, 13)
+        Me.FindLabel.AutoSize = True
+        Me.FindLabel.Location = New System.Drawing.Point(6, 18)
+        Me.FindLabel.Name = "lblExt"
+        Me.FindLabel.Size = New System.Drawing.Size(62, 13)
         ' A label's & mnemonic moves focus to the next selectable control after the label's
         ' TabIndex. The TabIndex values in this group therefore decide which text box each Alt+key
         ' reaches.
-        Me.FolderLabel.TabIndex = 10
-        Me.FolderLabel.Text = "&Exclude Ext:"
+        Me.FindLabel.TabIndex = 10
+        Me.FindLabel.Text = "&Exclude Ext:"
         '
-        'FolderGroup
+        'ProcessGroup
         '
-        Me.FolderGroup.Anchor = CType(((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left) _
+        Me.ProcessGroup.Anchor = CType(((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left) _
                     Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.FolderGroup.Controls.Add(Me.ReplaceButton)
-        Me.FolderGroup.Controls.Add(Me.HelpLabel)
-        Me.FolderGroup.Controls.Add(Me.BrowseButton)
-        Me.FolderGroup.Controls.Add(Me.SearchProgress)
+        Me.ProcessGroup.Controls.Add(Me.ReplaceButton)
+        Me.ProcessGroup.Controls.Add(Me.StatusLabel)
+        Me.ProcessGroup.Controls.Add(Me.FindButton)
+        Me.ProcessGroup.Controls.Add(Me.SearchProgress)
         ' 423 = 193 + 222 + 8. The group ends at 501, leaving 11 pixels of the 512-pixel client
         ' height.
-        Me.FolderGroup.Location = New System.Drawing.Point(12, 423)
-        Me.FolderGroup.Name = "pnlReplace"
-        Me.FolderGroup.Size = New System.Drawing.Size(481, 78)
-        Me.FolderGroup.TabIndex = 3
-        Me.FolderGroup.TabStop = False
-        Me.FolderGroup.Text = "Replace"
+        Me.ProcessGroup.Location = New System.Drawing.Point(12, 423)
+        Me.ProcessGroup.Name = "pnlReplace"
+        Me.ProcessGroup.Size = New System.Drawing.Size(481, 78)
+        Me.ProcessGroup.TabIndex = 3
+        Me.ProcessGroup.TabStop = False
+        Me.ProcessGroup.Text = "Replace"
         '
         'ReplaceButton
         '
@@ -609,29 +609,29 @@ Partial Public Class frmMain
         Me.ReplaceButton.Text = "Replace"
         Me.ReplaceButton.UseVisualStyleBackColor = True
         '
-        'HelpLabel
+        'StatusLabel
         '
-        Me.HelpLabel.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+        Me.StatusLabel.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
                     Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         ' The label starts with no Text, so AutoSize gives it width 0. It grows when code sets
         ' Text.
-        Me.HelpLabel.AutoSize = True
-        Me.HelpLabel.Location = New System.Drawing.Point(160, 23)
-        Me.HelpLabel.Name = "lblText"
-        Me.HelpLabel.Size = New System.Drawing.Size(0, 13)
-        Me.HelpLabel.TabIndex = 7
+        Me.StatusLabel.AutoSize = True
+        Me.StatusLabel.Location = New System.Drawing.Point(160, 23)
+        Me.StatusLabel.Name = "lblText"
+        Me.StatusLabel.Size = New System.Drawing.Size(0, 13)
+        Me.StatusLabel.TabIndex = 7
         '
-        'BrowseButton
+        'FindButton
         '
-        Me.BrowseButton.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
-        Me.BrowseButton.Font = New System.Drawing.Font("Segoe UI", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.BrowseButton.ForeColor = System.Drawing.Color.DarkBlue
-        Me.BrowseButton.Location = New System.Drawing.Point(6, 17)
-        Me.BrowseButton.Name = "btnFind"
-        Me.BrowseButton.Size = New System.Drawing.Size(71, 25)
-        Me.BrowseButton.TabIndex = 31
-        Me.BrowseButton.Text = "Find Files"
-        Me.BrowseButton.UseVisualStyleBackColor = True
+        Me.FindButton.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
+        Me.FindButton.Font = New System.Drawing.Font("Segoe UI", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.FindButton.ForeColor = System.Drawing.Color.DarkBlue
+        Me.FindButton.Location = New System.Drawing.Point(6, 17)
+        Me.FindButton.Name = "btnFind"
+        Me.FindButton.Size = New System.Drawing.Size(71, 25)
+        Me.FindButton.TabIndex = 31
+        Me.FindButton.Text = "Find Files"
+        Me.FindButton.UseVisualStyleBackColor = True
         '
         'SearchProgress
         '
@@ -675,10 +675,10 @@ Partial Public Class frmMain
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(504, 512)
-        Me.Controls.Add(Me.SearchOptionsGroup)
-        Me.Controls.Add(Me.FolderGroup)
+        Me.Controls.Add(Me.FilesGroup)
+        Me.Controls.Add(Me.ProcessGroup)
         Me.Controls.Add(Me.MainMenu)
-        Me.Controls.Add(Me.ReplaceGroup)
+        Me.Controls.Add(Me.OptionsGroup)
         ' MainMenuStrip marks this strip as the form's main menu for Alt-key activation and menu
         ' merging.
         Me.MainMenuStrip = Me.MainMenu
@@ -690,17 +690,17 @@ Partial Public Class frmMain
         Me.Text = "File Finder and Replacer"
         Me.MainMenu.ResumeLayout(False)
         Me.MainMenu.PerformLayout()
-        Me.SearchOptionsGroup.ResumeLayout(False)
-        Me.SearchOptionsGroup.PerformLayout()
+        Me.FilesGroup.ResumeLayout(False)
+        Me.FilesGroup.PerformLayout()
         Me.ResultsContextMenu.ResumeLayout(False)
         ' ResumeLayout(False) skips the immediate layout, and the PerformLayout that follows runs
         ' it once after all items are set.
         Me.ToolBar.ResumeLayout(False)
         Me.ToolBar.PerformLayout()
-        Me.ReplaceGroup.ResumeLayout(False)
-        Me.ReplaceGroup.PerformLayout()
-        Me.FolderGroup.ResumeLayout(False)
-        Me.FolderGroup.PerformLayout()
+        Me.OptionsGroup.ResumeLayout(False)
+        Me.OptionsGroup.PerformLayout()
+        Me.ProcessGroup.ResumeLayout(False)
+        Me.ProcessGroup.PerformLayout()
         Me.ResumeLayout(False)
         Me.PerformLayout()
 
@@ -711,18 +711,18 @@ Partial Public Class frmMain
     ''' </summary>
     Friend WithEvents MainMenu As System.Windows.Forms.MenuStrip
     Friend WithEvents FileMenu As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ReplaceMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ExitMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents EditMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents SelectAllMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents SelectNoneMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents SelectInvertMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents OpenMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ExitMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents InvertSelectionMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RemoveSelectedMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ViewMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CenterScreenMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents AboutMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents SearchOptionsGroup As System.Windows.Forms.GroupBox
+    Friend WithEvents FilesGroup As System.Windows.Forms.GroupBox
     Friend WithEvents ResultsList As System.Windows.Forms.ListView
     Friend WithEvents FileNameColumn As System.Windows.Forms.ColumnHeader
-    Friend WithEvents SizeColumn As System.Windows.Forms.ColumnHeader
+    Friend WithEvents CountColumn As System.Windows.Forms.ColumnHeader
     ''' <summary>
     ''' Context menu Strip that will be attached to the ListView control
     ''' </summary>
@@ -732,7 +732,7 @@ Partial Public Class frmMain
     Friend WithEvents CopyFileNameMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents CopyFilePathMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents CopySeparator As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents CopyPathMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CopyFolderPathMenuItem As System.Windows.Forms.ToolStripMenuItem
     ''' <summary>
     ''' A Image List that will store the icons of the items in the ListView
     ''' </summary>
@@ -743,7 +743,7 @@ Partial Public Class frmMain
     ''' In the Files/Folder GroupBox
     ''' </summary>
     ''' <remarks></remarks>
-    Friend WithEvents CountLabel As System.Windows.Forms.Label
+    Friend WithEvents SeparatorLabel As System.Windows.Forms.Label
     ''' <summary>
     ''' Tool Strip With Buttons That Reflect the choice in the menu strip
     ''' Ia toolbar so tha user can access easily
@@ -758,15 +758,15 @@ Partial Public Class frmMain
     Friend WithEvents ViewErrorsSplitButton As System.Windows.Forms.ToolStripSplitButton
     Friend WithEvents ClearErrorsMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents MenuSeparator1 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents StatusLinkLabel As System.Windows.Forms.ToolStripLabel
-    Friend WithEvents ReplaceGroup As System.Windows.Forms.GroupBox
+    Friend WithEvents FilterLinkLabel As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents OptionsGroup As System.Windows.Forms.GroupBox
     Friend WithEvents SelectionOnlyCheckBox As System.Windows.Forms.CheckBox
     Friend WithEvents SearchTextBox As System.Windows.Forms.TextBox
-    Friend WithEvents FolderTextBox As System.Windows.Forms.TextBox
-    Friend WithEvents FolderLabel As System.Windows.Forms.Label
-    Friend WithEvents FolderGroup As System.Windows.Forms.GroupBox
+    Friend WithEvents ReplaceTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents FindLabel As System.Windows.Forms.Label
+    Friend WithEvents ProcessGroup As System.Windows.Forms.GroupBox
     Friend WithEvents ReplaceButton As System.Windows.Forms.Button
-    Friend WithEvents HelpLabel As System.Windows.Forms.Label
+    Friend WithEvents StatusLabel As System.Windows.Forms.Label
     Friend WithEvents SearchProgress As System.Windows.Forms.ProgressBar
     Friend WithEvents OpenDialog As System.Windows.Forms.OpenFileDialog
     Friend WithEvents FolderDialog As System.Windows.Forms.FolderBrowserDialog

@@ -22,13 +22,13 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    Private Sub CopyFolderPath(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CopyPathMenuItem.Click
+    Private Sub CopyFolderPath(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CopyFolderPathMenuItem.Click
         If ResultsList.SelectedItems.Count = 1 Then
             My.Computer.Clipboard.SetText(Path.GetDirectoryName(CType(ResultsList.SelectedItems(0).Tag, FileResult).FindText))
         End If
     End Sub
 
-    Private Sub ShowItemDetails(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FourteenthMenuItem.Click
+    Private Sub ShowItemDetails(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DetailsMenuItem.Click
         ' Needs at least one selected item. This line runs outside the Try, so an empty selection
         ' is not caught by the handler below.
         Dim itemTag As FileResult = CType(ResultsList.SelectedItems(0).Tag, FileResult)
@@ -98,7 +98,7 @@ Partial Public Class frmMain
         End Try
     End Sub
 
-    Private Sub LaunchEditor(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ThirteenthMenuItem.Click, EighthMenuItem.Click
+    Private Sub LaunchEditor(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolBarEditorMenuItem.Click, ContextEditorMenuItem.Click
         Try
             ' Quotes keep a path with spaces as one argument to Notepad.
             Process.Start("Notepad.exe", """" & CType(ResultsList.SelectedItems(0).Tag, FileResult).FindText & """")
@@ -147,27 +147,27 @@ Partial Public Class frmMain
         frmScanning.StartScanOfPaths(CType(e.Data.GetData(DataFormats.FileDrop), String()))
     End Sub
 
-    Private Sub SelectAllFiles(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SelectAllMenuItem.Click, NinthMenuItem.Click
+    Private Sub SelectAllFiles(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SelectAllMenuItem.Click, ContextSelectAllMenuItem.Click
         For Each item As ListViewItem In ResultsList.Items
             item.Selected = True
         Next
     End Sub
 
-    Private Sub InvertSelection(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SelectNoneMenuItem.Click, TenthMenuItem.Click
+    Private Sub InvertSelection(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles InvertSelectionMenuItem.Click, ContextInvertSelectionMenuItem.Click
         For Each item As ListViewItem In ResultsList.Items
             item.Selected = Not item.Selected
         Next
     End Sub
 
-    Private Sub StartFind(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TwelfthMenuItem.Click
+    Private Sub StartFind(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ClearListMenuItem.Click
         ClearAllItems(Me, Nothing)
     End Sub
 
-    Private Sub StartReplace(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SelectInvertMenuItem.Click, EleventhMenuItem.Click
+    Private Sub StartReplace(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RemoveSelectedMenuItem.Click, ContextRemoveSelectedMenuItem.Click
         DeleteSelectedItems(Me, Nothing)
     End Sub
 
-    Private Sub OnActionButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BrowseButton.Click, ReplaceButton.Click
+    Private Sub OnActionButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FindButton.Click, ReplaceButton.Click
         Dim bt As Button = CType(sender, Button), t As String = bt.Text
         Select Case t
             Case c23

@@ -11,9 +11,9 @@ Partial Public Class frmMain
         ' changed.
         If Not _cachedItemCount = Me.ResultsList.Items.Count Then
             _cachedItemCount = Me.ResultsList.Items.Count
-            Me.SearchOptionsGroup.Text = ResourceStrings.GetString(-1204395017) & Format(_cachedItemCount, ResourceStrings.GetString(-1204393199)) & ResourceStrings.GetString(-1204395067)
-            HelpLabel.Text = String.Empty
-            HelpLabel.ForeColor = Color.Black
+            Me.FilesGroup.Text = ResourceStrings.GetString(-1204395017) & Format(_cachedItemCount, ResourceStrings.GetString(-1204393199)) & ResourceStrings.GetString(-1204395067)
+            StatusLabel.Text = String.Empty
+            StatusLabel.ForeColor = Color.Black
             Me.SearchProgress.Value = 0
         End If
 
@@ -22,29 +22,29 @@ Partial Public Class frmMain
         ' Update Filter List Label
         If modApp.Settings.IgnoreFilter Then
             Dim nFileListCount As Integer = modApp.FilePaths.Count
-            Me.StatusLinkLabel.Text = ResourceStrings.GetString(-1204395059) & Format(nFileListCount, ResourceStrings.GetString(-1204393199)) & ResourceStrings.GetString(-1204395043)
+            Me.FilterLinkLabel.Text = ResourceStrings.GetString(-1204395059) & Format(nFileListCount, ResourceStrings.GetString(-1204393199)) & ResourceStrings.GetString(-1204395043)
             If nFileListCount = 1 Then
                 ' With exactly one file the label is made singular; TrimEnd removes every trailing
                 ' "s", not just one.
-                Me.StatusLinkLabel.Text = Me.StatusLinkLabel.Text.TrimEnd("s"c)
+                Me.FilterLinkLabel.Text = Me.FilterLinkLabel.Text.TrimEnd("s"c)
             End If
         ElseIf modApp.Settings.AllowFilter Then
             Dim nSearchListCount As Integer = modApp.SearchTerms.Count
-            Me.StatusLinkLabel.Text = ResourceStrings.GetString(-1204395980) & Format(nSearchListCount, ResourceStrings.GetString(-1204393199)) & ResourceStrings.GetString(-1204395043)
+            Me.FilterLinkLabel.Text = ResourceStrings.GetString(-1204395980) & Format(nSearchListCount, ResourceStrings.GetString(-1204393199)) & ResourceStrings.GetString(-1204395043)
             If nSearchListCount = 1 Then
-                Me.StatusLinkLabel.Text = Me.StatusLinkLabel.Text.TrimEnd("s"c)
+                Me.FilterLinkLabel.Text = Me.FilterLinkLabel.Text.TrimEnd("s"c)
             End If
         Else
-            Me.StatusLinkLabel.Text = ResourceStrings.GetString(-1204396028)
+            Me.FilterLinkLabel.Text = ResourceStrings.GetString(-1204396028)
         End If
     End Sub
 
     ' Advanced Properties ToolStripButton Click 
-    Private Sub ShowOptionsDialog2(ByVal sender As Object, ByVal e As EventArgs) Handles StatusLinkLabel.Click
+    Private Sub ShowOptionsDialog2(ByVal sender As Object, ByVal e As EventArgs) Handles FilterLinkLabel.Click
         Me.Cursor = Cursors.WaitCursor
 
         ' The tab opened in the dialog depends on the label text set by UpdateFileExtensionLabel.
-        If Me.StatusLinkLabel.Text.Contains(ResourceStrings.GetString(-1204396004)) Then
+        If Me.FilterLinkLabel.Text.Contains(ResourceStrings.GetString(-1204396004)) Then
             My.Forms.frmOptions.TabControl1.SelectedIndex = 1
         Else
             My.Forms.frmOptions.TabControl1.SelectedIndex = 2
@@ -58,11 +58,11 @@ Partial Public Class frmMain
 
 
     ' Set MatchCase Click 
-    Private Sub MatchCaseChanged(ByVal sender As Object, ByVal e As EventArgs) Handles OptionCheckBox.CheckedChanged
+    Private Sub MatchCaseChanged(ByVal sender As Object, ByVal e As EventArgs) Handles MatchCaseCheckBox.CheckedChanged
         ' The setting is written only when it differs from the check box.
-        If (Not modApp.Settings.MatchCase = Me.OptionCheckBox.Checked) Then
+        If (Not modApp.Settings.MatchCase = Me.MatchCaseCheckBox.Checked) Then
 
-            modApp.Settings.MatchCase = Me.OptionCheckBox.Checked
+            modApp.Settings.MatchCase = Me.MatchCaseCheckBox.Checked
         End If
     End Sub
 
@@ -73,10 +73,10 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    Private Sub PostFilterListChanged(ByVal sender As Object, ByVal e As EventArgs) Handles SecondCheckBox.CheckedChanged
-        If (Not modApp.Settings.PostFilterList = Me.SecondCheckBox.Checked) Then
+    Private Sub PostFilterListChanged(ByVal sender As Object, ByVal e As EventArgs) Handles PostFilterCheckBox.CheckedChanged
+        If (Not modApp.Settings.PostFilterList = Me.PostFilterCheckBox.Checked) Then
 
-            modApp.Settings.PostFilterList = Me.SecondCheckBox.Checked
+            modApp.Settings.PostFilterList = Me.PostFilterCheckBox.Checked
         End If
     End Sub
 

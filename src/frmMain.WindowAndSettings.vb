@@ -175,15 +175,15 @@ Partial Public Class frmMain
 
         'Restore the find and replace text.
         SearchTextBox.Text = Settings.FindText
-        FolderTextBox.Text = Settings.ReplaceText
+        ReplaceTextBox.Text = Settings.ReplaceText
 
         'Add folder textboxes
         frmAddFolder.FolderTextBox.Text = Settings.AddFolderLocation
         frmAddFolder.FilePatternTextBox.Text = Settings.AddFolderFilePattern
         frmAddFolder.IncludeSubfoldersCheckBox.Checked = Settings.AddFolderSubFolders
-        OptionCheckBox.Checked = Settings.MatchCase
+        MatchCaseCheckBox.Checked = Settings.MatchCase
         SelectionOnlyCheckBox.Checked = Settings.SelectionOnly
-        SecondCheckBox.Checked = Settings.PostFilterList
+        PostFilterCheckBox.Checked = Settings.PostFilterList
         HelpToolTip.Active = Settings.InfoTooltips
 
         'Update the file extension label.

@@ -120,15 +120,15 @@ Partial Public Class frmMain
         UpdateFileCount()
     End Sub
 
-    Private Sub ShowAddFiles(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SeventhMenuItem.Click, FirstMenuItem.Click, FifthMenuItem.Click
+    Private Sub ShowAddFiles(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FileAddFilesMenuItem.Click, ToolBarAddFilesMenuItem.Click, ContextAddFilesMenuItem.Click
         If OpenDialog.ShowDialog(Me) = DialogResult.OK Then frmScanning.StartScanOfPaths(OpenDialog.FileNames)
     End Sub
 
-    Private Sub ShowAddFolder(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SixthMenuItem.Click, SecondMenuItem.Click
+    Private Sub ShowAddFolder(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FileAddFolderMenuItem.Click, ToolBarAddFolderMenuItem.Click
         frmAddFolder.ShowDialog(Me)
     End Sub
 
-    Private Sub ShowOptions(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FourthMenuItem.Click
+    Private Sub ShowOptions(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OptionsMenuItem.Click
         frmOptions.TabControl1.SelectedIndex = 0
         frmOptions.ShowDialog(Me)
     End Sub
@@ -137,11 +137,11 @@ Partial Public Class frmMain
         frmAbout.ShowDialog(Me)
     End Sub
 
-    Private Sub CenterOnScreen(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExitMenuItem.Click
+    Private Sub CenterOnScreen(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CenterScreenMenuItem.Click
         Me.CenterToScreen()
     End Sub
 
-    Private Sub ExitProgram(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ReplaceMenuItem.Click
+    Private Sub ExitProgram(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExitMenuItem.Click
         Me.Close()
     End Sub
 

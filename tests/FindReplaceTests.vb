@@ -14,7 +14,7 @@ Public Class FindReplaceTests
         Ui.Answer(DialogResult.OK)
         Ui.Run(Sub()
                    Ui.Main.SearchTextBox.Text = text
-                   Ui.Main.BrowseButton.PerformClick()
+                   Ui.Main.FindButton.PerformClick()
                End Sub)
     End Sub
 
@@ -33,18 +33,18 @@ Public Class FindReplaceTests
         Assert.Equal(Color.Black, Ui.Get(Function() Ui.Row("b.txt").ForeColor))
         Assert.Equal("Line 1, column 1" & vbLf & "Line 2, column 8" & vbLf, Result("a.txt").ReplaceText)
         Assert.Equal(sample, File.ReadAllText(Path.Combine(folder, "a.txt")))
-        Assert.Equal("Find Files", Ui.Get(Function() Ui.Main.BrowseButton.Text))
+        Assert.Equal("Find Files", Ui.Get(Function() Ui.Main.FindButton.Text))
     End Sub
 
     <Fact>
     Public Sub MatchCaseCountsOnlyTheSameLetters()
         Ui.StartMainWith(Ui.MakeFolder("a.txt", "Hello hello HELLO"))
 
-        Ui.Run(Sub() Ui.Main.OptionCheckBox.Checked = True)
+        Ui.Run(Sub() Ui.Main.MatchCaseCheckBox.Checked = True)
         Find("hello")
         Assert.Equal({"a.txt=1"}, Counts())
 
-        Ui.Run(Sub() Ui.Main.OptionCheckBox.Checked = False)
+        Ui.Run(Sub() Ui.Main.MatchCaseCheckBox.Checked = False)
         Find("hello")
         Assert.Equal({"a.txt=3"}, Counts())
     End Sub
@@ -56,7 +56,7 @@ Public Class FindReplaceTests
         Ui.Run(Sub()
                    Ui.Main.SelectionOnlyCheckBox.Checked = True
                    Ui.Main.SearchTextBox.Text = "hello"
-                   Ui.Main.BrowseButton.PerformClick()
+                   Ui.Main.FindButton.PerformClick()
                End Sub)
         Assert.Equal("Only selected files are processed, but no file is selected.", Ui.Messages(0))
 
@@ -77,7 +77,7 @@ Public Class FindReplaceTests
         Ui.Answer(DialogResult.OK)
         Ui.Run(Sub()
                    Ui.Main.SearchTextBox.Text = "hello"
-                   Ui.Main.FolderTextBox.Text = "bye"
+                   Ui.Main.ReplaceTextBox.Text = "bye"
                    Ui.Main.ReplaceButton.PerformClick()
                End Sub)
 
@@ -100,13 +100,13 @@ Public Class FindReplaceTests
 
         Ui.Run(Sub()
                    Ui.Main.SearchTextBox.Text = "hello"
-                   Ui.Main.FolderTextBox.Text = "hello"
+                   Ui.Main.ReplaceTextBox.Text = "hello"
                    Ui.Main.ReplaceButton.PerformClick()
                    Ui.Main.SearchTextBox.Text = String.Empty
-                   Ui.Main.BrowseButton.PerformClick()
+                   Ui.Main.FindButton.PerformClick()
                    Ui.Main.ResultsList.Items.Clear()
                    Ui.Main.SearchTextBox.Text = "hello"
-                   Ui.Main.BrowseButton.PerformClick()
+                   Ui.Main.FindButton.PerformClick()
                End Sub)
 
         Assert.Equal({"The find text and the replace text are the same.", "Type the text to find first.",
@@ -125,7 +125,7 @@ Public Class FindReplaceTests
         Ui.Handle(Of frmErrors)(Sub(f) f.Close())
         Ui.Run(Sub()
                    Ui.Main.SearchTextBox.Text = "hello"
-                   Ui.Main.BrowseButton.PerformClick()
+                   Ui.Main.FindButton.PerformClick()
                End Sub)
 
         Assert.Equal("ok.txt=1", Counts()(0))
@@ -137,7 +137,7 @@ Public Class FindReplaceTests
         Assert.True(Ui.Get(Function() Ui.Main.ViewErrorsSplitButton.Enabled))
 
         Ui.Handle(Of frmErrors)(Sub(f) f.Close())
-        Ui.Run(Sub() Ui.Raise(Ui.Main.HelpLabel, "OnClick"))
+        Ui.Run(Sub() Ui.Raise(Ui.Main.StatusLabel, "OnClick"))
         Ui.Handle(Of frmErrors)(Sub(f) f.Close())
         Ui.Run(Sub() Ui.Main.ViewErrorsSplitButton.PerformButtonClick())
         Ui.Run(Sub() Ui.Main.ClearErrorsMenuItem.PerformClick())
@@ -161,7 +161,7 @@ Public Class FindReplaceTests
                      Ui.Get(Function() details.TxtDetails.Text))
 
         Find("ab" & vbLf & "cd")
-        Ui.Run(Sub() Ui.Main.FourteenthMenuItem.PerformClick())
+        Ui.Run(Sub() Ui.Main.DetailsMenuItem.PerformClick())
         Assert.Equal(frmMain.ScanMode.multipleLines, Result("a.txt").Scope)
         Assert.Equal(Global.File_Find_Replace.My.Resources.bytePosHeader2 & Global.File_Find_Replace.My.Resources.bytePosHeader1 &
                      Global.File_Find_Replace.My.Resources.bytePosHeader3 & Global.File_Find_Replace.My.Resources.bytePosHeader4 &
@@ -172,7 +172,7 @@ Public Class FindReplaceTests
         Ui.Run(Sub()
                    Ui.Main.ResultsList.SelectedItems.Clear()
                    Ui.Row("b.txt").Selected = True
-                   Ui.Main.FourteenthMenuItem.PerformClick()
+                   Ui.Main.DetailsMenuItem.PerformClick()
                End Sub)
         Assert.Equal("There are no results to show for this file.", Ui.Messages.Last())
     End Sub
@@ -185,13 +185,13 @@ Public Class FindReplaceTests
         Ui.Answer(DialogResult.Yes)
         Ui.Post(Sub()
                     Ui.Main.SearchTextBox.Text = "hello"
-                    Ui.Main.BrowseButton.PerformClick()
+                    Ui.Main.FindButton.PerformClick()
                 End Sub)
-        Ui.WaitFor(Function() Ui.Main.BrowseButton.Text = "Stop")
+        Ui.WaitFor(Function() Ui.Main.FindButton.Text = "Stop")
         Ui.Answer(DialogResult.Yes)
         Ui.Answer(DialogResult.OK)
-        Ui.Run(Sub() Ui.Main.BrowseButton.PerformClick())
-        Ui.WaitFor(Function() Ui.Main.BrowseButton.Text = "Find Files")
+        Ui.Run(Sub() Ui.Main.FindButton.PerformClick())
+        Ui.WaitFor(Function() Ui.Main.FindButton.Text = "Find Files")
 
         Assert.Equal("Stop the find after the current file?", Ui.Messages(1))
         Assert.StartsWith("Stopped: ", Ui.Messages(2))

@@ -26,7 +26,7 @@ Public Class ListAndDialogTests
                                        f.AddButton.PerformClick()
                                        f.CloseButton.PerformClick()
                                    End Sub)
-        Ui.Run(Sub() Ui.Main.SixthMenuItem.PerformClick())
+        Ui.Run(Sub() Ui.Main.FileAddFolderMenuItem.PerformClick())
         Ui.WaitForFiles(expectedCount)
     End Sub
 
@@ -49,7 +49,7 @@ Public Class ListAndDialogTests
         Assert.Equal({"a.txt"}, Names())
         Assert.Equal({folder, "*.txt", "False"}, Ui.Get(Function() {Settings.AddFolderLocation, Settings.AddFolderFilePattern, Settings.AddFolderSubFolders.ToString()}))
 
-        Ui.Run(Sub() Ui.Main.TwelfthMenuItem.PerformClick())
+        Ui.Run(Sub() Ui.Main.ClearListMenuItem.PerformClick())
         AddFolder(folder, "*.*", True, 2)
         Assert.Equal({"a.txt", "c.txt"}, Names())
     End Sub
@@ -88,7 +88,7 @@ Public Class ListAndDialogTests
         For index As Integer = 0 To tries.Length
             Ui.Answer(DialogResult.OK)
         Next
-        Ui.Run(Sub() Ui.Main.SecondMenuItem.PerformClick())
+        Ui.Run(Sub() Ui.Main.ToolBarAddFolderMenuItem.PerformClick())
 
         Assert.Equal({"The folder specified does not exist - Try again",
                       "The extension of the file pattern is in the list of ignored extensions - Try again",
@@ -113,7 +113,7 @@ Public Class ListAndDialogTests
                                controls.OfType(Of ComboBox)().First(Function(box) box.DropDownStyle = ComboBoxStyle.DropDown).Text = """" & Path.Combine(folder, "a.txt") & """ """ & Path.Combine(folder, "b.exe") & """"
                                controls.OfType(Of Button)().First(Function(button) button.Text.Replace("&", "") = "Open").PerformClick()
                            End Sub)
-        Ui.Run(Sub() Ui.Main.FifthMenuItem.PerformClick())
+        Ui.Run(Sub() Ui.Main.ContextAddFilesMenuItem.PerformClick())
         Ui.WaitForFiles(1)
 
         Assert.Equal({"a.txt"}, Names())
@@ -140,21 +140,21 @@ Public Class ListAndDialogTests
     Public Sub SelectAllInvertRemoveAndClearKeepTheCount()
         Ui.StartMainWith(Ui.MakeFolder("a.txt", "a", "b.txt", "b", "c.txt", "c"))
 
-        Ui.Run(Sub() Ui.Main.NinthMenuItem.PerformClick())
+        Ui.Run(Sub() Ui.Main.ContextSelectAllMenuItem.PerformClick())
         Assert.Equal({"a.txt", "b.txt", "c.txt"}, Selected())
         Ui.Run(Sub()
                    Ui.Row("a.txt").Selected = False
-                   Ui.Main.TenthMenuItem.PerformClick()
+                   Ui.Main.ContextInvertSelectionMenuItem.PerformClick()
                End Sub)
         Assert.Equal({"a.txt"}, Selected())
 
-        Ui.Run(Sub() Ui.Main.EleventhMenuItem.PerformClick())
+        Ui.Run(Sub() Ui.Main.ContextRemoveSelectedMenuItem.PerformClick())
         Assert.Equal({"b.txt", "c.txt"}, Names())
-        Assert.Equal("2", Ui.Get(Function() Ui.Main.SearchOptionsGroup.Text))
+        Assert.Equal("2", Ui.Get(Function() Ui.Main.FilesGroup.Text))
 
-        Ui.Run(Sub() Ui.Main.TwelfthMenuItem.PerformClick())
+        Ui.Run(Sub() Ui.Main.ClearListMenuItem.PerformClick())
         Assert.Empty(Names())
-        Assert.Equal("0", Ui.Get(Function() Ui.Main.SearchOptionsGroup.Text))
+        Assert.Equal("0", Ui.Get(Function() Ui.Main.FilesGroup.Text))
     End Sub
 
     <Fact>
@@ -164,7 +164,7 @@ Public Class ListAndDialogTests
         Dim copied As String() = Ui.Get(Function()
                                             Ui.Row("a.txt").Selected = True
                                             Dim texts As New List(Of String)
-                                            For Each item As ToolStripMenuItem In {Ui.Main.CopyFileNameMenuItem, Ui.Main.CopyFilePathMenuItem, Ui.Main.CopyPathMenuItem}
+                                            For Each item As ToolStripMenuItem In {Ui.Main.CopyFileNameMenuItem, Ui.Main.CopyFilePathMenuItem, Ui.Main.CopyFolderPathMenuItem}
                                                 item.PerformClick()
                                                 texts.Add(Clipboard.GetText())
                                             Next
@@ -185,7 +185,7 @@ Public Class ListAndDialogTests
                                      f.btnOK.PerformClick()
                                  End Sub)
         Ui.Run(Sub()
-                   Ui.Main.FourthMenuItem.PerformClick()
+                   Ui.Main.OptionsMenuItem.PerformClick()
                    Ui.Row("a.txt").Selected = True
                    Ui.Raise(Ui.Main.ResultsList, "OnDoubleClick")
                End Sub)
@@ -217,12 +217,12 @@ Public Class ListAndDialogTests
                                      f.btnOK.PerformClick()
                                  End Sub)
         Ui.Answer(DialogResult.OK)
-        Ui.Run(Sub() Ui.Main.StatusLinkLabel.PerformClick())
+        Ui.Run(Sub() Ui.Main.FilterLinkLabel.PerformClick())
 
         Assert.Equal({"The file extension 'exe' is already in the list."}, Ui.Messages.ToArray())
         Assert.Equal({"bak:dll:exe:mp3", "cs:md:vb:xml"}, Ui.Get(Function() {Settings.IgnoreFilterItems, Settings.AllowFilterItems}))
         Assert.Equal({"bak", "dll", "exe", "mp3"}, Ui.Get(Function() FilePaths.ToArray()))
-        Assert.Equal("4", Ui.Get(Function() Ui.Main.StatusLinkLabel.Text))
+        Assert.Equal("4", Ui.Get(Function() Ui.Main.FilterLinkLabel.Text))
         Assert.Contains("<AllowFilterItems>cs:md:vb:xml</AllowFilterItems>", File.ReadAllText(Ui.SettingsFile))
     End Sub
 
@@ -241,7 +241,7 @@ Public Class ListAndDialogTests
                                      f.Close()
                                  End Sub)
         Ui.Answer(DialogResult.Yes)
-        Ui.Run(Sub() Ui.Main.FourthMenuItem.PerformClick())
+        Ui.Run(Sub() Ui.Main.OptionsMenuItem.PerformClick())
 
         Assert.Equal({"False", "dll:exe:mp3", "False"}, states.ToArray())
     End Sub
@@ -252,16 +252,16 @@ Public Class ListAndDialogTests
         Ui.Run(Sub()
                    Settings.StartPosition = XmlSettings.WindowStartPosition.RememberPosition
                    Ui.Main.Location = New Point(40, 30)
-                   Ui.Main.OptionCheckBox.Checked = True
-                   Ui.Main.SecondCheckBox.Checked = True
-                   Ui.Main.ReplaceMenuItem.PerformClick()
+                   Ui.Main.MatchCaseCheckBox.Checked = True
+                   Ui.Main.PostFilterCheckBox.Checked = True
+                   Ui.Main.ExitMenuItem.PerformClick()
                End Sub)
 
         Ui.StartMain(True)
 
-        Assert.Equal({"True", "True", "False"}, Ui.Get(Function() {Ui.Main.OptionCheckBox.Checked.ToString(), Ui.Main.SecondCheckBox.Checked.ToString(), Ui.Main.SelectionOnlyCheckBox.Checked.ToString()}))
+        Assert.Equal({"True", "True", "False"}, Ui.Get(Function() {Ui.Main.MatchCaseCheckBox.Checked.ToString(), Ui.Main.PostFilterCheckBox.Checked.ToString(), Ui.Main.SelectionOnlyCheckBox.Checked.ToString()}))
         Assert.Equal(New Point(40, 30), Ui.Get(Function() Ui.Main.Location))
-        Ui.Run(Sub() Ui.Main.ExitMenuItem.PerformClick())
+        Ui.Run(Sub() Ui.Main.CenterScreenMenuItem.PerformClick())
         Assert.Equal(New Point((Screen.PrimaryScreen.WorkingArea.Width - Ui.Get(Function() Ui.Main.Width)) \ 2, (Screen.PrimaryScreen.WorkingArea.Height - Ui.Get(Function() Ui.Main.Height)) \ 2),
                      Ui.Get(Function() Ui.Main.Location))
     End Sub
@@ -293,7 +293,7 @@ Public Class ListAndDialogTests
                                  End Sub)
         Ui.Answer(DialogResult.OK)
         Ui.Handle(Of frmOptions)(Sub(f) f.Close())
-        Ui.Run(Sub() Ui.Main.FourthMenuItem.PerformClick())
+        Ui.Run(Sub() Ui.Main.OptionsMenuItem.PerformClick())
 
         Assert.Equal({String.Empty}, Ui.Messages.ToArray())
         Assert.True(Ui.Get(Function() link.Enabled))

@@ -16,7 +16,7 @@ Public Class StartTests
 
         Ui.StartMain(False)
 
-        Assert.Equal({"old find", "old replace", "True"}, Ui.Get(Function() {Ui.Main.SearchTextBox.Text, Ui.Main.FolderTextBox.Text, Ui.Main.OptionCheckBox.Checked.ToString()}))
+        Assert.Equal({"old find", "old replace", "True"}, Ui.Get(Function() {Ui.Main.SearchTextBox.Text, Ui.Main.ReplaceTextBox.Text, Ui.Main.MatchCaseCheckBox.Checked.ToString()}))
         Assert.Equal("exe:dll:mp3:tmp", Ui.Get(Function() Global.File_Find_Replace.modApp.Settings.IgnoreFilterItems))
         Assert.False(File.Exists(oldFile))
     End Sub
