@@ -41,7 +41,7 @@ Public Class frmAddFolder
             Exit Sub
         Else
             If modApp.Settings.IgnoreFilter Then
-                For Each lIgnored As String In modApp.FilePaths
+                For Each lIgnored As String In modApp.IgnoredExtensions
                     If Me.FilePatternTextBox.Text.ToLower.EndsWith("." + lIgnored) Then
                         MsgBox("The extension of the file pattern is in the list of ignored extensions - Try again", MsgBoxStyle.Exclamation, "Check Folder")
                         Me.FilePatternTextBox.SelectAll()
@@ -53,7 +53,7 @@ Public Class frmAddFolder
                 If modApp.Settings.AllowFilter Then
                     If Me.FilePatternTextBox.Text.Contains(".") AndAlso Not Me.FilePatternTextBox.Text.Substring(Me.FilePatternTextBox.Text.LastIndexOf(".")).Contains("*") Then
                         Dim lFound As Boolean = False
-                        For Each lTerm As String In modApp.SearchTerms
+                        For Each lTerm As String In modApp.AllowedExtensions
                             If Me.FilePatternTextBox.Text.ToLower.EndsWith("." + lTerm) Then lFound = True
                         Next
                         If Not lFound Then
@@ -84,7 +84,7 @@ Public Class frmAddFolder
         Try
             ' Settings are stored before AddFolderToSearch runs, so they are kept even if the add
             ' throws.
-            modApp.MatchCount = 0
+            modApp.SkippedFileCount = 0
             modApp.Settings.AddFolderLocation = Me.FolderTextBox.Text
             modApp.Settings.AddFolderFilePattern = Me.FilePatternTextBox.Text
             modApp.Settings.AddFolderSubFolders = Me.IncludeSubfoldersCheckBox.Checked

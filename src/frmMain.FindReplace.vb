@@ -75,7 +75,7 @@ Partial Public Class frmMain
     Private Sub RunOperation(ByVal operation As SearchMode)
         With Me
             ' Cleared at the start so a cancel from an earlier run does not stop this one.
-            _buttonsLocked = False
+            _stopRequested = False
             Dim message As String = String.Empty
             Dim result As FileResult
             Dim matchIndex, searchFrom, reportedOffset, lineCount, lineIndex, linePos, lineSearchFrom As Integer
@@ -189,7 +189,7 @@ Partial Public Class frmMain
                     ' could start another run are disabled above.
                     Application.DoEvents()
 
-                    If _buttonsLocked Then Exit For 'cancel was clicked - _buttonsLocked was set to true by the Stop click in OnActionButtonClick
+                    If _stopRequested Then Exit For 'cancel was clicked - _stopRequested was set to true by the Stop click in OnActionButtonClick
                     If Settings.SelectionOnly AndAlso Not item.Selected Then
                         If StatusLabel.Text <> c51 Then StatusLabel.Text = c51 : Application.DoEvents()
                     Else
@@ -201,14 +201,14 @@ Partial Public Class frmMain
                             If Settings.PostFilterList Then
                                 ' Only the text after the last "." is compared, lower-cased. Paths
                                 ' without a dot bypass both filters.
-                                If result.FindText.Contains(".") Then
-                                    extension = result.FindText.Substring(result.FindText.LastIndexOf(".") + 1).ToLower
+                                If result.FilePath.Contains(".") Then
+                                    extension = result.FilePath.Substring(result.FilePath.LastIndexOf(".") + 1).ToLower
                                     If Settings.IgnoreFilter Then ' ignore whats in the list, so don't include items in the list
-                                        ' The ignore filter is checked against FilePaths, while
-                                        ' the allow filter is checked against SearchTerms.
-                                        If FilePaths.Contains(extension) Then GoTo NextFile
+                                        ' The ignore filter is checked against IgnoredExtensions, while
+                                        ' the allow filter is checked against AllowedExtensions.
+                                        If IgnoredExtensions.Contains(extension) Then GoTo NextFile
                                     ElseIf Settings.AllowFilter Then 'allow only whats in the list, so if not on the list, skip it
-                                        If Not SearchTerms.Contains(extension) Then GoTo NextFile
+                                        If Not AllowedExtensions.Contains(extension) Then GoTo NextFile
                                     End If
                                 End If
                             End If
@@ -216,14 +216,14 @@ Partial Public Class frmMain
                                 ' Oversized files are thrown as errors rather than skipped
                                 ' silently, so they show up in the error list. The size is shown
                                 ' in bytes, KB (/1024) and MB (/1048576).
-                                If New IO.FileInfo(result.FindText).Length > Settings.LargeFileSize Then
+                                If New IO.FileInfo(result.FilePath).Length > Settings.LargeFileSize Then
                                     Throw New Exception(c25 & Format(Settings.LargeFileSize, c26) & c27 & Format((Settings.LargeFileSize / 1024), c28) & c83 & Format(
                                         (Settings.LargeFileSize / 1048576), c28) & c84)
                                 End If
                             End If
 
                             'Added a check for system assigned encoder - if this fails, either the file or the assigned code page is invalid for that file.
-                            fileEncoding = DetectEncoding(result.FindText)
+                            fileEncoding = DetectEncoding(result.FilePath)
                             ' No usable encoding is treated as an error for this file.
                             If fileEncoding Is Nothing Then Throw New Exception(c82)
 
@@ -231,9 +231,9 @@ Partial Public Class frmMain
                             found = False
                             ' Per-file output and count are reset because result and matchCount
                             ' carry over between items.
-                            result.ReplaceText = String.Empty
+                            result.ResultText = String.Empty
                             matchCount = 0
-                            content = My.Computer.FileSystem.ReadAllText(result.FindText, fileEncoding)
+                            content = My.Computer.FileSystem.ReadAllText(result.FilePath, fileEncoding)
                             contentLength = content.Length
 
                             ' A single whole-content check decides found or not found. Files
@@ -262,7 +262,7 @@ Partial Public Class frmMain
                                 reportedOffset = 0
                                 Do
                                     Application.DoEvents()
-                                    If _buttonsLocked Then Exit Do
+                                    If _stopRequested Then Exit Do
                                     If searchFrom <= contentLength Then
                                         matchIndex = content.IndexOf(SearchTextBox.Text, searchFrom, comparison)
                                         If matchIndex = -1 Or matchIndex > contentLength - 1 Then Exit Do
@@ -285,7 +285,7 @@ Partial Public Class frmMain
                                                     reportedOffset = matchIndex + lengthDelta * (matchCount - 1)
                                                 End If
                                         End Select
-                                        result.ReplaceText &= mdrd & Hex(reportedOffset).ToString & cc & Format(reportedOffset, c26) & c60
+                                        result.ResultText &= mdrd & Hex(reportedOffset).ToString & cc & Format(reportedOffset, c26) & c60
                                     End If
                                 Loop Until matchIndex = -1
                                 If operation = SearchMode.Replace And found Then
@@ -298,7 +298,7 @@ Partial Public Class frmMain
                                     End If
                                     ' The file is overwritten with the same encoding it was read
                                     ' with.
-                                    My.Computer.FileSystem.WriteAllText(result.FindText, content, False, fileEncoding)
+                                    My.Computer.FileSystem.WriteAllText(result.FilePath, content, False, fileEncoding)
                                 End If
                             Else
                                 result.Scope = ScanMode.singleLine
@@ -312,8 +312,8 @@ Partial Public Class frmMain
                                     Do While lineSearchFrom < lines(lineIndex).Length
                                         Application.DoEvents()
                                         ' This leaves only the line loop; the file loop stops at
-                                        ' its next check of _buttonsLocked.
-                                        If _buttonsLocked Then Exit For
+                                        ' its next check of _stopRequested.
+                                        If _stopRequested Then Exit For
                                         linePos = lines(lineIndex).IndexOf(SearchTextBox.Text, lineSearchFrom, comparison)
                                         If linePos = -1 Or linePos > lines(lineIndex).Length - 1 Then Exit Do
                                         matchCount += 1
@@ -336,12 +336,12 @@ Partial Public Class frmMain
                                         ' Line and column are 1-based. In Replace mode the column
                                         ' is where the replacement now starts in the already
                                         ' edited line.
-                                        result.ReplaceText &= mdrl & Format(lineIndex + 1, c26) & mde & Format(linePos + 1, c26) & c60
+                                        result.ResultText &= mdrl & Format(lineIndex + 1, c26) & mde & Format(linePos + 1, c26) & c60
                                     Loop
                                 Next
                                 If operation = SearchMode.Replace And found Then
                                     content = Join(lines, c60)
-                                    My.Computer.FileSystem.WriteAllText(result.FindText, content, False, fileEncoding)
+                                    My.Computer.FileSystem.WriteAllText(result.FilePath, content, False, fileEncoding)
 
                                 End If
 
@@ -354,12 +354,12 @@ Partial Public Class frmMain
                             item.ImageIndex = 1
                             errorCount += 1
                             Dim errorMessage As String
-                            errorMessage = c75 & CType(item.Tag, FileResult).FindText & ec & ex.Message
+                            errorMessage = c75 & CType(item.Tag, FileResult).FilePath & ec & ex.Message
                             ' The inner Try keeps the error counted and logged even if result
                             ' cannot be updated.
                             Try
-                                result.ReplaceText = errorMessage
-                                result.IsActive = True
+                                result.ResultText = errorMessage
+                                result.HasError = True
                             Catch
                             End Try
                             With frmErrors.TxtErrors
@@ -401,8 +401,8 @@ NextFile:
                 FindButton.Text = c23
                 ReplaceButton.Text = c22
 
-                ' _buttonsLocked still marks a cancelled run here.
-                If _buttonsLocked Then StatusLabel.Text = c85 Else StatusLabel.Text = c86
+                ' _stopRequested still marks a cancelled run here.
+                If _stopRequested Then StatusLabel.Text = c85 Else StatusLabel.Text = c86
                 If operation = SearchMode.Find Then
                     StatusLabel.Text &= foundCount & c87
                 Else
@@ -452,8 +452,8 @@ NextFile:
                 result = CType(item.Tag, FileResult)
                 ' Every FileResult goes back to its defaults so no state from the previous run is
                 ' shown.
-                If result.IsActive Then result.IsActive = False
-                If result.ReplaceText <> String.Empty Then result.ReplaceText = String.Empty
+                If result.HasError Then result.HasError = False
+                If result.ResultText <> String.Empty Then result.ResultText = String.Empty
                 If result.Mode <> SearchMode.Find Then result.Mode = SearchMode.Find
                 If result.Scope <> ScanMode.None Then result.Scope = ScanMode.None
                 '.1.2.0.0 changes

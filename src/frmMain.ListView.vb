@@ -17,14 +17,14 @@ Partial Public Class frmMain
     Private Sub CopyFilePath(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CopyFilePathMenuItem.Click
         If ResultsList.SelectedItems.Count = 1 Then
             Dim clipboard As Microsoft.VisualBasic.MyServices.ClipboardProxy = My.Computer.Clipboard
-            ' The tag's FindText is copied, the same value that is opened as a file path below.
-            clipboard.SetText(CType(ResultsList.SelectedItems(0).Tag, FileResult).FindText)
+            ' The tag's FilePath is copied, the same value that is opened as a file below.
+            clipboard.SetText(CType(ResultsList.SelectedItems(0).Tag, FileResult).FilePath)
         End If
     End Sub
 
     Private Sub CopyFolderPath(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CopyFolderPathMenuItem.Click
         If ResultsList.SelectedItems.Count = 1 Then
-            My.Computer.Clipboard.SetText(Path.GetDirectoryName(CType(ResultsList.SelectedItems(0).Tag, FileResult).FindText))
+            My.Computer.Clipboard.SetText(Path.GetDirectoryName(CType(ResultsList.SelectedItems(0).Tag, FileResult).FilePath))
         End If
     End Sub
 
@@ -34,9 +34,9 @@ Partial Public Class frmMain
         Dim itemTag As FileResult = CType(ResultsList.SelectedItems(0).Tag, FileResult)
         Dim frmItemDet As frmItemDetails
 
-        ' An empty ReplaceText means there are no details to show, so a message box appears
+        ' An empty ResultText means there are no details to show, so a message box appears
         ' instead of the details window.
-        If itemTag.ReplaceText = String.Empty Then
+        If itemTag.ResultText = String.Empty Then
             MsgBox(My.Resources.noDetailsMessage, MsgBoxStyle.Information)
         Else
             Try
@@ -46,9 +46,9 @@ Partial Public Class frmMain
                 frmItemDet = My.Forms.frmItemDetails
                 frmItemDet.Text = IO.Path.GetFileName(ResultsList.SelectedItems(0).Text)
                 frmItemDet.TxtDetails.Text = String.Empty
-                ' Headers are added only when IsActive is False. Otherwise the details text
+                ' Headers are added only when HasError is False. Otherwise the details text
                 ' appears on its own.
-                If itemTag.IsActive = False Then
+                If itemTag.HasError = False Then
                     If itemTag.Scope = ScanMode.singleLine Then
                         If itemTag.Mode = SearchMode.Find Then
                             frmItemDet.TxtDetails.Text += My.Resources.frmItemDetailsResultsWithoutText
@@ -69,7 +69,7 @@ Partial Public Class frmMain
                     End If
                     frmItemDet.TxtDetails.Text += vbNewLine
                 End If
-                frmItemDet.TxtDetails.Text += itemTag.ReplaceText
+                frmItemDet.TxtDetails.Text += itemTag.ResultText
                 ' A window that is already open is restored from minimized and brought forward.
                 ' Show(Me) makes the main form its owner.
                 If frmItemDet.Visible = True Then
@@ -92,7 +92,7 @@ Partial Public Class frmMain
         Try
             ' The path is passed on its own, so Windows opens the file with its associated
             ' program. A missing file or missing association ends in the error message.
-            Process.Start(CType(ResultsList.SelectedItems(0).Tag, FileResult).FindText)
+            Process.Start(CType(ResultsList.SelectedItems(0).Tag, FileResult).FilePath)
         Catch ex As Exception
             MsgBox(My.Resources.failedToOpenDiskError & ex.Message, MsgBoxStyle.Critical)
         End Try
@@ -101,7 +101,7 @@ Partial Public Class frmMain
     Private Sub LaunchEditor(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolBarEditorMenuItem.Click, ContextEditorMenuItem.Click
         Try
             ' Quotes keep a path with spaces as one argument to Notepad.
-            Process.Start("Notepad.exe", """" & CType(ResultsList.SelectedItems(0).Tag, FileResult).FindText & """")
+            Process.Start("Notepad.exe", """" & CType(ResultsList.SelectedItems(0).Tag, FileResult).FilePath & """")
         Catch ex As Exception
             MsgBox(My.Resources.failedToScanFile & ex.Message)
         End Try
@@ -109,7 +109,7 @@ Partial Public Class frmMain
 
     Private Sub LaunchViewer(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Try
-            Process.Start("Notepad.exe", """" & CType(ResultsList.SelectedItems(0).Tag, FileResult).FindText & """")
+            Process.Start("Notepad.exe", """" & CType(ResultsList.SelectedItems(0).Tag, FileResult).FilePath & """")
         Catch ex As Exception
             MsgBox(My.Resources.failedToScanFile & ex.Message)
         End Try
@@ -118,7 +118,7 @@ Partial Public Class frmMain
     Private Sub LaunchExplorer(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Try
             ' /select, opens the file's folder with the file selected in it.
-            Process.Start("explorer.exe", "/select,""" & CType(ResultsList.SelectedItems(0).Tag, FileResult).FindText & """")
+            Process.Start("explorer.exe", "/select,""" & CType(ResultsList.SelectedItems(0).Tag, FileResult).FilePath & """")
         Catch ex As Exception
             MsgBox(My.Resources.failedToScanFile & ex.Message)
         End Try
@@ -159,11 +159,11 @@ Partial Public Class frmMain
         Next
     End Sub
 
-    Private Sub StartFind(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ClearListMenuItem.Click
+    Private Sub ClearList(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ClearListMenuItem.Click
         ClearAllItems(Me, Nothing)
     End Sub
 
-    Private Sub StartReplace(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RemoveSelectedMenuItem.Click, ContextRemoveSelectedMenuItem.Click
+    Private Sub RemoveSelected(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RemoveSelectedMenuItem.Click, ContextRemoveSelectedMenuItem.Click
         DeleteSelectedItems(Me, Nothing)
     End Sub
 
@@ -183,8 +183,8 @@ Partial Public Class frmMain
                         msg = My.Resources.clearResultsListMessage
                 End Select
                 ' DefaultButton2 makes No the default, so pressing Enter does not confirm the
-                ' stop. Only a Yes answer disables the button and sets _buttonsLocked.
-                If MsgBox(msg, MsgBoxStyle.Exclamation Or MsgBoxStyle.YesNo Or MsgBoxStyle.DefaultButton2) = MsgBoxResult.Yes Then bt.Enabled = False : _buttonsLocked = True
+                ' stop. Only a Yes answer disables the button and sets _stopRequested.
+                If MsgBox(msg, MsgBoxStyle.Exclamation Or MsgBoxStyle.YesNo Or MsgBoxStyle.DefaultButton2) = MsgBoxResult.Yes Then bt.Enabled = False : _stopRequested = True
         End Select
     End Sub
 

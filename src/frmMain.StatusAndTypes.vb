@@ -21,17 +21,17 @@ Partial Public Class frmMain
     Public Sub UpdateFileExtensionLabel()
         ' Update Filter List Label
         If modApp.Settings.IgnoreFilter Then
-            Dim nFileListCount As Integer = modApp.FilePaths.Count
-            Me.FilterLinkLabel.Text = ResourceStrings.GetString(-1204395059) & Format(nFileListCount, ResourceStrings.GetString(-1204393199)) & ResourceStrings.GetString(-1204395043)
-            If nFileListCount = 1 Then
+            Dim nIgnoredCount As Integer = modApp.IgnoredExtensions.Count
+            Me.FilterLinkLabel.Text = ResourceStrings.GetString(-1204395059) & Format(nIgnoredCount, ResourceStrings.GetString(-1204393199)) & ResourceStrings.GetString(-1204395043)
+            If nIgnoredCount = 1 Then
                 ' With exactly one file the label is made singular; TrimEnd removes every trailing
                 ' "s", not just one.
                 Me.FilterLinkLabel.Text = Me.FilterLinkLabel.Text.TrimEnd("s"c)
             End If
         ElseIf modApp.Settings.AllowFilter Then
-            Dim nSearchListCount As Integer = modApp.SearchTerms.Count
-            Me.FilterLinkLabel.Text = ResourceStrings.GetString(-1204395980) & Format(nSearchListCount, ResourceStrings.GetString(-1204393199)) & ResourceStrings.GetString(-1204395043)
-            If nSearchListCount = 1 Then
+            Dim nAllowedCount As Integer = modApp.AllowedExtensions.Count
+            Me.FilterLinkLabel.Text = ResourceStrings.GetString(-1204395980) & Format(nAllowedCount, ResourceStrings.GetString(-1204393199)) & ResourceStrings.GetString(-1204395043)
+            If nAllowedCount = 1 Then
                 Me.FilterLinkLabel.Text = Me.FilterLinkLabel.Text.TrimEnd("s"c)
             End If
         Else
@@ -40,7 +40,7 @@ Partial Public Class frmMain
     End Sub
 
     ' Advanced Properties ToolStripButton Click 
-    Private Sub ShowOptionsDialog2(ByVal sender As Object, ByVal e As EventArgs) Handles FilterLinkLabel.Click
+    Private Sub ShowFilterOptions(ByVal sender As Object, ByVal e As EventArgs) Handles FilterLinkLabel.Click
         Me.Cursor = Cursors.WaitCursor
 
         ' The tab opened in the dialog depends on the label text set by UpdateFileExtensionLabel.
@@ -83,7 +83,7 @@ Partial Public Class frmMain
     Friend NotInheritable Class FileResult
         Public Mode As SearchMode
         Public Scope As ScanMode
-        Public IsActive As Boolean = False
+        Public HasError As Boolean = False
 
         ''' <summary>
         ''' New results start inactive, with empty rather than Nothing texts.
@@ -91,12 +91,12 @@ Partial Public Class frmMain
         Public Sub New(ByVal eMode As SearchMode, ByVal eScope As ScanMode)
             Me.Mode = eMode
             Me.Scope = eScope
-            Me.IsActive = False
-            Me.FindText = String.Empty
-            Me.ReplaceText = String.Empty
+            Me.HasError = False
+            Me.FilePath = String.Empty
+            Me.ResultText = String.Empty
         End Sub
-        Public FindText As String
-        Public ReplaceText As String
+        Public FilePath As String
+        Public ResultText As String
     End Class
 
     Public Enum SearchMode

@@ -59,7 +59,7 @@ Partial Public Class frmMain
     ''' Returns False without touching pSettings unless the new settings file is missing and the old
     ''' one exists.
     ''' </summary>
-    Private Function ReadFilterFile(ByRef pSettings As XmlSettings) As Boolean
+    Private Function ConvertOldSettingsFile(ByRef pSettings As XmlSettings) As Boolean
         'Load the previous version settings. Add new settings to the list of filters and replace pSettings file with new version if needed.
         Dim nFilterList As List(Of String)
 
@@ -160,7 +160,7 @@ Partial Public Class frmMain
             Settings.WindowSize = Me.Size
             Settings.WindowLocation = Me.Location
             'Replace any old settings file with a new updated format.
-            ReadFilterFile(Settings)
+            ConvertOldSettingsFile(Settings)
             'Load the configuration file, if possible.
             XmlSettings.Load(Settings)
         Catch ex As Exception
@@ -170,8 +170,8 @@ Partial Public Class frmMain
         End Try
 
         'Build the filter lists.
-        FilePaths = XmlSettings.GetItemsNotIn(Settings.IgnoreFilterItems, Settings.IgnoreFilterItemsDisabled)
-        SearchTerms = XmlSettings.GetItemsNotIn(Settings.AllowFilterItems, Settings.AllowFilterItemsDisabled)
+        IgnoredExtensions = XmlSettings.GetItemsNotIn(Settings.IgnoreFilterItems, Settings.IgnoreFilterItemsDisabled)
+        AllowedExtensions = XmlSettings.GetItemsNotIn(Settings.AllowFilterItems, Settings.AllowFilterItemsDisabled)
 
         'Restore the find and replace text.
         SearchTextBox.Text = Settings.FindText

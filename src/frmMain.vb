@@ -84,7 +84,7 @@ Partial Public Class frmMain
     Private _isCentered As Boolean
     Private _isBusy As Boolean = False
     Private _columnResizing As Boolean = False
-    Private _buttonsLocked As Boolean = False
+    Private _stopRequested As Boolean = False
 #End Region
 
     Public Sub New()

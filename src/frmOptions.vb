@@ -57,9 +57,9 @@ Public Class frmOptions
         For Each extension As String In FileExtensions
             fileExtensionNew = New ListViewItem(extension)
 
-            ' FilePaths is reassigned on Apply from the ignore items and their disabled subset. An
+            ' IgnoredExtensions is reassigned on Apply from the ignore items and their disabled subset. An
             ' extension in it shows checked, so unchecked items stay disabled.
-            fileExtensionNew.Checked = FilePaths.Contains(extension)
+            fileExtensionNew.Checked = IgnoredExtensions.Contains(extension)
 
             Me.lstIgnoreFileExtensions.Items.Add(fileExtensionNew)
         Next
@@ -72,8 +72,8 @@ Public Class frmOptions
         For Each extension As String In FileExtensions
             fileExtensionNew = New ListViewItem(extension)
 
-            ' SearchTerms plays the same role for the allow list.
-            fileExtensionNew.Checked = SearchTerms.Contains(extension)
+            ' AllowedExtensions plays the same role for the allow list.
+            fileExtensionNew.Checked = AllowedExtensions.Contains(extension)
 
             Me.lstAllowFileExtensions.Items.Add(fileExtensionNew)
         Next
@@ -181,9 +181,9 @@ Public Class frmOptions
                 .Save()
 
                 ' This runs after Save and after all filter properties are assigned. Load reads
-                ' FilePaths and SearchTerms to restore each item's check state.
-                FilePaths = XmlSettings.GetItemsNotIn(.IgnoreFilterItems, .IgnoreFilterItemsDisabled)
-                SearchTerms = XmlSettings.GetItemsNotIn(.AllowFilterItems, .AllowFilterItemsDisabled)
+                ' IgnoredExtensions and AllowedExtensions to restore each item's check state.
+                IgnoredExtensions = XmlSettings.GetItemsNotIn(.IgnoreFilterItems, .IgnoreFilterItemsDisabled)
+                AllowedExtensions = XmlSettings.GetItemsNotIn(.AllowFilterItems, .AllowFilterItemsDisabled)
             End With
 
             frmMain.HelpToolTip.Active = Settings.InfoTooltips

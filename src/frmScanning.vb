@@ -130,10 +130,10 @@ Public Class frmScanning
                         Sl = False
                         ' The path is lowercased before matching, so list entries only match if
                         ' they are lowercase. Every skipped file is counted once in Sf.
-                        For Sa = 0 To modApp.FilePaths.Count - 1
+                        For Sa = 0 To modApp.IgnoredExtensions.Count - 1
 
                             ' The entry is an extension, so the path must end with "." and the entry.
-                            If Sf2.ToLower.EndsWith("." & modApp.FilePaths.Item(Sa)) Then
+                            If Sf2.ToLower.EndsWith("." & modApp.IgnoredExtensions.Item(Sa)) Then
                                 Sl = True
                             End If
 
@@ -151,10 +151,10 @@ Public Class frmScanning
                         If Sald Then
                             Sl = True
 
-                            For Sa = 0 To modApp.SearchTerms.Count - 1
+                            For Sa = 0 To modApp.AllowedExtensions.Count - 1
 
                                 ' The entry is an extension, so the path must end with "." and the entry.
-                                If Sf2.ToLower.EndsWith("." & modApp.SearchTerms.Item(Sa)) Then
+                                If Sf2.ToLower.EndsWith("." & modApp.AllowedExtensions.Item(Sa)) Then
                                     Sl = False
                                 End If
 
@@ -177,7 +177,7 @@ Sn:
 
             ' This line is not reached when a stop request leaves the loop early, so those skip
             ' counts are lost.
-            modApp.MatchCount += Sf
+            modApp.SkippedFileCount += Sf
 
 
         Catch ex As Exception
@@ -261,7 +261,7 @@ Sn:
                     If modApp.Settings.IgnoreLargeFiles AndAlso New System.IO.FileInfo(Af).Length > modApp.Settings.LargeFileSize Then Continue For
 
                     iArg = New frmMain.FileResult(frmMain.SearchMode.Find, frmMain.ScanMode.None)
-                    iArg.FindText = Af
+                    iArg.FilePath = Af
 
                     li = New ListViewItem(Path.GetFileName(Af))
                     li.Tag = iArg

@@ -31,7 +31,7 @@ Public Class FindReplaceTests
         Assert.Equal("Done: 2 file(s) found.", Ui.Messages(1))
         Assert.Equal(Color.Green, Ui.Get(Function() Ui.Row("a.txt").ForeColor))
         Assert.Equal(Color.Black, Ui.Get(Function() Ui.Row("b.txt").ForeColor))
-        Assert.Equal("Line 1, column 1" & vbLf & "Line 2, column 8" & vbLf, Result("a.txt").ReplaceText)
+        Assert.Equal("Line 1, column 1" & vbLf & "Line 2, column 8" & vbLf, Result("a.txt").ResultText)
         Assert.Equal(sample, File.ReadAllText(Path.Combine(folder, "a.txt")))
         Assert.Equal("Find Files", Ui.Get(Function() Ui.Main.FindButton.Text))
     End Sub
@@ -86,7 +86,7 @@ Public Class FindReplaceTests
         Dim unicode As Byte() = File.ReadAllBytes(Path.Combine(folder, "u.txt"))
         Assert.Equal({CByte(&HFF), CByte(&HFE)}, unicode.Take(2).ToArray())
         Assert.Equal("bye there", System.Text.Encoding.Unicode.GetString(unicode, 2, unicode.Length - 2))
-        Assert.Equal("Line 1, column 1" & vbLf & "Line 2, column 5" & vbLf, Result("a.txt").ReplaceText)
+        Assert.Equal("Line 1, column 1" & vbLf & "Line 2, column 5" & vbLf, Result("a.txt").ResultText)
         Assert.Equal("Replace", Ui.Get(Function() Ui.Main.ReplaceButton.Text))
     End Sub
 

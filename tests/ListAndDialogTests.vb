@@ -60,7 +60,7 @@ Public Class ListAndDialogTests
         Ui.Run(Sub()
                    Settings.IgnoreFilter = False
                    Settings.AllowFilter = True
-                   SearchTerms = XmlSettings.SplitToList(Settings.AllowFilterItems)
+                   AllowedExtensions = XmlSettings.SplitToList(Settings.AllowFilterItems)
                End Sub)
 
         AddFolder(Ui.MakeFolder("x.vb", "x", "y.txt", "y"), "*.*", False, 1)
@@ -221,7 +221,7 @@ Public Class ListAndDialogTests
 
         Assert.Equal({"The file extension 'exe' is already in the list."}, Ui.Messages.ToArray())
         Assert.Equal({"bak:dll:exe:mp3", "cs:md:vb:xml"}, Ui.Get(Function() {Settings.IgnoreFilterItems, Settings.AllowFilterItems}))
-        Assert.Equal({"bak", "dll", "exe", "mp3"}, Ui.Get(Function() FilePaths.ToArray()))
+        Assert.Equal({"bak", "dll", "exe", "mp3"}, Ui.Get(Function() IgnoredExtensions.ToArray()))
         Assert.Equal("4", Ui.Get(Function() Ui.Main.FilterLinkLabel.Text))
         Assert.Contains("<AllowFilterItems>cs:md:vb:xml</AllowFilterItems>", File.ReadAllText(Ui.SettingsFile))
     End Sub
