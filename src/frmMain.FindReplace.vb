@@ -8,68 +8,67 @@ Partial Public Class frmMain
 
 #Region "RunOperation texts"
     ' Messages before a run.
-    Private Const c9 As String = "Type the text to find first."
-    Private Const c10 As String = "The list holds no files. Add files or a folder first."
-    Private Const c11 As String = "Only selected files are processed, but no file is selected."
-    Private Const c12 As String = "The find text and the replace text are the same."
-    ' The replace question is c15 & c16 & count & c17 or c18; the find question c21 & count & c17 or c18.
-    Private Const c15 As String = "Replacing changes the files and cannot be undone."
-    Private Const c16 As String = vbNewLine & "Replace the text in "
-    Private Const c17 As String = " selected file(s)?"
-    Private Const c18 As String = " file(s) of the list?"
-    Private Const c20 As String = "Replace"
-    Private Const c21 As String = "Find the text in "
-    ' Button captions; c23 is also the find question's title.
-    Private Const c22 As String = "Replace"
-    Private Const c23 As String = "Find Files"
-    Private Const c24 As String = "Stop"
-    ' Large-file error: c25 & bytes & c27 & KB & c83 & MB & c84.
-    Private Const c25 As String = "The file is larger than the limit of "
-    Private Const c26 As String = "#,##0"
-    Private Const c27 As String = " bytes ("
-    Private Const c28 As String = "#,##0.00"
-    Private Const c83 As String = " KB, "
-    Private Const c84 As String = " MB)."
+    Private Const NoFindTextMessage As String = "Type the text to find first."
+    Private Const NoFilesMessage As String = "The list holds no files. Add files or a folder first."
+    Private Const NoSelectionMessage As String = "Only selected files are processed, but no file is selected."
+    Private Const SameTextsMessage As String = "The find text and the replace text are the same."
+    ' The replace question is ReplaceWarning & ReplaceQuestion & count & SelectedFilesEnd or
+    ' AllFilesEnd; the find question FindQuestion & count & SelectedFilesEnd or AllFilesEnd.
+    Private Const ReplaceWarning As String = "Replacing changes the files and cannot be undone."
+    Private Const ReplaceQuestion As String = vbNewLine & "Replace the text in "
+    Private Const SelectedFilesEnd As String = " selected file(s)?"
+    Private Const AllFilesEnd As String = " file(s) of the list?"
+    Private Const ReplaceTitle As String = "Replace"
+    Private Const FindQuestion As String = "Find the text in "
+    ' Button captions; FindCaption is also the find question's title.
+    Private Const ReplaceCaption As String = "Replace"
+    Private Const FindCaption As String = "Find Files"
+    Private Const StopCaption As String = "Stop"
+    ' Large-file error: LargeFileError & bytes & BytesText & KB & KilobytesText & MB &
+    ' MegabytesText.
+    Private Const LargeFileError As String = "The file is larger than the limit of "
+    Private Const IntegerFormat As String = "#,##0"
+    Private Const BytesText As String = " bytes ("
+    Private Const DecimalFormat As String = "#,##0.00"
+    Private Const KilobytesText As String = " KB, "
+    Private Const MegabytesText As String = " MB)."
     ' Status texts during a run.
-    Private Const c29 As String = "Processing "
-    Private Const c51 As String = "Skipping the files that are not selected..."
-    Private Const c52 As String = "0"
-    Private Const c94 As String = "Resetting the results..."
-    ' Splits the file content into lines and ends each reported position.
-    Private Const c60 As String = vbLf
-    ' Error lines: c75 & path & ec & message.
-    Private Const c75 As String = "Error in "
-    Private Const ec As String = ": "
-    Private Const c82 As String = "The byte-order mark names an encoding that is not supported."
-    ' Summary: c85 or c86 & count & c87 or c88, then c89 & errors & c90.
-    Private Const c85 As String = "Stopped: "
-    Private Const c86 As String = "Done: "
-    Private Const c87 As String = " file(s) found"
-    Private Const c88 As String = " file(s) replaced"
-    Private Const c89 As String = ", "
-    Private Const c90 As String = " error(s)"
-    Private Const c91 As String = "Errors"
-    Private Const c93 As String = " finished"
-    ' A carriage return or line feed in the texts switches to the whole-content offset scan.
-    Private Const oh As String = vbCr
-    Private Const oa As String = vbLf
-    ' Result lines: mdrd & hex & cc & decimal for an offset, mdrl & line & mde & column for a line.
-    Private Const mdrd As String = "Offset 0x"
-    Private Const cc As String = " = "
-    Private Const mdrl As String = "Line "
-    Private Const mde As String = ", column "
+    Private Const ProcessingStatus As String = "Processing "
+    Private Const SkippingStatus As String = "Skipping the files that are not selected..."
+    Private Const NoMatchCount As String = "0"
+    Private Const ResettingStatus As String = "Resetting the results..."
+    ' Error lines: ErrorPrefix & path & ErrorSeparator & message.
+    Private Const ErrorPrefix As String = "Error in "
+    Private Const ErrorSeparator As String = ": "
+    Private Const RefusedEncodingError As String = "The byte-order mark names an encoding that is not supported."
+    ' Summary: StoppedSummary or DoneSummary & count & FoundSummary or ReplacedSummary, then
+    ' ErrorCountPrefix & errors & ErrorCountSuffix.
+    Private Const StoppedSummary As String = "Stopped: "
+    Private Const DoneSummary As String = "Done: "
+    Private Const FoundSummary As String = " file(s) found"
+    Private Const ReplacedSummary As String = " file(s) replaced"
+    Private Const ErrorCountPrefix As String = ", "
+    Private Const ErrorCountSuffix As String = " error(s)"
+    Private Const ErrorsTitle As String = "Errors"
+    Private Const FinishedTitle As String = " finished"
+    ' Result lines: OffsetPrefix & hex & OffsetSeparator & decimal for an offset, LinePrefix & line &
+    ' ColumnPrefix & column for a line.
+    Private Const OffsetPrefix As String = "Offset 0x"
+    Private Const OffsetSeparator As String = " = "
+    Private Const LinePrefix As String = "Line "
+    Private Const ColumnPrefix As String = ", column "
     ' Byte-order marks as BitConverter text.
-    Private Const oe As String = "EF-BB-BF"
-    Private Const ue As String = "FF-FE-00-00"
-    Private Const ube As String = "00-00-FE-FF"
-    Private Const be As String = "FE-FF"
-    Private Const le As String = "FF-FE"
+    Private Const Utf8Mark As String = "EF-BB-BF"
+    Private Const Utf32Mark As String = "FF-FE-00-00"
+    Private Const Utf32BigEndianMark As String = "00-00-FE-FF"
+    Private Const Utf16BigEndianMark As String = "FE-FF"
+    Private Const Utf16Mark As String = "FF-FE"
     ' Refused marks: UTF-7, UTF-1, UTF-EBCDIC, SCSU and BOCU-1.
-    Private Const mf As String = "2B-2F-76"
-    Private Const de As String = "F7-64-4C"
-    Private Const rf As String = "DD-73-66-73"
-    Private Const yp As String = "0E-FE-FF"
-    Private Const u As String = "FB-EE-28"
+    Private Const Utf7Mark As String = "2B-2F-76"
+    Private Const Utf1Mark As String = "F7-64-4C"
+    Private Const UtfEbcdicMark As String = "DD-73-66-73"
+    Private Const ScsuMark As String = "0E-FE-FF"
+    Private Const Bocu1Mark As String = "FB-EE-28"
 #End Region
 
     Private Sub RunOperation(ByVal operation As SearchMode)
@@ -90,17 +89,17 @@ Partial Public Class frmMain
 
             If frmItemDetails.Visible Then frmItemDetails.Close()
             If ResultsList.Items.Count = 0 Then
-                MsgBox(c10, MsgBoxStyle.Exclamation)
+                MsgBox(NoFilesMessage, MsgBoxStyle.Exclamation)
                 Exit Sub
             End If
             If Settings.SelectionOnly Then
                 If ResultsList.SelectedItems.Count = 0 Then
-                    MsgBox(c11, MsgBoxStyle.Exclamation)
+                    MsgBox(NoSelectionMessage, MsgBoxStyle.Exclamation)
                     Exit Sub
                 End If
             End If
             If SearchTextBox.Text = String.Empty Then
-                MsgBox(c9, MsgBoxStyle.Exclamation)
+                MsgBox(NoFindTextMessage, MsgBoxStyle.Exclamation)
                 SearchTextBox.Focus()
             Else
                 Select Case operation
@@ -108,37 +107,37 @@ Partial Public Class frmMain
                         ' The comparison is exact and case-sensitive, so a replace that differs
                         ' only in case is allowed.
                         If SearchTextBox.Text = ReplaceTextBox.Text Then
-                            MsgBox(c12, MsgBoxStyle.Exclamation)
+                            MsgBox(SameTextsMessage, MsgBoxStyle.Exclamation)
                             ReplaceTextBox.SelectAll()
                             ReplaceTextBox.Focus()
                             Exit Sub
                         End If
-                        message = c15
+                        message = ReplaceWarning
                         If Settings.SelectionOnly Then
-                            message = message & c16 & CStr(ResultsList.SelectedItems.Count) & c17
+                            message = message & ReplaceQuestion & CStr(ResultsList.SelectedItems.Count) & SelectedFilesEnd
                         Else
-                            message = message & c16 & CStr(ResultsList.Items.Count) & c18
+                            message = message & ReplaceQuestion & CStr(ResultsList.Items.Count) & AllFilesEnd
                         End If
                         ' DefaultButton2 makes No the default answer for this file-changing step.
-                        If MsgBox(message, MsgBoxStyle.YesNo Or MsgBoxStyle.Question Or MsgBoxStyle.DefaultButton2 Or MsgBoxStyle.Critical, c20) = MsgBoxResult.No Then Exit Sub
+                        If MsgBox(message, MsgBoxStyle.YesNo Or MsgBoxStyle.Question Or MsgBoxStyle.DefaultButton2 Or MsgBoxStyle.Critical, ReplaceTitle) = MsgBoxResult.No Then Exit Sub
                     Case SearchMode.Find
 
                         If Settings.SelectionOnly Then
-                            message = c21 & CStr(ResultsList.SelectedItems.Count) & c17
+                            message = FindQuestion & CStr(ResultsList.SelectedItems.Count) & SelectedFilesEnd
                         Else
-                            message = c21 & CStr(ResultsList.Items.Count) & c18
+                            message = FindQuestion & CStr(ResultsList.Items.Count) & AllFilesEnd
                         End If
-                        If MsgBox(message, MsgBoxStyle.YesNo Or MsgBoxStyle.Question, c23) = MsgBoxResult.No Then Exit Sub
+                        If MsgBox(message, MsgBoxStyle.YesNo Or MsgBoxStyle.Question, FindCaption) = MsgBoxResult.No Then Exit Sub
                 End Select
 
                 ' The button of the running operation stays enabled with new text, and the other
                 ' one is disabled.
                 If operation = SearchMode.Find Then
-                    FindButton.Text = c24
+                    FindButton.Text = StopCaption
                     FindButton.Cursor = Cursors.Default
                     ReplaceButton.Enabled = False
                 Else
-                    ReplaceButton.Text = c24
+                    ReplaceButton.Text = StopCaption
                     ReplaceButton.Cursor = Cursors.Default
                     FindButton.Enabled = False
                 End If
@@ -181,7 +180,7 @@ Partial Public Class frmMain
                 ' Both comparison settings are switched together, so the IndexOf searches and the
                 ' VB Replace call agree on case.
                 If MatchCaseCheckBox.Checked Then comparison = StringComparison.CurrentCulture : compareMode = CompareMethod.Binary  'case sensitive
-                StatusLabel.Text = c51
+                StatusLabel.Text = SkippingStatus
                 Application.DoEvents()
                 For Each item In ResultsList.Items
 
@@ -191,10 +190,10 @@ Partial Public Class frmMain
 
                     If _stopRequested Then Exit For 'cancel was clicked - _stopRequested was set to true by the Stop click in OnActionButtonClick
                     If Settings.SelectionOnly AndAlso Not item.Selected Then
-                        If StatusLabel.Text <> c51 Then StatusLabel.Text = c51 : Application.DoEvents()
+                        If StatusLabel.Text <> SkippingStatus Then StatusLabel.Text = SkippingStatus : Application.DoEvents()
                     Else
                         Try
-                            StatusLabel.Text = c29 & item.Text
+                            StatusLabel.Text = ProcessingStatus & item.Text
                             Application.DoEvents()
                             result = CType(item.Tag, FileResult)
                             result.Mode = operation
@@ -217,15 +216,15 @@ Partial Public Class frmMain
                                 ' silently, so they show up in the error list. The size is shown
                                 ' in bytes, KB (/1024) and MB (/1048576).
                                 If New IO.FileInfo(result.FilePath).Length > Settings.LargeFileSize Then
-                                    Throw New Exception(c25 & Format(Settings.LargeFileSize, c26) & c27 & Format((Settings.LargeFileSize / 1024), c28) & c83 & Format(
-                                        (Settings.LargeFileSize / 1048576), c28) & c84)
+                                    Throw New Exception(LargeFileError & Format(Settings.LargeFileSize, IntegerFormat) & BytesText & Format((Settings.LargeFileSize / 1024), DecimalFormat) & KilobytesText & Format(
+                                        (Settings.LargeFileSize / 1048576), DecimalFormat) & MegabytesText)
                                 End If
                             End If
 
                             'Added a check for system assigned encoder - if this fails, either the file or the assigned code page is invalid for that file.
                             fileEncoding = DetectEncoding(result.FilePath)
                             ' No usable encoding is treated as an error for this file.
-                            If fileEncoding Is Nothing Then Throw New Exception(c82)
+                            If fileEncoding Is Nothing Then Throw New Exception(RefusedEncodingError)
 
 
                             found = False
@@ -245,16 +244,16 @@ Partial Public Class frmMain
                                 foundCount += 1
                             Else
                                 notFoundCount += 1
-                                item.SubItems(1).Text = c52
+                                item.SubItems(1).Text = NoMatchCount
                                 GoTo NextFile
                             End If
 
-                            ' If either string contains oh or oa, the whole content is scanned as
-                            ' one string and hex/decimal offsets are reported. Otherwise the
-                            ' content is split on c60 and line/column positions are reported.
-                            If (operation = SearchMode.Find AndAlso (SearchTextBox.Text.Contains(oh) OrElse SearchTextBox.Text.Contains(oa))) OrElse
-                                (operation = SearchMode.Replace AndAlso (SearchTextBox.Text.Contains(oh) OrElse SearchTextBox.Text.Contains(oa) OrElse
-                                ReplaceTextBox.Text.Contains(oh) OrElse ReplaceTextBox.Text.Contains(oa))) Then
+                            ' If either string holds a carriage return or line feed, the whole content is
+                            ' scanned as one string and hex/decimal offsets are reported. Otherwise the
+                            ' content is split on line feeds and line/column positions are reported.
+                            If (operation = SearchMode.Find AndAlso (SearchTextBox.Text.Contains(vbCr) OrElse SearchTextBox.Text.Contains(vbLf))) OrElse
+                                (operation = SearchMode.Replace AndAlso (SearchTextBox.Text.Contains(vbCr) OrElse SearchTextBox.Text.Contains(vbLf) OrElse
+                                ReplaceTextBox.Text.Contains(vbCr) OrElse ReplaceTextBox.Text.Contains(vbLf))) Then
                                 result.Scope = ScanMode.multipleLines
 
                                 matchIndex = 0
@@ -285,7 +284,7 @@ Partial Public Class frmMain
                                                     reportedOffset = matchIndex + lengthDelta * (matchCount - 1)
                                                 End If
                                         End Select
-                                        result.ResultText &= mdrd & Hex(reportedOffset).ToString & cc & Format(reportedOffset, c26) & c60
+                                        result.ResultText &= OffsetPrefix & Hex(reportedOffset).ToString & OffsetSeparator & Format(reportedOffset, IntegerFormat) & vbLf
                                     End If
                                 Loop Until matchIndex = -1
                                 If operation = SearchMode.Replace And found Then
@@ -304,7 +303,7 @@ Partial Public Class frmMain
                                 result.Scope = ScanMode.singleLine
                                 ' StringSplitOptions.None keeps empty lines, so line numbers match
                                 ' the file and Join at 236 puts back the same separators.
-                                lines = content.Split({c60}, StringSplitOptions.None)
+                                lines = content.Split({vbLf}, StringSplitOptions.None)
                                 lineCount = lines.Length
                                 For lineIndex = 0 To lineCount - 1
                                     linePos = -1
@@ -336,11 +335,11 @@ Partial Public Class frmMain
                                         ' Line and column are 1-based. In Replace mode the column
                                         ' is where the replacement now starts in the already
                                         ' edited line.
-                                        result.ResultText &= mdrl & Format(lineIndex + 1, c26) & mde & Format(linePos + 1, c26) & c60
+                                        result.ResultText &= LinePrefix & Format(lineIndex + 1, IntegerFormat) & ColumnPrefix & Format(linePos + 1, IntegerFormat) & vbLf
                                     Loop
                                 Next
                                 If operation = SearchMode.Replace And found Then
-                                    content = Join(lines, c60)
+                                    content = Join(lines, vbLf)
                                     My.Computer.FileSystem.WriteAllText(result.FilePath, content, False, fileEncoding)
 
                                 End If
@@ -354,7 +353,7 @@ Partial Public Class frmMain
                             item.ImageIndex = 1
                             errorCount += 1
                             Dim errorMessage As String
-                            errorMessage = c75 & CType(item.Tag, FileResult).FilePath & ec & ex.Message
+                            errorMessage = ErrorPrefix & CType(item.Tag, FileResult).FilePath & ErrorSeparator & ex.Message
                             ' The inner Try keeps the error counted and logged even if result
                             ' cannot be updated.
                             Try
@@ -398,29 +397,29 @@ NextFile:
                 ReplaceTextBox.ReadOnly = True
                 MainMenu.Enabled = True
 
-                FindButton.Text = c23
-                ReplaceButton.Text = c22
+                FindButton.Text = FindCaption
+                ReplaceButton.Text = ReplaceCaption
 
                 ' _stopRequested still marks a cancelled run here.
-                If _stopRequested Then StatusLabel.Text = c85 Else StatusLabel.Text = c86
+                If _stopRequested Then StatusLabel.Text = StoppedSummary Else StatusLabel.Text = DoneSummary
                 If operation = SearchMode.Find Then
-                    StatusLabel.Text &= foundCount & c87
+                    StatusLabel.Text &= foundCount & FoundSummary
                 Else
-                    StatusLabel.Text &= foundCount & c88
+                    StatusLabel.Text &= foundCount & ReplacedSummary
                 End If
                 If errorCount > 0 Then
-                    StatusLabel.Text &= c89 & errorCount & c90
+                    StatusLabel.Text &= ErrorCountPrefix & errorCount & ErrorCountSuffix
                     StatusLabel.ForeColor = Color.Red
                     ' The Hand cursor is the flag StatusLabelClick checks before reopening the
                     ' error dialog. ResetResults sets it back to Default.
                     StatusLabel.Cursor = Cursors.Hand
-                    MsgBox(StatusLabel.Text, MsgBoxStyle.Exclamation, c91)
+                    MsgBox(StatusLabel.Text, MsgBoxStyle.Exclamation, ErrorsTitle)
                     frmErrors.TxtErrors.SelectionStart = errorTextStart
                     frmErrors.ShowDialog(Me)
                 Else
                     StatusLabel.Text &= "."
                     HelpToolTip.SetToolTip(StatusLabel, String.Empty)
-                    MsgBox(StatusLabel.Text, MsgBoxStyle.Information, operation.ToString & c93)
+                    MsgBox(StatusLabel.Text, MsgBoxStyle.Information, operation.ToString & FinishedTitle)
                 End If
                 OptionsGroup.Enabled = True
                 ResultsList.AllowDrop = True
@@ -438,7 +437,7 @@ NextFile:
         With Me
             .Cursor = Cursors.WaitCursor
             .SearchProgress.Value = 0
-            .StatusLabel.Text = c94
+            .StatusLabel.Text = ResettingStatus
             .StatusLabel.ForeColor = Color.Black
             .StatusLabel.Cursor = Cursors.Default
             .StatusLabel.Refresh()
@@ -518,26 +517,26 @@ NextFile:
 
             ' The first matching prefix wins, so a mark has to be tested before any shorter mark
             ' it starts with.
-            If bomText.StartsWith(oe) Then
+            If bomText.StartsWith(Utf8Mark) Then
                 detected = System.Text.Encoding.UTF8
-            ElseIf bomText.StartsWith(ue) Then
+            ElseIf bomText.StartsWith(Utf32Mark) Then
                 detected = System.Text.Encoding.UTF32
-            ElseIf bomText.StartsWith(ube) Then
+            ElseIf bomText.StartsWith(Utf32BigEndianMark) Then
                 detected = New System.Text.UTF32Encoding(True, True)
-            ElseIf bomText.StartsWith(be) Then
+            ElseIf bomText.StartsWith(Utf16BigEndianMark) Then
                 detected = System.Text.Encoding.BigEndianUnicode
-            ElseIf bomText.StartsWith(le) Then
+            ElseIf bomText.StartsWith(Utf16Mark) Then
                 detected = System.Text.Encoding.Unicode
-            ElseIf bomText.StartsWith(mf) Then
+            ElseIf bomText.StartsWith(Utf7Mark) Then
                 ' Returning Nothing makes RunOperation record the file as an error (149).
                 detected = Nothing
-            ElseIf bomText.StartsWith(de) Then
+            ElseIf bomText.StartsWith(Utf1Mark) Then
                 detected = Nothing
-            ElseIf bomText.StartsWith(rf) Then
+            ElseIf bomText.StartsWith(UtfEbcdicMark) Then
                 detected = Nothing
-            ElseIf bomText.StartsWith(yp) Then
+            ElseIf bomText.StartsWith(ScsuMark) Then
                 detected = Nothing
-            ElseIf bomText.StartsWith(u) Then
+            ElseIf bomText.StartsWith(Bocu1Mark) Then
                 detected = Nothing
             End If
         End If

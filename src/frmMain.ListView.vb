@@ -170,11 +170,11 @@ Partial Public Class frmMain
     Private Sub OnActionButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FindButton.Click, ReplaceButton.Click
         Dim bt As Button = CType(sender, Button), t As String = bt.Text
         Select Case t
-            Case c23
+            Case FindCaption
                 RunOperation(SearchMode.Find)
-            Case c22
+            Case ReplaceCaption
                 RunOperation(SearchMode.Replace)
-            Case c24
+            Case StopCaption
                 Dim msg As String = String.Empty
                 Select Case bt.Name
                     Case "btnFind"
