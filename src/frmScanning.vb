@@ -17,18 +17,16 @@ Public Class frmScanning
     Friend Shared _stopRequested As Boolean = False
     Friend Shared _cancelPending As Boolean = False
 
-    Friend Sub StartScan(ByVal Fo As String, ByVal Se As String, ByVal Op As SearchOption)
+    Friend Sub StartScan(ByVal folder As String, ByVal pattern As String, ByVal scanOption As SearchOption)
 
         Try
-            Dim Wa As My.MyProject.MyForms = My.Forms
-
-            Wa.frmMain.Cursor = Cursors.WaitCursor
+            My.Forms.frmMain.Cursor = Cursors.WaitCursor
             _stopRequested = False
 
 
-            _rootPath = Fo
-            _searchPattern = Se
-            _searchOption = Op
+            _rootPath = folder
+            _searchPattern = pattern
+            _searchOption = scanOption
             ' This worker only sleeps, then its completed handler shows the dialog modally, so
             ' this call returns first. Its Shown event starts the real scan, so the shared fields
             ' must be set before this line.
@@ -43,15 +41,13 @@ Public Class frmScanning
 
     End Sub
 
-    Friend Sub StartScanOfPaths(ByVal Fo() As String)
+    Friend Sub StartScanOfPaths(ByVal paths() As String)
 
         Try
-            Dim Wa As My.MyProject.MyForms = My.Forms
-
-            Wa.frmMain.Cursor = Cursors.WaitCursor
+            My.Forms.frmMain.Cursor = Cursors.WaitCursor
             _stopRequested = False
 
-            _selectedPaths = Fo
+            _selectedPaths = paths
             Me.bwShowDialog.RunWorkerAsync()
 
 
@@ -63,121 +59,121 @@ Public Class frmScanning
 
     End Sub
 
-    Private Shared Function AspFolP(ByRef Fo As String, ByVal Se As String, ByVal Op As SearchOption) As Integer
+    Private Shared Function ScanFolder(ByRef folder As String, ByVal pattern As String, ByVal scanOption As SearchOption) As Integer
 
         Try
             Application.DoEvents()
 
-            If _stopRequested Then Return AspFolP
+            If _stopRequested Then Return ScanFolder
 
-            If Op = SearchOption.AllDirectories Then
-                Dim Sd() As String
-                Sd = System.IO.Directory.GetDirectories(Fo, "*.*", SearchOption.TopDirectoryOnly)
-                For Each dfl As String In Sd
-                    AspFolP += AspFolP(dfl, Se, Op)
+            If scanOption = SearchOption.AllDirectories Then
+                Dim subfolders() As String
+                subfolders = System.IO.Directory.GetDirectories(folder, "*.*", SearchOption.TopDirectoryOnly)
+                For Each subfolder As String In subfolders
+                    ScanFolder += ScanFolder(subfolder, pattern, scanOption)
                 Next
 
             End If
 
             ' Top level only, because subfolders were already handled by the recursion above.
-            AspFolP += AspFolP(System.IO.Directory.GetFiles(Fo, Se, SearchOption.TopDirectoryOnly))
+            ScanFolder += ScanPaths(System.IO.Directory.GetFiles(folder, pattern, SearchOption.TopDirectoryOnly))
 
 
         Catch ex As Exception
             ' The error is logged and the partial count is returned, so an unreadable subfolder
             ' does not stop its sibling folders from being scanned.
             _errorLog = _errorLog & vbNewLine & "Error searching folder " & ex.Message & vbNewLine
-            Return AspFolP
+            Return ScanFolder
         End Try
 
     End Function
 
-    Private Shared Function AspFolP(ByVal Fo() As String) As Integer
+    Private Shared Function ScanPaths(ByVal paths() As String) As Integer
 
         Try
             Application.DoEvents()
 
             If _stopRequested Then Exit Function
 
-            Dim Slud As Boolean = modApp.Settings.IgnoreFilter
-            Dim Sald As Boolean = modApp.Settings.AllowFilter
-            Dim Sf As Integer = 0
+            Dim ignoreFilter As Boolean = modApp.Settings.IgnoreFilter
+            Dim allowFilter As Boolean = modApp.Settings.AllowFilter
+            Dim skippedCount As Integer = 0
 
 
-            Dim Sl As Boolean
+            Dim skip As Boolean
 
-            Dim Sa As Integer
-            Dim Sf2 As String
+            Dim index As Integer
+            Dim filePath As String
 
 
-            For Each Sf2 In Fo
+            For Each filePath In paths
 
                 Application.DoEvents()
 
                 If _stopRequested Then Exit Function
 
-                If Directory.Exists(Sf2) Then
+                If Directory.Exists(filePath) Then
                     ' A folder in the list is expanded with every file in every subfolder,
                     ' whatever the search pattern.
-                    AspFolP += AspFolP(Sf2, "*.*", SearchOption.AllDirectories)
-                    GoTo Sn
+                    ScanPaths += ScanFolder(filePath, "*.*", SearchOption.AllDirectories)
+                    GoTo NextPath
                 End If
 
                 If Not _isCancelling Then
 
-                    If Slud Then
+                    If ignoreFilter Then
 
-                        Sl = False
+                        skip = False
                         ' The path is lowercased before matching, so list entries only match if
-                        ' they are lowercase. Every skipped file is counted once in Sf.
-                        For Sa = 0 To modApp.IgnoredExtensions.Count - 1
+                        ' they are lowercase. Every skipped file is counted once in skippedCount.
+                        For index = 0 To modApp.IgnoredExtensions.Count - 1
 
                             ' The entry is an extension, so the path must end with "." and the entry.
-                            If Sf2.ToLower.EndsWith("." & modApp.IgnoredExtensions.Item(Sa)) Then
-                                Sl = True
+                            If filePath.ToLower.EndsWith("." & modApp.IgnoredExtensions.Item(index)) Then
+                                skip = True
                             End If
 
                         Next
 
-                        If Sl Then
-                            Sf += 1
-                            GoTo Sn
+                        If skip Then
+                            skippedCount += 1
+                            GoTo NextPath
                         End If
 
                     Else
 
                         ' The allow list is only checked when the ignore filter is off. A file is
                         ' kept only if it ends with one of the terms.
-                        If Sald Then
-                            Sl = True
+                        If allowFilter Then
+                            skip = True
 
-                            For Sa = 0 To modApp.AllowedExtensions.Count - 1
+                            For index = 0 To modApp.AllowedExtensions.Count - 1
 
                                 ' The entry is an extension, so the path must end with "." and the entry.
-                                If Sf2.ToLower.EndsWith("." & modApp.AllowedExtensions.Item(Sa)) Then
-                                    Sl = False
+                                If filePath.ToLower.EndsWith("." & modApp.AllowedExtensions.Item(index)) Then
+                                    skip = False
                                 End If
 
                             Next
 
-                            If Sl Then
-                                Sf += 1
-                                GoTo Sn
+                            If skip Then
+                                skippedCount += 1
+                                GoTo NextPath
                             End If
                         End If
                     End If
                 End If
 
                 ' All ignore and allow conditions were false, so we can add the file.
-                _matchedFiles.Add(Sf2)
-                AspFolP += 1
+                _matchedFiles.Add(filePath)
+                ScanPaths += 1
 
-Sn:
+NextPath:
             Next
 
             ' This line is not reached when a stop request leaves the loop early, so those skip
             ' counts are lost.
-            modApp.SkippedFileCount += Sf
+            modApp.SkippedFileCount += skippedCount
 
 
         Catch ex As Exception
@@ -210,9 +206,7 @@ Sn:
 
         ' When the scan worker is idle, the file list is being built on the UI thread, so the stop
         ' request goes through the flag checked in that loop.
-        Dim Bu As Boolean = Me.bwAddPaths.IsBusy
-
-        If Not Bu Then
+        If Not Me.bwAddPaths.IsBusy Then
             _cancelPending = True
             Exit Sub
 
@@ -227,9 +221,9 @@ Sn:
         ' A non-empty root path selects folder mode. It is reset in the completed handler so that
         ' a later StartScanOfPaths call takes the path-list branch.
         If _rootPath <> String.Empty Then
-            AspFolP(_rootPath, _searchPattern, _searchOption)
+            ScanFolder(_rootPath, _searchPattern, _searchOption)
         Else
-            AspFolP(_selectedPaths)
+            ScanPaths(_selectedPaths)
         End If
 
     End Sub
@@ -237,9 +231,9 @@ Sn:
     Private Sub bwAddPaths_RunWorkerCompleted(ByVal sender As System.Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bwAddPaths.RunWorkerCompleted
 
         ' Remember the existing error text length so the caret lands on the first new error.
-        Dim Ta As Integer = My.Forms.frmErrors.TxtErrors.Text.Length
-        Dim iArg As frmMain.FileResult
-        Dim li As ListViewItem
+        Dim errorTextStart As Integer = My.Forms.frmErrors.TxtErrors.Text.Length
+        Dim result As frmMain.FileResult
+        Dim item As ListViewItem
 
 
         Try
@@ -250,7 +244,7 @@ Sn:
 
             My.Forms.frmMain.ResultsList.BeginUpdate()
 
-            For Each Af As String In _matchedFiles
+            For Each filePath As String In _matchedFiles
                 Try
                     ' Exit Sub still runs the Finally block, which closes the dialog and resets
                     ' state.
@@ -258,24 +252,24 @@ Sn:
 
                     ' The size limit is applied here, not during the scan. A missing file throws
                     ' and is logged by the inner Catch.
-                    If modApp.Settings.IgnoreLargeFiles AndAlso New System.IO.FileInfo(Af).Length > modApp.Settings.LargeFileSize Then Continue For
+                    If modApp.Settings.IgnoreLargeFiles AndAlso New System.IO.FileInfo(filePath).Length > modApp.Settings.LargeFileSize Then Continue For
 
-                    iArg = New frmMain.FileResult(frmMain.SearchMode.Find, frmMain.ScanMode.None)
-                    iArg.FilePath = Af
+                    result = New frmMain.FileResult(frmMain.SearchMode.Find, frmMain.ScanMode.None)
+                    result.FilePath = filePath
 
-                    li = New ListViewItem(Path.GetFileName(Af))
-                    li.Tag = iArg
-                    li.SubItems.Add(String.Empty)
-                    li.SubItems.Add(Path.GetFullPath(Af))
+                    item = New ListViewItem(Path.GetFileName(filePath))
+                    item.Tag = result
+                    item.SubItems.Add(String.Empty)
+                    item.SubItems.Add(Path.GetFullPath(filePath))
 
 
-                    My.Forms.frmMain.ResultsList.Items.Add(li)
+                    My.Forms.frmMain.ResultsList.Items.Add(item)
 
                     ' Lets Stop clicks be handled while this loop runs on the UI thread.
                     System.Windows.Forms.Application.DoEvents()
 
                 Catch ex As Exception
-                    _errorLog = _errorLog & "Error adding file: " & Af & ", " & ex.Message & vbNewLine
+                    _errorLog = _errorLog & "Error adding file: " & filePath & ", " & ex.Message & vbNewLine
                 End Try
 
             Next
@@ -299,7 +293,7 @@ Sn:
                         .Text = .Text & _errorLog
                     End With
 
-                    .TxtErrors.SelectionStart = Ta
+                    .TxtErrors.SelectionStart = errorTextStart
 
                     .ShowDialog(Me.Owner)
                 End With
