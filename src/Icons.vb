@@ -18,11 +18,11 @@ Namespace Global
             Return _appIcon
         End Function
 
-        Friend Function ToolBitmap() As Image
+        Friend Function FoundImage() As Image
             Return Blank()
         End Function
 
-        Friend Function ToolImage() As Image
+        Friend Function ErrorImage() As Image
             Return Blank()
         End Function
 
@@ -38,35 +38,35 @@ Namespace Global
             Return Blank()
         End Function
 
-        Friend Function y() As Image
+        Friend Function AddFilesImage() As Image
             Return Blank()
         End Function
 
-        Friend Function ac() As Image
+        Friend Function SelectAllImage() As Image
             Return Blank()
         End Function
 
-        Friend Function oy() As Image
+        Friend Function InvertSelectionImage() As Image
             Return Blank()
         End Function
 
-        Friend Function ab() As Image
+        Friend Function RemoveSelectedImage() As Image
             Return Blank()
         End Function
 
-        Friend Function af() As Image
+        Friend Function ClearListImage() As Image
             Return Blank()
         End Function
 
-        Friend Function aa() As Image
+        Friend Function EditImage() As Image
             Return Blank()
         End Function
 
-        Friend Function z() As Image
+        Friend Function AddImage() As Image
             Return Blank()
         End Function
 
-        Friend Function ad() As Image
+        Friend Function ViewErrorsImage() As Image
             Return Blank()
         End Function
 

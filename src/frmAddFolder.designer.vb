@@ -59,7 +59,7 @@ Partial Class frmAddFolder
         '
         'SelectFolderButton
         '
-        Me.SelectFolderButton.Image = CType(Global.Icons.b_findfolder, System.Drawing.Image)
+        Me.SelectFolderButton.Image = Global.Icons.b_findfolder
         Me.SelectFolderButton.Location = New System.Drawing.Point(406, 21)
         Me.SelectFolderButton.Name = "btnSelectFolder"
         Me.SelectFolderButton.Size = New System.Drawing.Size(26, 24)

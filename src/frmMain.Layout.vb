@@ -271,7 +271,7 @@ Partial Public Class frmMain
         '
         'ContextAddFilesMenuItem
         '
-        Me.ContextAddFilesMenuItem.Image = Icons.y()
+        Me.ContextAddFilesMenuItem.Image = Icons.AddFilesImage()
         Me.ContextAddFilesMenuItem.Name = "FifthMenuItem"
         Me.ContextAddFilesMenuItem.Size = New System.Drawing.Size(181, 22)
         Me.ContextAddFilesMenuItem.Text = "&Add Files..."
@@ -283,7 +283,7 @@ Partial Public Class frmMain
         '
         'ContextSelectAllMenuItem
         '
-        Me.ContextSelectAllMenuItem.Image = Icons.ac()
+        Me.ContextSelectAllMenuItem.Image = Icons.SelectAllImage()
         Me.ContextSelectAllMenuItem.Name = "NinthMenuItem"
         Me.ContextSelectAllMenuItem.Size = New System.Drawing.Size(181, 22)
         Me.ContextSelectAllMenuItem.Text = "Select &All"
@@ -291,7 +291,7 @@ Partial Public Class frmMain
         '
         'ContextInvertSelectionMenuItem
         '
-        Me.ContextInvertSelectionMenuItem.Image = Icons.oy()
+        Me.ContextInvertSelectionMenuItem.Image = Icons.InvertSelectionImage()
         Me.ContextInvertSelectionMenuItem.Name = "TenthMenuItem"
         Me.ContextInvertSelectionMenuItem.Size = New System.Drawing.Size(181, 22)
         Me.ContextInvertSelectionMenuItem.Text = "&Invert Selection"
@@ -304,14 +304,14 @@ Partial Public Class frmMain
         '
         'ContextRemoveSelectedMenuItem
         '
-        Me.ContextRemoveSelectedMenuItem.Image = Icons.ab()
+        Me.ContextRemoveSelectedMenuItem.Image = Icons.RemoveSelectedImage()
         Me.ContextRemoveSelectedMenuItem.Name = "EleventhMenuItem"
         Me.ContextRemoveSelectedMenuItem.Size = New System.Drawing.Size(181, 22)
         Me.ContextRemoveSelectedMenuItem.Text = "&Remove Selected"
         '
         'ClearListMenuItem
         '
-        Me.ClearListMenuItem.Image = Icons.af()
+        Me.ClearListMenuItem.Image = Icons.ClearListImage()
         Me.ClearListMenuItem.Name = "TwelfthMenuItem"
         Me.ClearListMenuItem.Size = New System.Drawing.Size(181, 22)
         Me.ClearListMenuItem.Text = "&Clear List"
@@ -342,7 +342,7 @@ Partial Public Class frmMain
         '
         'ContextEditorMenuItem
         '
-        Me.ContextEditorMenuItem.Image = Icons.aa()
+        Me.ContextEditorMenuItem.Image = Icons.EditImage()
         Me.ContextEditorMenuItem.Name = "EighthMenuItem"
         Me.ContextEditorMenuItem.Size = New System.Drawing.Size(181, 22)
         Me.ContextEditorMenuItem.Text = "Profile Editor"
@@ -350,7 +350,7 @@ Partial Public Class frmMain
         '
         'CopyFolderPathMenuItem
         '
-        Me.CopyFolderPathMenuItem.Image = Icons.aa()
+        Me.CopyFolderPathMenuItem.Image = Icons.EditImage()
         Me.CopyFolderPathMenuItem.Name = "CopyPathMenuItem"
         Me.CopyFolderPathMenuItem.Size = New System.Drawing.Size(181, 22)
         Me.CopyFolderPathMenuItem.Text = "Copy &Folder Path"
@@ -387,7 +387,7 @@ Partial Public Class frmMain
         'AddDropDownButton
         '
         Me.AddDropDownButton.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolBarAddFilesMenuItem, Me.ToolBarAddFolderMenuItem})
-        Me.AddDropDownButton.Image = Icons.z()
+        Me.AddDropDownButton.Image = Icons.AddImage()
         ' Pixels of exactly this color in the button image are drawn transparent.
         Me.AddDropDownButton.ImageTransparentColor = System.Drawing.Color.Magenta
         Me.AddDropDownButton.Name = "mnuTNew"
@@ -411,7 +411,7 @@ Partial Public Class frmMain
         'ViewDropDownButton
         '
         Me.ViewDropDownButton.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.DetailsMenuItem, Me.ToolBarEditorMenuItem})
-        Me.ViewDropDownButton.Image = Icons.aa()
+        Me.ViewDropDownButton.Image = Icons.EditImage()
         Me.ViewDropDownButton.ImageTransparentColor = System.Drawing.Color.Magenta
         Me.ViewDropDownButton.Name = "mnuTViewEditor"
         Me.ViewDropDownButton.Size = New System.Drawing.Size(79, 22)
@@ -441,7 +441,7 @@ Partial Public Class frmMain
         ' The split button starts disabled, and while it is disabled its drop-down item cannot be
         ' reached either.
         Me.ViewErrorsSplitButton.Enabled = False
-        Me.ViewErrorsSplitButton.Image = Icons.ad()
+        Me.ViewErrorsSplitButton.Image = Icons.ViewErrorsImage()
         Me.ViewErrorsSplitButton.ImageTransparentColor = System.Drawing.Color.Magenta
         Me.ViewErrorsSplitButton.Name = "mnuTAvtions"
         Me.ViewErrorsSplitButton.Size = New System.Drawing.Size(97, 22)

@@ -116,7 +116,7 @@ Partial Public Class frmMain
                                 For Each sFilterItem As String In nFilterList
                                     ' Each entry gets the list delimiter as suffix, so bak and tmp
                                     ' give "bak:tmp:", and the Trim below drops the last one.
-                                    nNewFilterList += sFilterItem & StringTools.strPathDelimiter
+                                    nNewFilterList += sFilterItem & StringTools.strListDelimiter
                                 Next
                                 ' Clearing the disabled list makes every merged filter start out
                                 ' enabled.
@@ -146,8 +146,8 @@ Partial Public Class frmMain
         Text = My.Application.Info.Title
         Me.Icon = Icons.AppIcon
 
-        IconList.Images.Add(Icons.ToolBitmap)
-        IconList.Images.Add(Icons.ToolImage)
+        IconList.Images.Add(Icons.FoundImage)
+        IconList.Images.Add(Icons.ErrorImage)
 
         'Set the picture image from the application icon.
         frmAbout.picBox.Image = Icons.AppIcon.ToBitmap
