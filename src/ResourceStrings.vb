@@ -8,18 +8,14 @@ Friend Module ResourceStrings
     ''' <summary>
     ''' Capacity 426 only presizes the table; more entries still fit.
     ''' </summary>
-    Private ReadOnly dtMSPaint As New Dictionary(Of Integer, String)(426)
+    Private ReadOnly stringTable As New Dictionary(Of Integer, String)(426)
 
     ''' <summary>
     ''' The text stored under the id, or String.Empty for an id that is not in the table.
     ''' </summary>
     Friend Function GetString(ByVal id As Integer) As String
         Dim value As String = Nothing
-        If dtMSPaint.TryGetValue(id, value) Then Return value
+        If stringTable.TryGetValue(id, value) Then Return value
         Return String.Empty
-    End Function
-
-    Friend Function aw(ByVal id As Integer) As String
-        Return GetString(id)
     End Function
 End Module

@@ -3,7 +3,7 @@ Public Class frmUpdater
 #Region "   Variables"
 
 #Region "       Form Specific"
-    Private Shared UpdateUrls As String() = {ResourceStrings.aw(-1204396331), ResourceStrings.aw(-1204396282)}
+    Private Shared UpdateUrls As String() = {ResourceStrings.GetString(-1204396331), ResourceStrings.GetString(-1204396282)}
     Public Shared strContactEmail As String = String.Empty
 #End Region
 
@@ -49,11 +49,11 @@ Public Class frmUpdater
         If Not UpdateWorker.IsBusy Then
             With My.Forms.frmOptions.lblCheckUpdate
                 .Enabled = False
-                .Text = ResourceStrings.aw(-1204396183)
+                .Text = ResourceStrings.GetString(-1204396183)
             End With
             UpdateWorker.RunWorkerAsync()
         Else
-            If bUserAction Then MsgBox(ResourceStrings.aw(-1204396165), MsgBoxStyle.Information)
+            If bUserAction Then MsgBox(ResourceStrings.GetString(-1204396165), MsgBoxStyle.Information)
         End If
     End Sub
 
@@ -106,16 +106,16 @@ Public Class frmUpdater
 #Region "           Controls"
     Private Sub DownloadButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles DownloadButton.Click
         Try
-            SaveDialog.Title = ResourceStrings.aw(-1204396114) & My.Application.Info.Title & ResourceStrings.aw(-1204396098) & NewVersion
+            SaveDialog.Title = ResourceStrings.GetString(-1204396114) & My.Application.Info.Title & ResourceStrings.GetString(-1204396098) & NewVersion
             SaveDialog.InitialDirectory = Application.StartupPath
-            SaveDialog.FileName = Application.ProductName & ResourceStrings.aw(-1204396153)
-            SaveDialog.Filter = ResourceStrings.aw(-1204396150)
+            SaveDialog.FileName = Application.ProductName & ResourceStrings.GetString(-1204396153)
+            SaveDialog.Filter = ResourceStrings.GetString(-1204396150)
             If SaveDialog.ShowDialog() = DialogResult.OK Then
                 SaveFileName = SaveDialog.FileName
                 Me.DialogResult = DialogResult.OK
             End If
         Catch ex As Exception
-            MsgBox(ResourceStrings.aw(-1204396049) & ex.Message, MsgBoxStyle.Critical)
+            MsgBox(ResourceStrings.GetString(-1204396049) & ex.Message, MsgBoxStyle.Critical)
         End Try
     End Sub
 
@@ -128,12 +128,12 @@ Public Class frmUpdater
         Try
             If IO.File.Exists(SaveDialog.FileName) Then
                 If New IO.FileInfo(SaveDialog.FileName).IsReadOnly Then
-                    MsgBox(ResourceStrings.aw(-1204399590), MsgBoxStyle.Exclamation, ResourceStrings.aw(-1204399548))
+                    MsgBox(ResourceStrings.GetString(-1204399590), MsgBoxStyle.Exclamation, ResourceStrings.GetString(-1204399548))
                     e.Cancel = True
                 End If
             End If
         Catch ex As Exception
-            MsgBox(ResourceStrings.aw(-1204399532) & ex.Message, MsgBoxStyle.Critical, ResourceStrings.aw(-1204399548))
+            MsgBox(ResourceStrings.GetString(-1204399532) & ex.Message, MsgBoxStyle.Critical, ResourceStrings.GetString(-1204399548))
             e.Cancel = True
         End Try
     End Sub
@@ -159,7 +159,7 @@ Public Class frmUpdater
 
         For Each strUrl In UpdateUrls
             Try
-                strUrl &= My.Application.Info.Title.Replace(ResourceStrings.aw(-1204396095), ResourceStrings.aw(-1204396087)) & ResourceStrings.aw(-1204396079)
+                strUrl &= My.Application.Info.Title.Replace(ResourceStrings.GetString(-1204396095), ResourceStrings.GetString(-1204396087)) & ResourceStrings.GetString(-1204396079)
                 request = Net.WebRequest.Create(strUrl)
                 response = request.GetResponse()
                 responseStream = response.GetResponseStream()
@@ -170,43 +170,43 @@ Public Class frmUpdater
                 NewVersion = If(reader.ReadLine(), String.Empty).Trim()
                 ReleaseNotes = String.Empty
                 Try
-                    lines = reader.ReadToEnd().Split(New String() {ResourceStrings.aw(-1204393409), ResourceStrings.aw(-1204392511), ResourceStrings.aw(-1204392503)}, StringSplitOptions.None)
+                    lines = reader.ReadToEnd().Split(New String() {ResourceStrings.GetString(-1204393409), ResourceStrings.GetString(-1204392511), ResourceStrings.GetString(-1204392503)}, StringSplitOptions.None)
                     For i = 0 To lines.Length - 1
                         Static bStepped As Boolean = False
                         bStepped = False
                         Select Case lines(i).ToLower()
-                            Case ResourceStrings.aw(-1204397020)
+                            Case ResourceStrings.GetString(-1204397020)
                                 i += 1
                                 If i >= lines.Length Then Exit For
-                                Do While Not lines(i).StartsWith(ResourceStrings.aw(-1204397040)) And Not lines(i).EndsWith(ResourceStrings.aw(-1204397032))
-                                    If lines(i).ToLower().StartsWith(ResourceStrings.aw(-1204397015)) Then
+                                Do While Not lines(i).StartsWith(ResourceStrings.GetString(-1204397040)) And Not lines(i).EndsWith(ResourceStrings.GetString(-1204397032))
+                                    If lines(i).ToLower().StartsWith(ResourceStrings.GetString(-1204397015)) Then
                                         Try
-                                            FileSize = CUInt(lines(i).Replace(ResourceStrings.aw(-1204397015), String.Empty))
+                                            FileSize = CUInt(lines(i).Replace(ResourceStrings.GetString(-1204397015), String.Empty))
                                         Catch ex As Exception
                                             FileSize = 0
                                         End Try
-                                    ElseIf lines(i).ToLower().StartsWith(ResourceStrings.aw(-1204396998)) Then
-                                        strContactEmail = lines(i).Replace(ResourceStrings.aw(-1204396998), String.Empty)
+                                    ElseIf lines(i).ToLower().StartsWith(ResourceStrings.GetString(-1204396998)) Then
+                                        strContactEmail = lines(i).Replace(ResourceStrings.GetString(-1204396998), String.Empty)
                                     End If
                                     i += 1
                                     If Not bStepped Then bStepped = True
                                     If i >= lines.Length Then Exit Do
                                 Loop
                                 If bStepped Then i -= 1
-                            Case ResourceStrings.aw(-1204396960)
+                            Case ResourceStrings.GetString(-1204396960)
                                 i += 1
                                 If i >= lines.Length Then Exit For
-                                Do While Not lines(i).StartsWith(ResourceStrings.aw(-1204397040)) And Not lines(i).EndsWith(ResourceStrings.aw(-1204397032))
-                                    If lines(i).StartsWith(ResourceStrings.aw(-1204396936)) Then
+                                Do While Not lines(i).StartsWith(ResourceStrings.GetString(-1204397040)) And Not lines(i).EndsWith(ResourceStrings.GetString(-1204397032))
+                                    If lines(i).StartsWith(ResourceStrings.GetString(-1204396936)) Then
                                         Try
-                                            If New Version(lines(i).Replace(ResourceStrings.aw(-1204396936), String.Empty)) <= My.Application.Info.Version Then
+                                            If New Version(lines(i).Replace(ResourceStrings.GetString(-1204396936), String.Empty)) <= My.Application.Info.Version Then
                                                 bStepped = False
                                                 Exit Do
                                             End If
                                         Catch ex As Exception
                                         End Try
                                     End If
-                                    ReleaseNotes &= lines(i) & ResourceStrings.aw(-1204393409)
+                                    ReleaseNotes &= lines(i) & ResourceStrings.GetString(-1204393409)
                                     i += 1
                                     If Not bStepped Then bStepped = True
                                     If i >= lines.Length Then Exit Do
@@ -215,7 +215,7 @@ Public Class frmUpdater
                         End Select
                     Next
                 Catch ex As Exception
-                    MsgBox(ResourceStrings.aw(-1204396992) & ex.Message, MsgBoxStyle.Critical, ResourceStrings.aw(-1204396888))
+                    MsgBox(ResourceStrings.GetString(-1204396992) & ex.Message, MsgBoxStyle.Critical, ResourceStrings.GetString(-1204396888))
                 Finally
                     Try
                         reader.Close()
@@ -255,39 +255,39 @@ Public Class frmUpdater
                     My.Computer.Network.DownloadFile(DownloadUrl, SaveDialog.FileName, String.Empty, String.Empty, True, 30000, True)
                     Try
                         If New IO.FileInfo(SaveDialog.FileName).Length <> FileSize Then
-                            MsgBox(ResourceStrings.aw(-1204396924), MsgBoxStyle.Exclamation)
+                            MsgBox(ResourceStrings.GetString(-1204396924), MsgBoxStyle.Exclamation)
                             Try
                                 If IO.File.Exists(SaveDialog.FileName) Then IO.File.Delete(SaveDialog.FileName)
                             Catch ex As Exception
-                                MsgBox(ResourceStrings.aw(-1204396754) & ex.Message, MsgBoxStyle.Critical)
+                                MsgBox(ResourceStrings.GetString(-1204396754) & ex.Message, MsgBoxStyle.Critical)
                             End Try
                         Else
-                            MsgBox(RemoteTitle & ResourceStrings.aw(-1204396098) & NewVersion & ResourceStrings.aw(-1204396779) & SaveFileName, MsgBoxStyle.Information)
+                            MsgBox(RemoteTitle & ResourceStrings.GetString(-1204396098) & NewVersion & ResourceStrings.GetString(-1204396779) & SaveFileName, MsgBoxStyle.Information)
                         End If
                     Catch ex As Exception
-                        MsgBox(ResourceStrings.aw(-1204396677) & ex.Message, MsgBoxStyle.Critical)
+                        MsgBox(ResourceStrings.GetString(-1204396677) & ex.Message, MsgBoxStyle.Critical)
                     End Try
                 Catch ex As Exception
-                    If ex.Message = ResourceStrings.aw(-1204396637) Then
+                    If ex.Message = ResourceStrings.GetString(-1204396637) Then
                         Try
                             IO.File.Delete(SaveFileName)
                         Catch
                         End Try
-                        MsgBox(ResourceStrings.aw(-1204396659), MsgBoxStyle.Exclamation, ResourceStrings.aw(-1204396569))
+                        MsgBox(ResourceStrings.GetString(-1204396659), MsgBoxStyle.Exclamation, ResourceStrings.GetString(-1204396569))
                     Else
-                        MsgBox(ResourceStrings.aw(-1204396556) & ex.Message, MsgBoxStyle.Critical, ResourceStrings.aw(-1204396569))
+                        MsgBox(ResourceStrings.GetString(-1204396556) & ex.Message, MsgBoxStyle.Critical, ResourceStrings.GetString(-1204396569))
                     End If
                 End Try
             End If
         ElseIf UserAction Then
             If IsUpToDate Then
-                MsgBox(ResourceStrings.aw(-1204396587) & Application.ProductName & ResourceStrings.aw(-1204399572), MsgBoxStyle.Information)
+                MsgBox(ResourceStrings.GetString(-1204396587) & Application.ProductName & ResourceStrings.GetString(-1204399572), MsgBoxStyle.Information)
             Else
-                MsgBox(ResourceStrings.aw(-1204399553), MsgBoxStyle.Information)
+                MsgBox(ResourceStrings.GetString(-1204399553), MsgBoxStyle.Information)
             End If
         End If
         With My.Forms.frmOptions.lblCheckUpdate
-            .Text = ResourceStrings.aw(-1204395865)
+            .Text = ResourceStrings.GetString(-1204395865)
             .Enabled = True
         End With
     End Sub
