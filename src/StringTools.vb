@@ -2,5 +2,5 @@ Friend Module StringTools
     ''' <summary>
     ''' Separates the entries of a stored extension list, for example "exe:dll:mp3".
     ''' </summary>
-    Friend Const strPathDelimiter As String = ":"
+    Friend Const strListDelimiter As String = ":"
 End Module

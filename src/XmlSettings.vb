@@ -350,7 +350,7 @@ Public Class XmlSettings
 		' Empty pieces are dropped, so an empty string gives an empty list. Duplicates are kept in
 		' order. A Nothing argument throws.
 		For Each strA In strToConvert.Split( _
-			New String() {StringTools.strPathDelimiter}, _
+			New String() {StringTools.strListDelimiter}, _
 			StringSplitOptions.RemoveEmptyEntries)
 			listReturn.Add(strA)
 		Next
@@ -372,13 +372,13 @@ Public Class XmlSettings
 		Dim strA As String
 
 		For Each strA In strLookFor.Split( _
-			New String() {StringTools.strPathDelimiter}, _
+			New String() {StringTools.strListDelimiter}, _
 			StringSplitOptions.RemoveEmptyEntries)
 			listNoClude.Add(strA)
 		Next
 
 		For Each strA In strLookin.Split( _
-			New String() {StringTools.strPathDelimiter}, _
+			New String() {StringTools.strListDelimiter}, _
 			StringSplitOptions.RemoveEmptyEntries)
 			' Matching is exact and case-sensitive. Order and duplicates from strLookin are kept.
 			If Not listNoClude.Contains(strA) Then

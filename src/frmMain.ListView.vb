@@ -51,9 +51,9 @@ Partial Public Class frmMain
                 If itemTag.HasError = False Then
                     If itemTag.Scope = ScanMode.singleLine Then
                         If itemTag.Mode = SearchMode.Find Then
-                            frmItemDet.TxtDetails.Text += My.Resources.frmItemDetailsResultsWithoutText
+                            frmItemDet.TxtDetails.Text += My.Resources.lineResultsHeader
                         ElseIf itemTag.Mode = SearchMode.Replace Then
-                            frmItemDet.TxtDetails.Text += My.Resources.frmItemDetailsResultsWithoutText
+                            frmItemDet.TxtDetails.Text += My.Resources.lineResultsHeader
                         End If
                     ElseIf itemTag.Scope = ScanMode.multipleLines Then
                         'Headers
@@ -103,7 +103,7 @@ Partial Public Class frmMain
             ' Quotes keep a path with spaces as one argument to Notepad.
             Process.Start("Notepad.exe", """" & CType(ResultsList.SelectedItems(0).Tag, FileResult).FilePath & """")
         Catch ex As Exception
-            MsgBox(My.Resources.failedToScanFile & ex.Message)
+            MsgBox(My.Resources.failedToStartProgram & ex.Message)
         End Try
     End Sub
 
@@ -111,7 +111,7 @@ Partial Public Class frmMain
         Try
             Process.Start("Notepad.exe", """" & CType(ResultsList.SelectedItems(0).Tag, FileResult).FilePath & """")
         Catch ex As Exception
-            MsgBox(My.Resources.failedToScanFile & ex.Message)
+            MsgBox(My.Resources.failedToStartProgram & ex.Message)
         End Try
     End Sub
 
@@ -120,7 +120,7 @@ Partial Public Class frmMain
             ' /select, opens the file's folder with the file selected in it.
             Process.Start("explorer.exe", "/select,""" & CType(ResultsList.SelectedItems(0).Tag, FileResult).FilePath & """")
         Catch ex As Exception
-            MsgBox(My.Resources.failedToScanFile & ex.Message)
+            MsgBox(My.Resources.failedToStartProgram & ex.Message)
         End Try
     End Sub
 
@@ -178,9 +178,9 @@ Partial Public Class frmMain
                 Dim msg As String = String.Empty
                 Select Case bt.Name
                     Case "btnFind"
-                        msg = My.Resources.clearSearchListMessage
+                        msg = My.Resources.stopFindMessage
                     Case "btnReplace"
-                        msg = My.Resources.clearResultsListMessage
+                        msg = My.Resources.stopReplaceMessage
                 End Select
                 ' DefaultButton2 makes No the default, so pressing Enter does not confirm the
                 ' stop. Only a Yes answer disables the button and sets _stopRequested.

@@ -1,10 +1,10 @@
 Public Class frmOptions
     ' Separator of the stored extension lists, and the texts removed from a typed extension.
-    Private Const ListExtension As String = StringTools.strPathDelimiter
+    Private Const ListDelimiter As String = StringTools.strListDelimiter
     Private Const ExtensionPrefix As String = "."
-    Private Const TextFilterHelp As String = "*"
-    Private Const TextFileExtension As String = "The file extension '"
-    Private Const TextFileExtensionExists As String = "' is already in the list."
+    Private Const Wildcard As String = "*"
+    Private Const DuplicateMessageStart As String = "The file extension '"
+    Private Const DuplicateMessageEnd As String = "' is already in the list."
 
     Private Sub frmOptions_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         ' Populate user interface
@@ -129,15 +129,15 @@ Public Class frmOptions
 
                 ' Save disabled and enabled extensions only
                 For Each listItem In Me.lstIgnoreFileExtensions.Items
-                    ' Every item is followed by ListExtension. The trailing separator is then
+                    ' Every item is followed by ListDelimiter. The trailing separator is then
                     ' stripped with TrimEnd(":"c), so the two must stay in agreement. An empty
                     ' list yields an empty string.
-                    ignoreList &= listItem.Text & ListExtension
+                    ignoreList &= listItem.Text & ListDelimiter
 
                     ' The full list keeps every item, and the disabled list keeps only unchecked
                     ' items. Checked means enabled.
                     If Not listItem.Checked Then
-                        ignoreListDisabled &= listItem.Text & ListExtension
+                        ignoreListDisabled &= listItem.Text & ListDelimiter
                     End If
                 Next
 
@@ -155,10 +155,10 @@ Public Class frmOptions
 
                 ' Save disabled and enabled extensions only
                 For Each listItem In Me.lstAllowFileExtensions.Items
-                    allowLed &= listItem.Text & ListExtension
+                    allowLed &= listItem.Text & ListDelimiter
 
                     If Not listItem.Checked Then
-                        allowListDisabled &= listItem.Text & ListExtension
+                        allowListDisabled &= listItem.Text & ListDelimiter
                     End If
                 Next
 
@@ -305,7 +305,7 @@ Public Class frmOptions
                 Me.txtAllowFileExtension.Focus()
             Else
                 ' User has typed a value
-                If Me.txtAllowFileExtension.Text.Contains(ListExtension) Then
+                If Me.txtAllowFileExtension.Text.Contains(ListDelimiter) Then
                     MsgBox("No file extension delimiters are allowed by user, please enter valid extension without delimiters", MsgBoxStyle.Information)
 
                     Me.txtAllowFileExtension.Focus()
@@ -313,7 +313,7 @@ Public Class frmOptions
                     Exit Sub
                 End If
 
-                Me.txtAllowFileExtension.Text = Me.txtAllowFileExtension.Text.Replace(TextFilterHelp, String.Empty).Trim
+                Me.txtAllowFileExtension.Text = Me.txtAllowFileExtension.Text.Replace(Wildcard, String.Empty).Trim
 
                 ' Remove(0, 1) drops exactly one character, so this matches ExtensionPrefix only
                 ' while that prefix is a single character.
@@ -322,7 +322,7 @@ Public Class frmOptions
                 End If
 
                 If CheckAllowList(Me.txtAllowFileExtension.Text) Then
-                    MsgBox(TextFileExtension & Me.txtAllowFileExtension.Text.Trim.ToLower & TextFileExtensionExists, MsgBoxStyle.Exclamation)
+                    MsgBox(DuplicateMessageStart & Me.txtAllowFileExtension.Text.Trim.ToLower & DuplicateMessageEnd, MsgBoxStyle.Exclamation)
 
                     Me.txtAllowFileExtension.Focus()
 
@@ -426,7 +426,7 @@ Public Class frmOptions
         ' reported as a duplicate.
         If CheckAllowList(e.Label) Then
             ' Show error message
-            MsgBox(TextFileExtension & e.Label.Trim.ToLower & TextFileExtensionExists, MsgBoxStyle.Exclamation)
+            MsgBox(DuplicateMessageStart & e.Label.Trim.ToLower & DuplicateMessageEnd, MsgBoxStyle.Exclamation)
 
             ' Cancel the user's change
             e.CancelEdit = True
@@ -452,7 +452,7 @@ Public Class frmOptions
                 Me.txtIgnoreFileExtension.Focus()
             Else
                 ' User has typed a value
-                If Me.txtIgnoreFileExtension.Text.Contains(ListExtension) Then
+                If Me.txtIgnoreFileExtension.Text.Contains(ListDelimiter) Then
                     MsgBox("No file extension delimiters are allowed by user, please enter valid extension without delimiters", MsgBoxStyle.Information)
 
                     Me.txtIgnoreFileExtension.Focus()
@@ -460,7 +460,7 @@ Public Class frmOptions
                     Exit Sub
                 End If
 
-                Me.txtIgnoreFileExtension.Text = Me.txtIgnoreFileExtension.Text.Replace(TextFilterHelp, String.Empty).Trim
+                Me.txtIgnoreFileExtension.Text = Me.txtIgnoreFileExtension.Text.Replace(Wildcard, String.Empty).Trim
 
                 ' Remove(0, 1) drops exactly one character, so this matches ExtensionPrefix only
                 ' while that prefix is a single character.
@@ -469,7 +469,7 @@ Public Class frmOptions
                 End If
 
                 If CheckIgnoreList(Me.txtIgnoreFileExtension.Text) Then
-                    MsgBox(TextFileExtension & Me.txtIgnoreFileExtension.Text.Trim.ToLower & TextFileExtensionExists, MsgBoxStyle.Exclamation)
+                    MsgBox(DuplicateMessageStart & Me.txtIgnoreFileExtension.Text.Trim.ToLower & DuplicateMessageEnd, MsgBoxStyle.Exclamation)
 
                     Me.txtIgnoreFileExtension.Focus()
 
@@ -560,7 +560,7 @@ Public Class frmOptions
 
         If CheckIgnoreList(e.Label) Then
             ' Show error message
-            MsgBox(TextFileExtension & e.Label.Trim.ToLower & TextFileExtensionExists, MsgBoxStyle.Exclamation)
+            MsgBox(DuplicateMessageStart & e.Label.Trim.ToLower & DuplicateMessageEnd, MsgBoxStyle.Exclamation)
 
             ' Cancel the user's change
             e.CancelEdit = True
