@@ -22,9 +22,9 @@ Friend Class ListViewItemComparer
         ColumnToSort = 0
     End Sub 'New
 
-    Public Sub New(ByVal cTS As Integer, ByVal soo As SortOrder)
-        ColumnToSort = cTS
-        SortDirection = soo
+    Public Sub New(ByVal column As Integer, ByVal order As SortOrder)
+        ColumnToSort = column
+        SortDirection = order
     End Sub
 
     ''' <summary>

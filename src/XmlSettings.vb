@@ -367,21 +367,21 @@ Public Class XmlSettings
 	Friend Shared Function GetItemsNotIn( _
 		ByVal strLookin As String, ByVal strLookFor As String) As List(Of String)
 
-		Dim listNoClude As New List(Of String)
+		Dim listExclude As New List(Of String)
 		Dim listReturn As New List(Of String)
 		Dim strA As String
 
 		For Each strA In strLookFor.Split( _
 			New String() {StringTools.strListDelimiter}, _
 			StringSplitOptions.RemoveEmptyEntries)
-			listNoClude.Add(strA)
+			listExclude.Add(strA)
 		Next
 
 		For Each strA In strLookin.Split( _
 			New String() {StringTools.strListDelimiter}, _
 			StringSplitOptions.RemoveEmptyEntries)
 			' Matching is exact and case-sensitive. Order and duplicates from strLookin are kept.
-			If Not listNoClude.Contains(strA) Then
+			If Not listExclude.Contains(strA) Then
 				listReturn.Add(strA)
 			End If
 		Next

@@ -29,8 +29,7 @@ Public Class frmAbout
         Try
             System.Diagnostics.Process.Start("http://www.vendor.example")
         Catch ex As Exception
-            ' &H10 is MsgBoxStyle.Critical, the same style the other handlers use.
-            MsgBox("Unable to load the default web browser." & vbCr & ex.Message, &H10S)
+            MsgBox("Unable to load the default web browser." & vbCr & ex.Message, MsgBoxStyle.Critical)
         End Try
         Me.Cursor = Cursors.Default
         Return

@@ -7,7 +7,7 @@ Public Class frmAddFolder
 #End Region
 #Region " Form Load & Show "
     Private Sub frmAddFolder_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        ' My.Forms creates the default frmSearch instance if none exists yet, so this line always
+        ' My.Forms creates the default frmMain instance if none exists yet, so this line always
         ' has a form to read from.
         Me.StatusLabel.Text = My.Forms.frmMain.StatusLabel.Text
     End Sub
@@ -29,11 +29,10 @@ Public Class frmAddFolder
 #End Region
 #Region " OK Add Folder "
     Private Sub btnAdd_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles AddButton.Click
-        Dim result As MsgBoxResult
         ' Nothing is saved or added until the folder exists and the pattern passes every check
         ' below.
         If Not Directory.Exists(Me.FolderTextBox.Text) Then
-            result = MsgBox("The folder specified does not exist - Try again", _
+            MsgBox("The folder specified does not exist - Try again", _
                                  MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, _
                                  "Check Folder")
             Me.FolderTextBox.SelectAll()

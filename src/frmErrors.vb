@@ -1,7 +1,7 @@
 Public Class frmErrors
     '// Resizing stuff
-    Dim mySizeOnOpen As Size
-    Dim myMovedOnOpen As Boolean
+    Dim myResizeStartSize As Size
+    Dim myWasCentered As Boolean
     '//
 
     Public Sub New()
@@ -13,22 +13,22 @@ Public Class frmErrors
 #Region " ResizeFormToFit "
 
     Private Sub frmErrors_ResizeBegin(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ResizeBegin
-        Me.mySizeOnOpen = Me.Size
-        Me.myMovedOnOpen = False
+        Me.myResizeStartSize = Me.Size
+        Me.myWasCentered = False
         ' Near centre means the left edge is within 50 pixels of the centred position and the top
         ' is 23 above to 33 below it; for a 400-wide form on a 1280-wide area, that is left 390 to
         ' 490.
         If (Me.Left >= (My.Computer.Screen.WorkingArea.Width - Me.Width) * 0.5 - 50 And Me.Left <= (My.Computer.Screen.WorkingArea.Width - Me.Width) * 0.5 + 50) _
         And (Me.Top >= (My.Computer.Screen.WorkingArea.Height - Me.Height) * 0.5 - 23 And Me.Top <= (My.Computer.Screen.WorkingArea.Height - Me.Height) * 0.5 + 33) Then
-            Me.myMovedOnOpen = True
+            Me.myWasCentered = True
         End If
     End Sub
 
     Private Sub frmErrors_ResizeEnd(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ResizeEnd
         ' Only a size change recentres, and only if the form began near centre; a plain move is
         ' kept.
-        If (Me.mySizeOnOpen <> Me.Size) Then
-            If (Me.myMovedOnOpen) Then
+        If (Me.myResizeStartSize <> Me.Size) Then
+            If (Me.myWasCentered) Then
                 Me.CenterToScreen()
             End If
         End If

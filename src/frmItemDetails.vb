@@ -1,7 +1,7 @@
 Public Class frmItemDetails
     '// Resizing stuff
-    Dim mySizeOnOpen As Size
-    Dim myMovedOnOpen As Boolean
+    Dim myResizeStartSize As Size
+    Dim myWasCentered As Boolean
     '//
 
     Public Sub New()
@@ -21,20 +21,20 @@ Public Class frmItemDetails
 #Region " ResizeFormToFit "
 
     Private Sub frmItemDetails_ResizeBegin(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ResizeBegin
-        mySizeOnOpen = Me.Size
-        myMovedOnOpen = False
+        myResizeStartSize = Me.Size
+        myWasCentered = False
         ' Same centre band as the errors window: left within 50 pixels, top 23 above to 33 below
         ' the centred position.
         If (Me.Left >= (My.Computer.Screen.WorkingArea.Width - Me.Width) * 0.5 - 50 And Me.Left <= (My.Computer.Screen.WorkingArea.Width - Me.Width) * 0.5 + 50) _
         And (Me.Top >= (My.Computer.Screen.WorkingArea.Height - Me.Height) * 0.5 - 23 And Me.Top <= (My.Computer.Screen.WorkingArea.Height - Me.Height) * 0.5 + 33) Then
-            Me.myMovedOnOpen = True
+            Me.myWasCentered = True
         End If
     End Sub
 
     Private Sub frmItemDetails_ResizeEnd(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ResizeEnd
-        If (mySizeOnOpen <> Me.Size) Then
+        If (myResizeStartSize <> Me.Size) Then
             ' A resize recentres only a form that began near centre; a plain move is kept.
-            If (myMovedOnOpen) Then CenterToScreen()
+            If (myWasCentered) Then CenterToScreen()
         End If
         ' Runs after any recentring so the final position stays inside the working area.
         CheckScreenBounds()

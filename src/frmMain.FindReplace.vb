@@ -149,7 +149,7 @@ Partial Public Class frmMain
                 .Cursor = Cursors.WaitCursor
                 Dim errorTextStart, foundCount, notFoundCount, errorCount, totalCount, matchCount, lengthDelta As Integer
                 ' The error text length before this run is kept, so the error dialog can open at
-                ' the first new error (298).
+                ' the first new error.
                 errorTextStart = frmErrors.TxtErrors.Text.Length
                 foundCount = 0
                 notFoundCount = 0
@@ -284,7 +284,7 @@ Partial Public Class frmMain
                                                     reportedOffset = matchIndex + lengthDelta * (matchCount - 1)
                                                 End If
                                         End Select
-                                        result.ResultText &= OffsetPrefix & Hex(reportedOffset).ToString & OffsetSeparator & Format(reportedOffset, IntegerFormat) & vbLf
+                                        result.ResultText &= OffsetPrefix & Hex(reportedOffset) & OffsetSeparator & Format(reportedOffset, IntegerFormat) & vbLf
                                     End If
                                 Loop Until matchIndex = -1
                                 If operation = SearchMode.Replace And found Then
@@ -302,7 +302,7 @@ Partial Public Class frmMain
                             Else
                                 result.Scope = ScanMode.singleLine
                                 ' StringSplitOptions.None keeps empty lines, so line numbers match
-                                ' the file and Join at 236 puts back the same separators.
+                                ' the file and the Join below puts back the same separators.
                                 lines = content.Split({vbLf}, StringSplitOptions.None)
                                 lineCount = lines.Length
                                 For lineIndex = 0 To lineCount - 1
@@ -392,7 +392,7 @@ NextFile:
                 FilesGroup.Enabled = True
                 MatchCaseCheckBox.Enabled = True
                 ' The text boxes stay read-only while the summary dialogs are shown and are
-                ' released at 307.
+                ' released after them.
                 SearchTextBox.ReadOnly = True
                 ReplaceTextBox.ReadOnly = True
                 MainMenu.Enabled = True
@@ -528,7 +528,7 @@ NextFile:
             ElseIf bomText.StartsWith(Utf16Mark) Then
                 detected = System.Text.Encoding.Unicode
             ElseIf bomText.StartsWith(Utf7Mark) Then
-                ' Returning Nothing makes RunOperation record the file as an error (149).
+                ' Returning Nothing makes RunOperation record the file as an error.
                 detected = Nothing
             ElseIf bomText.StartsWith(Utf1Mark) Then
                 detected = Nothing

@@ -9,16 +9,14 @@ Partial Public Class frmMain
         ' This only acts on exactly one selected item. With none or several selected, the
         ' clipboard is left unchanged.
         If ResultsList.SelectedItems.Count = 1 Then
-            Dim clipboard As Microsoft.VisualBasic.MyServices.ClipboardProxy = My.Computer.Clipboard
-            clipboard.SetText(ResultsList.SelectedItems(0).Text)
+            My.Computer.Clipboard.SetText(ResultsList.SelectedItems(0).Text)
         End If
     End Sub
 
     Private Sub CopyFilePath(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CopyFilePathMenuItem.Click
         If ResultsList.SelectedItems.Count = 1 Then
-            Dim clipboard As Microsoft.VisualBasic.MyServices.ClipboardProxy = My.Computer.Clipboard
             ' The tag's FilePath is copied, the same value that is opened as a file below.
-            clipboard.SetText(CType(ResultsList.SelectedItems(0).Tag, FileResult).FilePath)
+            My.Computer.Clipboard.SetText(CType(ResultsList.SelectedItems(0).Tag, FileResult).FilePath)
         End If
     End Sub
 
@@ -168,8 +166,8 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub OnActionButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FindButton.Click, ReplaceButton.Click
-        Dim bt As Button = CType(sender, Button), t As String = bt.Text
-        Select Case t
+        Dim bt As Button = CType(sender, Button)
+        Select Case bt.Text
             Case FindCaption
                 RunOperation(SearchMode.Find)
             Case ReplaceCaption

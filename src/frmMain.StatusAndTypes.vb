@@ -39,7 +39,7 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    ' Advanced Properties ToolStripButton Click 
+    ' Filter label Click
     Private Sub ShowFilterOptions(ByVal sender As Object, ByVal e As EventArgs) Handles FilterLinkLabel.Click
         Me.Cursor = Cursors.WaitCursor
 

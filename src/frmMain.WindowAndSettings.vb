@@ -102,7 +102,7 @@ Partial Public Class frmMain
                                 pSettings.MatchCase = CBool(sLine.Substring(nValue.Length))
                             Case 9
                                 'IgnoreFilterItems
-                                sLine = sLine.Substring(2)
+                                sLine = sLine.Substring(nValue.Length)
 
                                 'Add the new values in our filterlist to prevent duplicates.
                                 For Each sFilterItem As String In sLine.Split(New String() {"; "}, StringSplitOptions.RemoveEmptyEntries)
@@ -120,7 +120,7 @@ Partial Public Class frmMain
                                 Next
                                 ' Clearing the disabled list makes every merged filter start out
                                 ' enabled.
-                                pSettings.IgnoreFilterItems = (nNewFilterList.Trim(CChar(":"))) : pSettings.IgnoreFilterItemsDisabled = String.Empty
+                                pSettings.IgnoreFilterItems = nNewFilterList.Trim(CChar(StringTools.strListDelimiter)) : pSettings.IgnoreFilterItemsDisabled = String.Empty
                         End Select
                     End If
                 Next
@@ -226,8 +226,7 @@ Partial Public Class frmMain
             If sFileList <> String.Empty Then
                 ' Paths are joined with CRLF and split back here, and empty entries left by the
                 ' line breaks are removed.
-                frmScanning._selectedPaths = sFileList.Split(New Char() {ControlChars.Cr, ControlChars.Cr, ControlChars.Lf}, StringSplitOptions.RemoveEmptyEntries)
-                frmScanning.StartScanOfPaths(frmScanning._selectedPaths)
+                frmScanning.StartScanOfPaths(sFileList.Split(New Char() {ControlChars.Cr, ControlChars.Cr, ControlChars.Lf}, StringSplitOptions.RemoveEmptyEntries))
             End If
         Catch ex As Exception
             MsgBox("Error while checking command-line arguments: " & ex.Message, MsgBoxStyle.Critical)

@@ -11,7 +11,7 @@ Public Class frmOptions
         Me.cmbStartupMode.SelectedIndex = Settings.StartPosition
 
         ' Convert old versions of this setting
-        If CInt(Settings.DefaultClickAction) > 4 Then
+        If Settings.DefaultClickAction > XmlSettings.FileListAction.OpenWithWordpad Then
             ' Set new default value
             Me.cmbDefaultClickAction.SelectedIndex = 0
         Else
@@ -102,7 +102,7 @@ Public Class frmOptions
             ' Show active file extension filter page
             Me.TabControl1.SelectedIndex = 2
 
-            Dim result As MsgBoxResult = MsgBox("No extensions have been selected in the extensions filter or the filter is empty." & Environment.NewLine & "Add at least one extension or disable the filter to apply.", MsgBoxStyle.Exclamation)
+            MsgBox("No extensions have been selected in the extensions filter or the filter is empty." & Environment.NewLine & "Add at least one extension or disable the filter to apply.", MsgBoxStyle.Exclamation)
         Else
             Me.Cursor = Cursors.WaitCursor
 
@@ -112,7 +112,7 @@ Public Class frmOptions
                 ' Reordering or inserting items changes what is saved.
                 .StartPosition = CType(Me.cmbStartupMode.SelectedIndex, XmlSettings.WindowStartPosition)
                 ' The same index-as-enum rule holds for XmlSettings.FileListAction. The five items
-                ' (indexes 0 to 4) match the "> 4" check in Load.
+                ' (indexes 0 to 4) match the check against OpenWithWordpad in Load.
                 .DefaultClickAction = CType(Me.cmbDefaultClickAction.SelectedIndex, XmlSettings.FileListAction)
                 .InfoTooltips = Me.chkTooltips.Checked
                 .CheckForUpdates = Me.chkUpdates.Checked
@@ -130,7 +130,7 @@ Public Class frmOptions
                 ' Save disabled and enabled extensions only
                 For Each listItem In Me.lstIgnoreFileExtensions.Items
                     ' Every item is followed by ListDelimiter. The trailing separator is then
-                    ' stripped with TrimEnd(":"c), so the two must stay in agreement. An empty
+                    ' stripped with TrimEnd(CChar(ListDelimiter)), so the two stay in agreement. An empty
                     ' list yields an empty string.
                     ignoreList &= listItem.Text & ListDelimiter
 
@@ -142,20 +142,20 @@ Public Class frmOptions
                 Next
 
                 ' Remove last extension separator
-                ignoreList = ignoreList.TrimEnd(":"c)
-                ignoreListDisabled = ignoreListDisabled.TrimEnd(":"c)
+                ignoreList = ignoreList.TrimEnd(CChar(ListDelimiter))
+                ignoreListDisabled = ignoreListDisabled.TrimEnd(CChar(ListDelimiter))
 
                 .IgnoreFilterItems = ignoreList
                 .IgnoreFilterItemsDisabled = ignoreListDisabled
 
-                Dim allowLed, allowListDisabled As String
+                Dim allowList, allowListDisabled As String
 
-                allowLed = String.Empty
+                allowList = String.Empty
                 allowListDisabled = String.Empty
 
                 ' Save disabled and enabled extensions only
                 For Each listItem In Me.lstAllowFileExtensions.Items
-                    allowLed &= listItem.Text & ListDelimiter
+                    allowList &= listItem.Text & ListDelimiter
 
                     If Not listItem.Checked Then
                         allowListDisabled &= listItem.Text & ListDelimiter
@@ -163,12 +163,12 @@ Public Class frmOptions
                 Next
 
                 ' Remove last extension separator
-                allowLed = allowLed.TrimEnd(":"c)
+                allowList = allowList.TrimEnd(CChar(ListDelimiter))
 
                 ' Remove last extension separator
-                allowListDisabled = allowListDisabled.TrimEnd(":"c)
+                allowListDisabled = allowListDisabled.TrimEnd(CChar(ListDelimiter))
 
-                .AllowFilterItems = allowLed
+                .AllowFilterItems = allowList
                 .AllowFilterItemsDisabled = allowListDisabled
 
                 ' Save enable ignore list
@@ -300,7 +300,7 @@ Public Class frmOptions
         If listOptionButtonCaption = "save" Then
             ' Save button clicked
             If Me.txtAllowFileExtension.Text.Trim = String.Empty Then
-                Dim result As MsgBoxResult = MsgBox("No file extension typed, please enter a valid file extension.", MsgBoxStyle.Information)
+                MsgBox("No file extension typed, please enter a valid file extension.", MsgBoxStyle.Information)
 
                 Me.txtAllowFileExtension.Focus()
             Else
@@ -447,7 +447,7 @@ Public Class frmOptions
         If listOptionButtonCaption = "save" Then
             ' Save button clicked
             If Me.txtIgnoreFileExtension.Text.Trim = String.Empty Then
-                Dim result As MsgBoxResult = MsgBox("No file extension typed, please enter a valid file extension.", MsgBoxStyle.Information)
+                MsgBox("No file extension typed, please enter a valid file extension.", MsgBoxStyle.Information)
 
                 Me.txtIgnoreFileExtension.Focus()
             Else
