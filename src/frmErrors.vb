@@ -73,7 +73,7 @@ Public Class frmErrors
     Private Sub TxtErrors_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxtErrors.TextChanged
         Dim oMain As frmMain = My.Forms.frmMain
         ' Error text enables the main window's error button; empty text disables it and resets the
-        ' link label.
+        ' status label.
         If Me.TxtErrors.Text <> String.Empty Then
             If oMain.ViewErrorsSplitButton.Enabled = False Then oMain.ViewErrorsSplitButton.Enabled = True
         Else

@@ -7,7 +7,7 @@ Partial Public Class frmMain
         ' first call always refreshes.
         Static _cachedItemCount As Integer = -1
 
-        ' The path label, its colour and the progress bar are reset only when the result count has
+        ' The status label, its colour and the progress bar are reset only when the result count has
         ' changed.
         If Not _cachedItemCount = Me.ResultsList.Items.Count Then
             _cachedItemCount = Me.ResultsList.Items.Count
@@ -86,7 +86,7 @@ Partial Public Class frmMain
         Public HasError As Boolean = False
 
         ''' <summary>
-        ''' New results start inactive, with empty rather than Nothing texts.
+        ''' New results start without an error, with empty rather than Nothing texts.
         ''' </summary>
         Public Sub New(ByVal eMode As SearchMode, ByVal eScope As ScanMode)
             Me.Mode = eMode
