@@ -113,7 +113,12 @@ Public Class ListAndDialogTests
                                controls.OfType(Of ComboBox)().First(Function(box) box.DropDownStyle = ComboBoxStyle.DropDown).Text = """" & Path.Combine(folder, "a.txt") & """ """ & Path.Combine(folder, "b.exe") & """"
                                controls.OfType(Of Button)().First(Function(button) button.Text.Replace("&", "") = "Open").PerformClick()
                            End Sub)
-        Ui.Run(Sub() Ui.Main.ContextAddFilesMenuItem.PerformClick())
+        ' Mono's dialog opens where it last was, kept in ~/.mono/mwf_config; once that folder is gone
+        ' it opens on a Desktop that may not exist and refuses the typed paths, so it starts here.
+        Ui.Run(Sub()
+                   Ui.Main.OpenDialog.InitialDirectory = folder
+                   Ui.Main.ContextAddFilesMenuItem.PerformClick()
+               End Sub)
         Ui.WaitForFiles(1)
 
         Assert.Equal({"a.txt"}, Names())
