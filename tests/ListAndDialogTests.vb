@@ -194,7 +194,7 @@ Public Class ListAndDialogTests
                    Ui.Row("a.txt").Selected = True
                    Ui.Raise(Ui.Main.ResultsList, "OnDoubleClick")
                End Sub)
-        Ui.WaitFor(Function() File.Exists(log))
+        Ui.WaitFor(Function() File.Exists(log) AndAlso File.ReadAllText(log).EndsWith(vbLf))
         Assert.Equal(Path.Combine(folder, "a.txt"), File.ReadAllText(log).Trim())
 
         Dim shown As String = Environment.GetEnvironmentVariable("EXPLORER_LOG")
@@ -203,7 +203,7 @@ Public Class ListAndDialogTests
                    Settings.DefaultClickAction = XmlSettings.FileListAction.OpenFileLocation
                    Ui.Raise(Ui.Main.ResultsList, "OnDoubleClick")
                End Sub)
-        Ui.WaitFor(Function() File.Exists(shown))
+        Ui.WaitFor(Function() File.Exists(shown) AndAlso File.ReadAllText(shown).EndsWith(vbLf))
         Assert.Equal("/select," & Path.Combine(folder, "a.txt"), File.ReadAllText(shown).Trim())
     End Sub
 
